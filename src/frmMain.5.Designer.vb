@@ -1,0 +1,56 @@
+Partial Class frmMain
+    Inherits System.Windows.Forms.Form
+
+    Friend WithEvents imgToolbar As System.Windows.Forms.ImageList
+    Friend WithEvents tmrStatus As System.Windows.Forms.Timer
+    Friend WithEvents imgOther As System.Windows.Forms.ImageList
+    Friend WithEvents stStatus As System.Windows.Forms.StatusStrip
+    Friend WithEvents tslTime As System.Windows.Forms.ToolStripStatusLabel
+    Friend WithEvents tslDate As System.Windows.Forms.ToolStripStatusLabel
+    Friend WithEvents tslInfo As System.Windows.Forms.ToolStripStatusLabel
+    Friend WithEvents mnuMain As System.Windows.Forms.MenuStrip
+    Friend WithEvents mnuFile As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents mnuOptions As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents mnuHelp As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents mnuShowStatus As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents mnuClearSettings As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ToolStripMenuItem1 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents mnuExit As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ToolStripMenuItem2 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents AboutToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents tsStatus As System.Windows.Forms.StatusStrip
+    Friend WithEvents tslStatus As System.Windows.Forms.ToolStripStatusLabel
+    Friend WithEvents tspStatus As System.Windows.Forms.ToolStripProgressBar
+    Friend WithEvents SSTMain As System.Windows.Forms.TabControl
+    Friend WithEvents ARS010 As System.Windows.Forms.TabPage
+    Friend WithEvents ARS020 As System.Windows.Forms.TabPage
+    Friend WithEvents grpMain As System.Windows.Forms.GroupBox
+    Friend WithEvents GroupBox2 As System.Windows.Forms.GroupBox
+    Friend WithEvents ARS010_rbn_Cur_Year As System.Windows.Forms.RadioButton
+    Friend WithEvents ARS010_rbn_Next_Year As System.Windows.Forms.RadioButton
+    Friend WithEvents ARS010qactAccount As TELTANORSystem.GUI.Controls.TELTANORAccountClassEditingControl
+    Friend WithEvents ARS010qtxtRcvObject As TELTANORSystem.GUI.Controls.TELTANORTextBox
+    Friend WithEvents ARS010qtxtDesc As TELTANORSystem.GUI.Controls.TELTANORTextBox
+    Friend WithEvents ARS010qmnyFromAmount As TELTANORSystem.GUI.Controls.TELTANORTextBox
+    Friend WithEvents ARS010qtxtFromReference As TELTANORSystem.GUI.Controls.TELTANORTextBox
+    Friend WithEvents ARS010qtxtToRecNum As TELTANORSystem.GUI.Controls.TELTANORTextBox
+    Friend WithEvents ARS010qtxtToReference As TELTANORSystem.GUI.Controls.TELTANORTextBox
+    Friend WithEvents ARS010qmnyToAmount As TELTANORSystem.GUI.Controls.TELTANORTextBox
+    Friend WithEvents GroupBox1 As System.Windows.Forms.GroupBox
+    Friend WithEvents ARS010qtxtToAuditId As TELTANORSystem.GUI.Controls.TELTANORTextBox
+    Friend WithEvents ARS010qtxtFromAuditId As TELTANORSystem.GUI.Controls.TELTANORTextBox
+    Friend WithEvents ARS010qgrdSetUp As TELTANORSystem.GUI.Controls.TELTANORGridNET
+    Friend WithEvents ARS010qmnyTotal As TELTANORSystem.GUI.Controls.TELTANORTextBox
+    Friend WithEvents ARS010qnbrEstablishedRecs As TELTANORSystem.GUI.Controls.TELTANORTextBox
+    Friend WithEvents ARS010_lbl_Type As System.Windows.Forms.Label
+    Friend WithEvents tsbChange As System.Windows.Forms.ToolStripButton
+    Friend WithEvents tsbAdd As System.Windows.Forms.ToolStripButton
+    Friend WithEvents tsbDelete As System.Windows.Forms.ToolStripButton
+    Friend WithEvents tsbSearch As System.Windows.Forms.ToolStripButton
+    Friend WithEvents tsbReport As System.Windows.Forms.ToolStripButton
+    Friend WithEvents tsMain As System.Windows.Forms.ToolStrip
+    Friend WithEvents GroupBox3 As System.Windows.Forms.GroupBox
+    Friend WithEvents ARS020qmnyTotal As TELTANORSystem.GUI.Controls.TELTANORTextBox
+    Friend WithEvents ARS020qnbrEstablishedRecs As TELTANORSystem.GUI.Controls.TELTANORTextBox
+    Friend WithEvents GroupBox4 As System.Windows.Forms.GroupBox
+End Class

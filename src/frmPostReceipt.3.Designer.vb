@@ -1,0 +1,4 @@
+Partial Class frmPostReceipt
+    Inherits System.Windows.Forms.Form
+
+End Class
