@@ -1,22 +1,9 @@
-Imports QSSSystem.QSSNetBase.GLLookupWrapper
-Imports QSSSystem.QSSNetBase.QSSClass
+Imports TELTANORSystem.TELTANORNetBase.GLLookupWrapper
+Imports TELTANORSystem.TELTANORNetBase.TELTANORClass
 
 Partial Public Class frmMain
     Inherits System.Windows.Forms.Form
-    Implements QSSSystem.QSSNetBase.ITerminator
-
-    Friend WithEvents QssTextBox16 As QSSSystem.GUI.Controls.QSSTextBox
-    Friend WithEvents QssTextBox17 As QSSSystem.GUI.Controls.QSSTextBox
-    Friend WithEvents QssTextBox18 As QSSSystem.GUI.Controls.QSSTextBox
-    Friend WithEvents QssDateTimePicker7 As QSSSystem.GUI.Controls.QSSDateTimePicker2
-    Friend WithEvents QssDateTimePicker8 As QSSSystem.GUI.Controls.QSSDateTimePicker2
-    Friend WithEvents QssTextBox19 As QSSSystem.GUI.Controls.QSSTextBox
-    Friend WithEvents QssTextBox20 As QSSSystem.GUI.Controls.QSSTextBox
-    Friend WithEvents QssTextBox21 As QSSSystem.GUI.Controls.QSSTextBox
-    Friend WithEvents QssTextBox22 As QSSSystem.GUI.Controls.QSSTextBox
-    Friend WithEvents QssComboBox1 As QSSSystem.GUI.Controls.QSSComboBox
-    Friend WithEvents QssTextBox23 As QSSSystem.GUI.Controls.QSSTextBox
-    Friend WithEvents QssTextBox24 As QSSSystem.GUI.Controls.QSSTextBox
+    Implements TELTANORSystem.TELTANORNetBase.ITerminator
 
     Public Sub New()
         InitializeComponent()

@@ -57,9 +57,76 @@ Partial Public Class frmMain
             UserSecurity.ARS021.access_flag = "Y" AndAlso UserSecurity.ARS021.inspect_flag = "Y"
     End Sub
 
+    ''' <summary>
+    ''' Same rule as CanDeleteARS but using the add flag.
+    ''' </summary>
+    Public Sub CanAddARS(Optional ByRef canAddARS010 As Boolean = False, Optional ByRef canAddARS011 As Boolean = False, Optional ByRef canAddARS020 As Boolean = False, Optional ByRef canAddARS021 As Boolean = False)
+
+        canAddARS010 =
+            QSSXDSProxy.SecurityRetrieveEnabledFlag("QFINANCE", "GLAR", "ARS010") = "Y" AndAlso
+            UserSecurity.ARS010.access_flag = "Y" AndAlso UserSecurity.ARS010.add_flag = "Y"
+        canAddARS011 =
+            QSSXDSProxy.SecurityRetrieveEnabledFlag("QFINANCE", "GLAR", "ARS011") = "Y" AndAlso
+            UserSecurity.ARS011.access_flag = "Y" AndAlso UserSecurity.ARS011.add_flag = "Y"
+        canAddARS020 =
+            QSSXDSProxy.SecurityRetrieveEnabledFlag("QFINANCE", "GLAR", "ARS020") = "Y" AndAlso
+            UserSecurity.ARS020.access_flag = "Y" AndAlso UserSecurity.ARS020.add_flag = "Y"
+        canAddARS021 =
+            QSSXDSProxy.SecurityRetrieveEnabledFlag("QFINANCE", "GLAR", "ARS021") = "Y" AndAlso
+            UserSecurity.ARS021.access_flag = "Y" AndAlso UserSecurity.ARS021.add_flag = "Y"
+    End Sub
+
+    ''' <summary>
+    ''' Same rule as CanDeleteARS but using the change flag.
+    ''' </summary>
+    Public Sub CanChangeARS(Optional ByRef canChangeARS010 As Boolean = False, Optional ByRef canChangeARS011 As Boolean = False, Optional ByRef canChangeARS020 As Boolean = False, Optional ByRef canChangeARS021 As Boolean = False)
+
+        canChangeARS010 =
+            QSSXDSProxy.SecurityRetrieveEnabledFlag("QFINANCE", "GLAR", "ARS010") = "Y" AndAlso
+            UserSecurity.ARS010.access_flag = "Y" AndAlso UserSecurity.ARS010.change_flag = "Y"
+        canChangeARS011 =
+            QSSXDSProxy.SecurityRetrieveEnabledFlag("QFINANCE", "GLAR", "ARS011") = "Y" AndAlso
+            UserSecurity.ARS011.access_flag = "Y" AndAlso UserSecurity.ARS011.change_flag = "Y"
+        canChangeARS020 =
+            QSSXDSProxy.SecurityRetrieveEnabledFlag("QFINANCE", "GLAR", "ARS020") = "Y" AndAlso
+            UserSecurity.ARS020.access_flag = "Y" AndAlso UserSecurity.ARS020.change_flag = "Y"
+        canChangeARS021 =
+            QSSXDSProxy.SecurityRetrieveEnabledFlag("QFINANCE", "GLAR", "ARS021") = "Y" AndAlso
+            UserSecurity.ARS021.access_flag = "Y" AndAlso UserSecurity.ARS021.change_flag = "Y"
+    End Sub
+
 #End Region
 
 #Region "GUI State"
+
+    ''' <summary>
+    ''' Records the state for the selected tab in Tabstates, shows it in the status bar and
+    ''' applies it to the commands. Tabs with other names are left as they are.
+    ''' </summary>
+    Friend Sub SetState(ByVal intStatein As Integer)
+        Select Case SSTMain.SelectedTab.Name
+            Case "ARS010"
+                Tabstates.ARS010 = intStatein
+                SetOption(intStatein)
+                SetStateSetUpReceivables(intStatein)
+            Case "ARS020"
+                Tabstates.ARS020 = intStatein
+                SetOption(intStatein)
+                SetStatePostReceipts(intStatein)
+        End Select
+    End Sub
+
+    ''' <summary>
+    ''' Applies the user's rights again to the selected tab's commands, in the state it is in.
+    ''' </summary>
+    Private Sub SetUpSecurity()
+        Select Case SSTMain.SelectedTab.Name
+            Case "ARS010"
+                SetState(Tabstates.ARS010)
+            Case "ARS020"
+                SetState(Tabstates.ARS020)
+        End Select
+    End Sub
 
     Private Sub SetStateSetUpReceivables(intStatein As Integer)
         ' Rights are gathered again on every state change instead of being kept from form

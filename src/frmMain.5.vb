@@ -1,8 +1,8 @@
-Imports QSSSystem.QSSNetBase
-Imports QSSSystem.QSSNetBase.QSSClass
-Imports QSSSystem.QSSNetBase.CoreRoutines
-Imports QSSSystem.Databases.GLDSYS
-Imports QSSSystem.ConstantsAndStructures.QSSDataStructures
+Imports TELTANORSystem.TELTANORNetBase
+Imports TELTANORSystem.TELTANORNetBase.TELTANORClass
+Imports TELTANORSystem.TELTANORNetBase.CoreRoutines
+Imports TELTANORSystem.Databases.GLDSYS
+Imports TELTANORSystem.ConstantsAndStructures.TELTANORDataStructures
 
 Partial Public Class frmMain
     Inherits System.Windows.Forms.Form
@@ -244,7 +244,7 @@ Partial Public Class frmMain
             tmpFormType = "XR"
         End If
 
-        strValue = QSSXDSProxy.SettingValue("GENERAL", "ARS010VIA", CStr(1))
+        strValue = QSSXDSProxy.SettingValue("GENERAL", "ARS010VIARESERVE", CStr(1))
 
         ' The mapping is inverted: a VIA setting of "1" gives Kind "2", and anything else gives
         ' Kind "1".

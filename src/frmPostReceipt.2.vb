@@ -1,5 +1,5 @@
 #Region "Namespaces"
-Imports TELTANORSystem.QSSNETBase.TELTANORGlobal
+Imports TELTANORSystem.TELTANORNetBase.TELTANORGlobal
 Imports System.Threading.Thread
 Imports System.Windows.Forms
 #End Region
@@ -33,8 +33,8 @@ Partial Public Class frmPostReceipt
         tslDate.Text = Now.ToShortDateString
         tslTime.Text = Now.ToShortTimeString
         Dim strDummy As String
-        strDummy = "Yr: " & TELTANORSystem.QSSNETBase.TELTANORClass.UserYear & " Dist: " & TELTANORSystem.QSSNETBase.TELTANORClass.UserDiNo & " Site: " & _
-         TELTANORSystem.QSSNETBase.TELTANORClass.UserSite
+        strDummy = "Yr: " & TELTANORSystem.TELTANORNetBase.TELTANORClass.UserYear & " Dist: " & TELTANORSystem.TELTANORNetBase.TELTANORClass.UserDiNo & " Site: " & _
+         TELTANORSystem.TELTANORNetBase.TELTANORClass.UserSite
         tslInfo.Text = strDummy
         strDummy = vbNullString
     End Sub
