@@ -98,7 +98,7 @@ Partial Public Class frmPostReceipt
 				.Deposit = CType(qnbrpDepositNo, System.Windows.Forms.TextBox).Text
 				.AuditId = ""
 				.Filler = ""
-				.Tag = Me.pobjDARReceived.Tag
+				.Tag = Me.pobjARReceived.Tag
 			End With
 		End If
 		
@@ -134,10 +134,13 @@ Partial Public Class frmPostReceipt
 					End If
 					' Audit time is padded to eight digits and its first four are shown as hours
 					' and minutes, e.g. 9350000 becomes "09350000" and displays as "09:35".
-					Dim audittime As String = String.Format("{0:00000000}", pobjDARReceived.AuditTime)
+					' The audit line comes from the record of this receipt's type.
+					Dim objAudit As Object = pobjDARReceived
+					If pARTypein <> "XR" Then objAudit = pobjARReceived
+					Dim audittime As String = String.Format("{0:00000000}", objAudit.AuditTime)
 					Dim auditTimeStr As String = audittime.Substring(0, 4)
 					audittime = auditTimeStr.Substring(0, 2) & ":" & auditTimeStr.Substring(2, 2)
-					lblAuditData.Text = "Audit Date: " & pobjDARReceived.AuditDate & "   Audit Time: " & audittime & "   Audit ID: " & pobjDARReceived.AuditId
+					lblAuditData.Text = "Audit Date: " & objAudit.AuditDate & "   Audit Time: " & audittime & "   Audit ID: " & objAudit.AuditId
 					strRetMsg = reply(0)
 					strPrevMsg = Trim(strRetMsg)
 					DisplayStatus(strRetMsg)
@@ -189,7 +192,7 @@ Partial Public Class frmPostReceipt
 		' A final posting locks the entry into Inspect. Only Prev/Next stay usable, and the
 		' owner's Add/Change/Delete are disabled.
 		If rdoFinal.Checked Then
-			If strPrevMsg = "" Then
+			If strPrevMsg = "" OrElse strPrevMsg = Trim(strRetMsg) Then
 				DisplayStatus(Trim(strRetMsg) & ".  That was the final posting, switching to Inspect")
 			ElseIf strPrevMsg.EndsWith(".") Then
 				DisplayStatus(strPrevMsg & "  " & Trim(strRetMsg) & ".  That was the final posting, switching to Inspect")
@@ -478,6 +481,8 @@ Partial Public Class frmPostReceipt
 			lngRecKey = CInt(X.qgrdPostRecs.GetCellValue(C_GPRS_ARR_INDEX, newRow))
 			lngArrIndex = CStr(X.qgrdPostRecs.GetCellValue(C_GPRS_ARR_INDEX, newRow))
 			
+			' Full totals from the receipts, which LoadParms backs the line out of in Change.
+			UpdateTotals()
 			Select Case pARTypein
 				Case "AR"
 					' The last argument flags whether the new row is the last one in the grid.
@@ -500,6 +505,9 @@ Partial Public Class frmPostReceipt
 				IsDirty = False
 			End If
 		End If
+		' Unless the user chose to return, the form closes even when a field's Validating refused
+		' its value (a blank over/under object on a partial receipt does), which cancels the close.
+		If Not IsDirty Then e.Cancel = False
 		
 	End Sub
 End Class

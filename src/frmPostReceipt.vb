@@ -4,6 +4,10 @@ Partial Public Class frmPostReceipt
 
 #Region "Private Vars"
     Private booDirtyDetail As Boolean
+    ''' <summary>
+    ''' True while cmdCentral runs a command, so a second toolbar or menu command is ignored.
+    ''' </summary>
+    Private m_Flag As Boolean
 
     Private pintmodein As Integer
     Private pARTypein As String

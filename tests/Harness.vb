@@ -1,0 +1,149 @@
+' Test helpers: the server stand-in on loopback with a fresh copy of its seed data, and the program
+' started through EntryPoint.main on one UI thread of its own, as a user starts it.
+Imports System.IO
+Imports System.Net
+Imports System.Net.Sockets
+Imports System.Reflection
+Imports System.Threading
+
+Public Class ServerProcess
+    Implements IDisposable
+
+    Public ReadOnly Port As Integer
+    Public ReadOnly WorkDir As String
+    Private ReadOnly _process As Process
+
+    Public Sub New()
+        Dim listener As New TcpListener(IPAddress.Loopback, 0)
+        listener.Start()
+        Port = CType(listener.LocalEndpoint, IPEndPoint).Port
+        listener.Stop()
+        WorkDir = Path.Combine(Path.GetTempPath(), "velladex-test-" & Guid.NewGuid.ToString("N"))
+        Dim info As New ProcessStartInfo("sh", "-c ""exec mono '" & RepoPath("stubs/TELTANORServer/bin/Debug/net48/TELTANORServer.exe") & "' " & Port & " '" & WorkDir & "' > '" & WorkDir & ".log' 2>&1""")
+        info.UseShellExecute = False
+        info.RedirectStandardInput = True
+        _process = Process.Start(info)
+        Dim deadline As Date = Now.AddSeconds(30)
+        Do
+            Try
+                Using client As New TcpClient("127.0.0.1", Port)
+                End Using
+                Exit Do
+            Catch ex As SocketException
+                If Now > deadline Then Throw
+                Thread.Sleep(200)
+            End Try
+        Loop
+    End Sub
+
+    ''' <summary>Types a line on the server's console (reload, terminate ...).</summary>
+    Public Sub ConsoleCommand(ByVal line As String)
+        _process.StandardInput.WriteLine(line)
+        _process.StandardInput.Flush()
+    End Sub
+
+    Public Sub Dispose() Implements IDisposable.Dispose
+        If Not _process.HasExited Then _process.Kill()
+    End Sub
+
+    Public Shared Function RepoPath(ByVal relative As String) As String
+        Dim folder As String = AppDomain.CurrentDomain.BaseDirectory
+        Do Until File.Exists(Path.Combine(folder, "VELLADEX.slnx"))
+            folder = Path.GetDirectoryName(folder.TrimEnd(Path.DirectorySeparatorChar))
+        Loop
+        Return Path.Combine(folder, relative)
+    End Function
+
+End Class
+
+''' <summary>
+''' The program, started once for the whole test run (closing its main window ends the process, so
+''' no test closes it). Tests act on its windows through OnUi; an action that opens a modal window
+''' goes through Post, and the test then waits for that window.
+''' </summary>
+Public Module App
+
+    Private ReadOnly _lock As New Object
+    Private _server As ServerProcess
+
+    Public ReadOnly Property Server As ServerProcess
+        Get
+            Start()
+            Return _server
+        End Get
+    End Property
+
+    Public ReadOnly Property Main As frmMain
+        Get
+            Start()
+            Return EntryPoint._frmMain
+        End Get
+    End Property
+
+    Public Sub Start()
+        SyncLock _lock
+            If _server IsNot Nothing Then Exit Sub
+            _server = New ServerProcess()
+            AddHandler AppDomain.CurrentDomain.DomainUnload, Sub() _server.Dispose()
+            Dim args() As String = {"SERVER=127.0.0.1,", "PORT=" & _server.Port & ",", "SID=A1B2C3D4", "PRINTDIR=" & Path.Combine(_server.WorkDir, "print")}
+            Dim ui As New Thread(Sub() EntryPoint.main(args))
+            ui.SetApartmentState(ApartmentState.STA)
+            ui.IsBackground = True
+            ui.Start()
+            Dim deadline As Date = Now.AddSeconds(90)
+            Do Until EntryPoint._frmMain IsNot Nothing AndAlso EntryPoint._frmMain.IsHandleCreated AndAlso
+                     CBool(EntryPoint._frmMain.Invoke(Function() EntryPoint._frmMain.Visible))
+                If Now > deadline Then Throw New TimeoutException("the main window did not open")
+                Thread.Sleep(200)
+            Loop
+        End SyncLock
+    End Sub
+
+    Public Function OnUi(Of T)(ByVal f As Func(Of T)) As T
+        Return CType(Main.Invoke(f), T)
+    End Function
+
+    Public Sub OnUi(ByVal a As Action)
+        Main.Invoke(a)
+    End Sub
+
+    Public Sub Post(ByVal a As Action)
+        Main.BeginInvoke(a)
+    End Sub
+
+    Public Function OpenForm(Of T As Form)() As T
+        Return OnUi(Function() Application.OpenForms.OfType(Of T)().LastOrDefault())
+    End Function
+
+    Public Function WaitForForm(Of T As Form)(Optional ByVal seconds As Integer = 30) As T
+        Dim form As T = Nothing
+        WaitUntil(Function()
+                      form = Application.OpenForms.OfType(Of T)().LastOrDefault()
+                      Return form IsNot Nothing AndAlso form.Visible
+                  End Function, seconds)
+        Return form
+    End Function
+
+    ''' <summary>Waits on the UI thread's terms until the condition holds.</summary>
+    Public Sub WaitUntil(ByVal condition As Func(Of Boolean), Optional ByVal seconds As Integer = 30)
+        Dim deadline As Date = Now.AddSeconds(seconds)
+        Do Until OnUi(condition)
+            If Now > deadline Then Throw New TimeoutException("condition not met in " & seconds & " s")
+            Thread.Sleep(100)
+        Loop
+    End Sub
+
+    ''' <summary>Waits for a message box, answers it and returns its text.</summary>
+    Public Function AnswerMessage(Optional ByVal answer As DialogResult = DialogResult.OK, Optional ByVal seconds As Integer = 30) As String
+        Dim box As Form = Nothing
+        WaitUntil(Function()
+                      box = Application.OpenForms.Cast(Of Form)().LastOrDefault(Function(f) f.GetType().Name = "MessageBoxForm" AndAlso f.Visible)
+                      Return box IsNot Nothing
+                  End Function, seconds)
+        Dim text As String = CStr(box.GetType().GetField("msgbox_text", BindingFlags.Instance Or BindingFlags.NonPublic).GetValue(box))
+        OnUi(Sub() box.DialogResult = answer)
+        WaitUntil(Function() Not box.Visible)
+        Return text
+    End Function
+
+End Module
