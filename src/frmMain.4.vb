@@ -487,7 +487,7 @@ Partial Public Class frmMain
 
         ' The executable path is quoted so spaces in the install folder are allowed. Passing False
         ' means Shell returns at once without waiting for the report program to exit.
-        Shell("""" & strEXEFileArguments & "\TELTANORControlCenter\TELTANORReportsFIN.exe """ _
+        Shell("""" & IO.Path.Combine(strEXEFileArguments, "TELTANORControlCenter", "TELTANORReportsFIN.exe") & """" _
                       & strCriteria, AppWinStyle.MinimizedFocus, False)
 
     End Sub

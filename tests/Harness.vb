@@ -47,7 +47,7 @@ Public Class ServerProcess
     End Sub
 
     Public Shared Function RepoPath(ByVal relative As String) As String
-        Dim folder As String = AppDomain.CurrentDomain.BaseDirectory
+        Dim folder As String = Path.GetDirectoryName(GetType(ServerProcess).Assembly.Location)
         Do Until File.Exists(Path.Combine(folder, "VELLADEX.slnx"))
             folder = Path.GetDirectoryName(folder.TrimEnd(Path.DirectorySeparatorChar))
         Loop
@@ -75,7 +75,7 @@ Public Module App
 
     Public ReadOnly Property Main As frmMain
         Get
-            Start()
+            If EntryPoint._frmMain Is Nothing Then Start()
             Return EntryPoint._frmMain
         End Get
     End Property
@@ -84,19 +84,39 @@ Public Module App
         SyncLock _lock
             If _server IsNot Nothing Then Exit Sub
             _server = New ServerProcess()
-            AddHandler AppDomain.CurrentDomain.DomainUnload, Sub() _server.Dispose()
-            Dim args() As String = {"SERVER=127.0.0.1,", "PORT=" & _server.Port & ",", "SID=A1B2C3D4", "PRINTDIR=" & Path.Combine(_server.WorkDir, "print")}
-            Dim ui As New Thread(Sub() EntryPoint.main(args))
-            ui.SetApartmentState(ApartmentState.STA)
-            ui.IsBackground = True
-            ui.Start()
-            Dim deadline As Date = Now.AddSeconds(90)
-            Do Until EntryPoint._frmMain IsNot Nothing AndAlso EntryPoint._frmMain.IsHandleCreated AndAlso
-                     CBool(EntryPoint._frmMain.Invoke(Function() EntryPoint._frmMain.Visible))
-                If Now > deadline Then Throw New TimeoutException("the main window did not open")
-                Thread.Sleep(200)
-            Loop
+            AddHandler AppDomain.CurrentDomain.ProcessExit, AddressOf StopProgram
+            Launch(_server.Port, "A1B2C3D4", Path.Combine(_server.WorkDir, "print"))
+            WaitForMainWindow()
         End SyncLock
+    End Sub
+
+    ''' <summary>
+    ''' At the end of the run the runner aborts the program's UI thread; the program's own handler
+    ''' would answer that with a message box, so a silent one takes its place.
+    ''' </summary>
+    Private Sub StopProgram(ByVal sender As Object, ByVal e As EventArgs)
+        RemoveHandler Application.ThreadException, AddressOf TELTANORSystem.TELTANORNetBase.TELTANORExceptionManager.TELTANORThreadExceptionHandler
+        AddHandler Application.ThreadException, Sub(s, args)
+                                                 End Sub
+        _server.Dispose()
+    End Sub
+
+    ''' <summary>Starts the program as a user does, signed on with the session id given.</summary>
+    Public Sub Launch(ByVal port As Integer, ByVal sid As String, ByVal printDir As String)
+        Dim args() As String = {"SERVER=127.0.0.1,", "PORT=" & port & ",", "SID=" & sid & ",", "PRINTDIR=" & printDir}
+        Dim ui As New Thread(Sub() EntryPoint.main(args))
+        ui.SetApartmentState(ApartmentState.STA)
+        ui.IsBackground = True
+        ui.Start()
+    End Sub
+
+    Public Sub WaitForMainWindow()
+        Dim deadline As Date = Now.AddSeconds(90)
+        Do Until EntryPoint._frmMain IsNot Nothing AndAlso EntryPoint._frmMain.IsHandleCreated AndAlso
+                 CBool(EntryPoint._frmMain.Invoke(Function() EntryPoint._frmMain.Visible)) AndAlso Not String.IsNullOrEmpty(__ARSCTLDiNo)
+            If Now > deadline Then Throw New TimeoutException("the main window did not open")
+            Thread.Sleep(200)
+        Loop
     End Sub
 
     Public Function OnUi(Of T)(ByVal f As Func(Of T)) As T
@@ -145,5 +165,34 @@ Public Module App
         WaitUntil(Function() Not box.Visible)
         Return text
     End Function
+
+    ''' <summary>
+    ''' A click on a toolbar button as the mouse gives it: the forms dispatch toolbar commands in
+    ''' ItemClicked, which Mono's PerformClick does not raise.
+    ''' </summary>
+    Public Sub ClickTool(ByVal item As ToolStripItem)
+        Dim raise As MethodInfo = GetType(ToolStrip).GetMethod("OnItemClicked", BindingFlags.Instance Or BindingFlags.NonPublic)
+        Post(Sub() raise.Invoke(item.Owner, New Object() {New ToolStripItemClickedEventArgs(item)}))
+    End Sub
+
+    ''' <summary>Closes whatever a failed test left open over the main window.</summary>
+    Public Sub CloseDialogs()
+        For attempt As Integer = 1 To 10
+            Dim open As List(Of Form) = OnUi(Function() Application.OpenForms.Cast(Of Form)().Where(Function(f) f IsNot Main AndAlso f.Visible).ToList())
+            If open.Count = 0 Then Exit Sub
+            Dim top As Form = open.Last()
+            OnUi(Sub()
+                     If top.GetType().Name = "MessageBoxForm" Then
+                         top.DialogResult = DialogResult.No
+                     ElseIf top.Modal Then
+                         top.DialogResult = DialogResult.Cancel
+                     Else
+                         top.Close()
+                     End If
+                 End Sub)
+            Thread.Sleep(300)
+        Next
+    End Sub
+
 
 End Module

@@ -95,7 +95,7 @@ Namespace TELTANORNetBase
         ''' <summary>The folder of the running program, without a trailing separator.</summary>
         Public ReadOnly Property TELTANORPathEXE() As String
             Get
-                Return AppDomain.CurrentDomain.BaseDirectory.TrimEnd(Path.DirectorySeparatorChar, Path.AltDirectorySeparatorChar)
+                Return Path.GetDirectoryName(GetType(TELTANORGlobal).Assembly.Location)
             End Get
         End Property
 
@@ -130,6 +130,13 @@ Namespace TELTANORNetBase
 
         ''' <summary>Opens the small progress window, or updates the one that is open.</summary>
         Public Sub ShowProgress(ByVal title As String, ByVal message As String, ByVal percent As Integer, ByVal showWindow As Boolean, ByVal allowCancel As Boolean, ByVal delay As Integer)
+            ' Once the main window is up (e.g. a reload of the master files), progress goes to the
+            ' status list instead of a window over it.
+            Dim mainForm As Form = TELTANORClass.RegisteredMainForm
+            If mainForm IsNot Nothing AndAlso mainForm.Visible Then
+                AddStatus(1, message)
+                Return
+            End If
             If _progressWindow Is Nothing OrElse _progressWindow.IsDisposed Then
                 _progressWindow = New TELTANORProgressWindow()
                 _progressWindow.ShowState(title, message, percent)
