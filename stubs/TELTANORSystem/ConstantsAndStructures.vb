@@ -1,5 +1,5 @@
 ' Stand-in for the maker's client framework: the constants and structures its callers use.
-Namespace ConstantsAndStructures
+Namespace TELTANORSystem.ConstantsAndStructures
 
     Public Class TELTANORDataStructures
 

@@ -8,7 +8,7 @@ Imports System.IO
 Imports System.Text
 Imports TELTANORSystem.ConstantsAndStructures.TELTANOREnumerations
 
-Namespace GUI.Controls
+Namespace TELTANORSystem.GUI.Controls
 
     ''' <summary>A text box. Programmatic Text is kept as given; ContentSpec and Enforce*Case filter typed keys only.</summary>
     Public Class TELTANORTextBox

@@ -1,7 +1,7 @@
 ' Stand-in for the maker's client framework: its small windows (progress, status, account lookup) and the
 ' About box (TELTANORSystem.GUI.GlobalDialogs.TELTANORAbout).
 
-Namespace TELTANORNetBase
+Namespace TELTANORSystem.TELTANORNetBase
 
     ''' <summary>A small top-most window with a title, a message and a percent bar.</summary>
     Friend Class TELTANORProgressWindow
@@ -128,7 +128,7 @@ Namespace TELTANORNetBase
 
 End Namespace
 
-Namespace GUI.GlobalDialogs
+Namespace TELTANORSystem.GUI.GlobalDialogs
 
     ''' <summary>The About box: the program's name and the signed-on user, district and year.</summary>
     Public Class TELTANORAbout

@@ -132,7 +132,7 @@
 ' server answers status 01 (start), 02 (chunks of M_CONTROL_OBJS records) and 03 (done) or 04 (failed).
 Imports System.Globalization
 
-Namespace Databases.GLDSYS
+Namespace TELTANORSystem.Databases.GLDSYS
 
     ''' <summary>Writes the fields of one fixed-width record.</summary>
     Friend NotInheritable Class RecordWriter

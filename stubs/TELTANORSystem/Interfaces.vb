@@ -1,5 +1,5 @@
 ' Stand-in for the maker's client framework: the interfaces the program implements or hands in.
-Namespace TELTANORNetBase
+Namespace TELTANORSystem.TELTANORNetBase
 
     ''' <summary>A master-file record that QSSXDSProxy.ReturnMFAsObjectDictionary can build.</summary>
     Public Interface IMasterfileRetriever
@@ -7,7 +7,7 @@ Namespace TELTANORNetBase
 
 End Namespace
 
-Namespace TELTANORNetBase
+Namespace TELTANORSystem.TELTANORNetBase
 
     ''' <summary>Receives the application server's messages (replies and the ones the server starts).</summary>
     Public Interface ISocketCallback

@@ -4,7 +4,7 @@
 Imports System.Net.Sockets
 Imports System.Threading
 
-Namespace TELTANORNetBase
+Namespace TELTANORSystem.TELTANORNetBase
 
     ''' <summary>
     ''' The TCP connection to SERVER:PORT. SendCommand writes a request and returns at once; a reader thread

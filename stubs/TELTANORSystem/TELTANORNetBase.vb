@@ -5,7 +5,7 @@ Imports System.Reflection
 Imports System.Text.RegularExpressions
 Imports System.Threading
 
-Namespace TELTANORNetBase
+Namespace TELTANORSystem.TELTANORNetBase
 
     ''' <summary>
     ''' Program-wide values and windows. A Module, so its members are reached through the namespace import

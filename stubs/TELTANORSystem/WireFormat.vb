@@ -26,7 +26,7 @@
 '   server: CTL, TERMINATE, Reason
 Imports System.IO
 
-Namespace TELTANORNetBase
+Namespace TELTANORSystem.TELTANORNetBase
 
     Public NotInheritable Class WireFormat
 

@@ -2,7 +2,7 @@
 ' (QSSXDSProxy), answered by the stand-in server over the connection of TELTANORSocketProxy.
 Imports System.Reflection
 
-Namespace TELTANORNetBase
+Namespace TELTANORSystem.TELTANORNetBase
 
     ''' <summary>
     ''' Settings (GetSettings through TELTANORStartup, SettingValue, AddSettingsUpdate, UpdateSettings), master
