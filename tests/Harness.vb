@@ -181,7 +181,7 @@ Public Module App
             Dim open As List(Of Form) = OnUi(Function() Application.OpenForms.Cast(Of Form)().Where(Function(f) f IsNot Main AndAlso f.Visible).ToList())
             If open.Count = 0 Then Exit Sub
             Dim top As Form = open.Last()
-            OnUi(Sub()
+            Post(Sub()
                      If top.GetType().Name = "MessageBoxForm" Then
                          top.DialogResult = DialogResult.No
                      ElseIf top.Modal Then

@@ -6,6 +6,16 @@ Imports System.Threading
 Module Runner
 
     Function Main(ByVal args() As String) As Integer
+        Dim code As Integer = Run(args)
+        ' Leaving would abort the program's UI thread, which its own handler answers with a message box.
+        RemoveHandler Application.ThreadException, AddressOf TELTANORSystem.TELTANORNetBase.TELTANORExceptionManager.TELTANORThreadExceptionHandler
+        AddHandler Application.ThreadException, Sub(sender, e)
+                                                 End Sub
+        Environment.Exit(code)
+        Return code
+    End Function
+
+    Private Function Run(ByVal args() As String) As Integer
         Dim scenario As String = args(0)
         App.Launch(CInt(args(1)), args(2), args(3))
         If scenario = "baddistrict" Then
