@@ -99,7 +99,12 @@ Public Module App
         AddHandler Application.ThreadException, Sub(s, args)
                                                  End Sub
         _server.Dispose()
+        ' Mono's shutdown would wait for ever on the program's UI thread, which sits in the X11 loop.
+        Console.Out.Flush()
+        EndProcess(Environment.ExitCode)
     End Sub
+
+    Private Declare Sub EndProcess Lib "libc" Alias "_exit" (ByVal code As Integer)
 
     ''' <summary>Starts the program as a user does, signed on with the session id given.</summary>
     Public Sub Launch(ByVal port As Integer, ByVal sid As String, ByVal printDir As String)
