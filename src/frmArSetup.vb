@@ -815,16 +815,13 @@ Public Class frmArSetup
                 modValidations.StatusBarSetMSG(EntryPoint._frmMain.tslStatus, strRetMsg)
 
                 If pStatein = Declarations.OptionType.Add Then
-                    ' ResetDataAfterAdd runs first, so the radio and revenue checks below read the
-                    ' state it leaves behind, not the state that was saved. The record itself is
-                    ' still the local objDARExpected, which the reset does not touch.
-                    ResetDataAfterAdd()
                     ' And binds tighter than Or here, so this reads as (XR And via-revenue) Or
                     ' accrual. Every accrual posts a balance, but a current-year receivable posts
                     ' one only when Via Revenue is checked.
                     If rdoTypeXR.Checked And chkRevenue.Checked Or rdoTypeAccrual.Checked Then
                         PostBalance(pARTypein, objDARExpected)
                     End If
+                    ResetDataAfterAdd()
                     Try
                         If rdoTypeXR.Checked Then
                             ' Filler is set only after the server save, which sent it blank. The
@@ -1412,8 +1409,8 @@ Public Class frmArSetup
     Private Sub GetUsersecs()
 
         ' EnableRadios and the Add branch of LoadParms read these permission flags.
-        frmMain.CanAddARS(_canAddARS010, _canAddARS011, False, False)
-        frmMain.CanChangeARS(_canChangeARS010, _canChangeARS011, False, False)
+        EntryPoint._frmMain.CanAddARS(_canAddARS010, _canAddARS011, False, False)
+        EntryPoint._frmMain.CanChangeARS(_canChangeARS010, _canChangeARS011, False, False)
 
     End Sub
 
