@@ -334,4 +334,33 @@ Public Class SetUpReceivablesTests
         Next
     End Sub
 
+    <Fact>
+    Public Sub AccountLookup_PickLandsInTheFieldAndTheLabelCancels()
+        Dim f As frmArSetup = OpenAdd()
+        For Each pair In {Tuple.Create(m.ARS010qactAccount, m.tslAccountLookupActive), Tuple.Create(m.ARS020qactAccount, m.tslAccountLookupActive), Tuple.Create(f.qActAccount, f.tslAccountLookupActive)}
+            Dim field As TELTANORSystem.GUI.Controls.TELTANORAccountClassEditingControl = pair.Item1
+            Dim lookup As Form = Nothing
+            Dim open = Sub()
+                           Post(Sub() Raise(field, "OnKeyDown", New KeyEventArgs(Keys.F2)))
+                           WaitUntil(Function()
+                                         lookup = Application.OpenForms.Cast(Of Form).FirstOrDefault(Function(w) w.Name = "TELTANORLookupWindow" AndAlso w.Visible)
+                                         Return lookup IsNot Nothing AndAlso pair.Item2.Visible
+                                     End Function)
+                       End Sub
+            OnUi(Sub() field.ClipText = "1000004500000")
+            open()
+            OnUi(Sub()
+                     Dim list As ListView = CType(lookup.Controls("lvAccounts"), ListView)
+                     list.Items.Cast(Of ListViewItem).First(Function(i) i.Text = "1000001310000").Selected = True
+                     Raise(list, "OnKeyDown", New KeyEventArgs(Keys.Enter))
+                 End Sub)
+            WaitUntil(Function() field.ClipText = "1000001310000" AndAlso Not pair.Item2.Visible)
+            OnUi(Sub() field.ClipText = "1000004500000")
+            open()
+            OnUi(Sub() pair.Item2.PerformClick())
+            WaitUntil(Function() Not lookup.Visible AndAlso Not pair.Item2.Visible)
+            Assert.Equal("1000004500000", OnUi(Function() field.ClipText))
+        Next
+    End Sub
+
 End Class

@@ -592,6 +592,8 @@ Namespace TELTANORSystem.TELTANORNetBase
         ''' <summary>Opens the lookup window (returns at once) with the accounts from the server.</summary>
         Public Shared Sub ShowLookUp(ByVal initialText As String)
             CloseLookup()
+            ' A new lookup has returned nothing yet.
+            AccountReturned = ""
             Dim accounts As New List(Of String())
             Dim socket As TELTANORSocketProxy = TELTANORStartup.ClientSocket
             If socket IsNot Nothing Then
