@@ -299,7 +299,11 @@ Partial Public Class frmMain
                     ARS010qgrdSetUp.Columns("Account").HeaderCell.Style.Alignment = DataGridViewContentAlignment.MiddleLeft
 
                     'If no ARS010 Redim creates an empty array with lBound = 0 & uBound = -1, which is fine. It is the zeroth array element that is getting populated with (null)
-                    If arrDARExpected010(0).DiNo = Nothing Then GoTo LoadARSetUpGrid_Exit
+                    If arrDARExpected010(0).DiNo = Nothing Then
+                        ARS010qnbrEstablishedRecs.Text() = "0"
+                        ARS010qmnyTotal.Text() = "0.00"
+                        GoTo LoadARSetUpGrid_Exit
+                    End If
 
                     For intCounter = 0 To arrDARExpected010.Length - 1
 
@@ -390,8 +394,10 @@ Partial Public Class frmMain
                     ARS020qgrdPostRecs.Columns("ARS020Account").HeaderCell.Style.Font = New Font("Courier New", 9, FontStyle.Regular)
                     ARS020qgrdPostRecs.Columns("ARS020Account").HeaderCell.Style.Alignment = DataGridViewContentAlignment.MiddleLeft
 
-                    ' When the first record has no DiNo, the whole block is skipped and
-                    ' neither the grid sizing nor the count and total fields change.
+                    ' When the first record has no DiNo, the whole block is skipped and the
+                    ' count and total show no records.
+                    ARS020qnbrEstablishedRecs.Text() = "0"
+                    ARS020qmnyTotal.Text() = "0.00"
                     If arrDARExpected020(0).DiNo <> Nothing Then
 
                         For intCounter = 0 To arrDARExpected020.Length - 1

@@ -71,7 +71,8 @@ Public Class MainWindowTests
         OnUi(Sub() main.SSTMain.SelectedIndex = 0)
 
         Using server As New ServerProcess()
-            Assert.Contains("add=False change=False delete=False inspect=False", RunProgram(server, "rights", "B2C3D4E5"))
+            Dim lines() As String = RunProgram(server, "rights", "B2C3D4E5").Split({vbCr, vbLf}, StringSplitOptions.RemoveEmptyEntries)
+            Assert.Equal("add=False change=False delete=False inspect=False", lines.FirstOrDefault(Function(l) l.StartsWith("add=") OrElse l.StartsWith("exit=")))
         End Using
     End Sub
 

@@ -51,7 +51,9 @@ Public Class PostReceiptsTests
                  m.qtbQuickARS02.Text = no
              End Sub)
         Post(Sub() m.btnQuickARS02.PerformClick())
-        Return WaitForForm(Of frmPostReceipts)()
+        Dim list As frmPostReceipts = WaitForForm(Of frmPostReceipts)()
+        WaitUntil(Function() list.txtRecsToDate.Text <> "") ' Load has read the receipts
+        Return list
     End Function
 
     ''' <summary>Selects a row (-1: none) and clicks a command of the list; returns the receipt window.</summary>
@@ -271,7 +273,7 @@ Public Class PostReceiptsTests
     ' ---- the rules the jobs rest on ----
 
     <Fact>
-    Public Sub Checks_DateAndAmount_RefuseTheSave()
+    Public Sub Checks_DateAmountAndOverUnderObject_RefuseTheSave()
         Dim list As frmPostReceipts = OpenReceipts("XR", "090")
         Dim rows As Integer = OnUi(Function() list.qgrdPostRecs.RowCount)
         Dim d As frmPostReceipt = OpenDetail(list, list.tsbAdd)
@@ -285,6 +287,12 @@ Public Class PostReceiptsTests
         OnUi(Sub() d.qmnypAmount.Text = "ten")
         Assert.Equal("Invalid value for Amount", Run(d, d.tsbSaveandStay))
 
+        OnUi(Sub() d.qmnypAmount.Text = "10")
+        OnUi(Sub() d.rdoFinal.PerformClick())
+        For Each bad As String() In {({"9999", "Invalid Over/Und. Object: 9999"}), ({"0101", "Over/Und. Object cannot be a Cash or Control Object"}), ({"0901", "Over/Und. Object cannot be a Cash or Control Object"})}
+            OnUi(Sub() d.qtxtpOUObject.Text = bad(0))
+            Assert.Equal(bad(1), Run(d, d.tsbSaveandStay))
+        Next
         Assert.Equal("Add", OnUi(Function() d.tslOption.Text))
         Assert.Equal(rows, OnUi(Function() list.qgrdPostRecs.RowCount))
         CloseAll(list)

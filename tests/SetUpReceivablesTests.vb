@@ -120,6 +120,10 @@ Public Class SetUpReceivablesTests
                    m.ARS010qtxtRcvObject.Text = "153" : Range("000201", "000202")()
                End Sub)
         Assert.Equal({"AR000201", "AR000202"}, Rows())
+        ' A search that finds nothing leaves no count or total of the one before.
+        Search(Range("000990", "000999"))
+        Assert.Empty(Rows())
+        Assert.Equal("0 0.00", OnUi(Function() m.ARS010qnbrEstablishedRecs.Text & " " & m.ARS010qmnyTotal.Text))
     End Sub
 
     <Fact>
@@ -253,6 +257,22 @@ Public Class SetUpReceivablesTests
         Assert.Equal("T8 AR CHANGED", OnUi(Function() CStr(m.ARS010qgrdSetUp.Rows(0).Cells("Description").Value)))
         Assert.Equal(300D, OnUi(Function() CDec(m.ARS010qgrdSetUp.Rows(0).Cells("Amount").Value)))
         Assert.Contains("T8 AR CHANGED", Stored("AR", "000882"))
+    End Sub
+
+    <Fact>
+    Public Sub Change_PrevAndNextMoveThroughTheGridRowsAndWrapAround()
+        ChangeState()
+        Search(Range("000101", "000103"))
+        Assert.Equal({"XR000101", "XR000102", "XR000103"}, Rows())
+        Post(Sub() Raise(m.ARS010qgrdSetUp, "OnCellDoubleClick", New DataGridViewCellEventArgs(1, 1)))
+        Dim f As frmArSetup = WaitForForm(Of frmArSetup)()
+        WaitUntil(Function() f.qtxtRecNum.Text = "000102" AndAlso f.lblRcvObject.Text <> "")
+        For Each [step] As String() In {({"Next", "000103"}), ({"Next", "000101"}), ({"Prev", "000103"})}
+            OnUi(Sub() f.lblRcvObject.Text = "")
+            ClickTool(If([step](0) = "Next", f.tsbNext, f.tsbPrev))
+            WaitUntil(Function() f.qtxtRecNum.Text = [step](1) AndAlso f.lblRcvObject.Text <> "")
+            Assert.Equal("XR" & [step](1), OnUi(Function() CStr(m.ARS010qgrdSetUp.CurrentRow.Cells(0).Value) & CStr(m.ARS010qgrdSetUp.CurrentRow.Cells(1).Value)))
+        Next
     End Sub
 
     <Fact>
