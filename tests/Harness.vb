@@ -104,7 +104,7 @@ Public Module App
         EndProcess(Environment.ExitCode)
     End Sub
 
-    Private Declare Sub EndProcess Lib "libc" Alias "_exit" (ByVal code As Integer)
+    Friend Declare Sub EndProcess Lib "libc" Alias "_exit" (ByVal code As Integer)
 
     ''' <summary>Starts the program as a user does, signed on with the session id given.</summary>
     Public Sub Launch(ByVal port As Integer, ByVal sid As String, ByVal printDir As String)
@@ -136,7 +136,7 @@ Public Module App
 
     Public Sub WaitForMainWindow()
         Dim deadline As Date = Now.AddSeconds(90)
-        Do Until EntryPoint._frmMain IsNot Nothing AndAlso EntryPoint._frmMain.IsHandleCreated AndAlso
+        Do Until EntryPoint._frmMain IsNot Nothing AndAlso LoadHasRun(EntryPoint._frmMain) AndAlso
                  CBool(EntryPoint._frmMain.Invoke(Function() EntryPoint._frmMain.Visible)) AndAlso Not String.IsNullOrEmpty(__ARSCTLDiNo)
             If Now > deadline Then Throw New TimeoutException("the main window did not open")
             Thread.Sleep(200)
@@ -165,7 +165,21 @@ Public Module App
                       form = Application.OpenForms.OfType(Of T)().LastOrDefault()
                       Return form IsNot Nothing AndAlso form.Visible
                   End Function, seconds)
+        Dim deadline As Date = Now.AddSeconds(seconds)
+        Do Until LoadHasRun(form)
+            If Now > deadline Then Throw New TimeoutException(GetType(T).Name & " did not finish loading")
+            Thread.Sleep(100)
+        Loop
         Return form
+    End Function
+
+    ''' <summary>
+    ''' Mono runs a form's Load while it creates the window handle, and only afterwards marks the
+    ''' UI thread as the form's own; until then Invoke runs on the caller's thread, and a form that
+    ''' waits on the server in Load already shows as Visible. Asked from a test's thread.
+    ''' </summary>
+    Private Function LoadHasRun(ByVal form As Form) As Boolean
+        Return form.IsHandleCreated AndAlso form.InvokeRequired
     End Function
 
     ''' <summary>Waits on the UI thread's terms until the condition holds.</summary>

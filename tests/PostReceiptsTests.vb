@@ -51,9 +51,7 @@ Public Class PostReceiptsTests
                  m.qtbQuickARS02.Text = no
              End Sub)
         Post(Sub() m.btnQuickARS02.PerformClick())
-        Dim list As frmPostReceipts = WaitForForm(Of frmPostReceipts)()
-        WaitUntil(Function() list.txtRecsToDate.Text <> "") ' Load has read the receipts
-        Return list
+        Return WaitForForm(Of frmPostReceipts)()
     End Function
 
     ''' <summary>Selects a row (-1: none) and clicks a command of the list; returns the receipt window.</summary>

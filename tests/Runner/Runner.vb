@@ -6,6 +6,12 @@ Imports System.Threading
 Module Runner
 
     Function Main(ByVal args() As String) As Integer
+        ' Mono's finalizers now and then crash on the program's windows while the process shuts
+        ' down; the process ends at once with its exit code instead.
+        AddHandler AppDomain.CurrentDomain.ProcessExit, Sub(sender, e)
+                                                            Console.Out.Flush()
+                                                            App.EndProcess(Environment.ExitCode)
+                                                        End Sub
         Dim code As Integer = Run(args)
         ' Leaving would abort the program's UI thread, which its own handler answers with a message box.
         RemoveHandler Application.ThreadException, AddressOf TELTANORSystem.TELTANORNetBase.TELTANORExceptionManager.TELTANORThreadExceptionHandler
