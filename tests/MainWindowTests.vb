@@ -73,6 +73,8 @@ Public Class MainWindowTests
         Using server As New ServerProcess()
             Dim lines() As String = RunProgram(server, "rights", "B2C3D4E5").Split({vbCr, vbLf}, StringSplitOptions.RemoveEmptyEntries)
             Assert.Equal("add=False change=False delete=False inspect=False", lines.FirstOrDefault(Function(l) l.StartsWith("add=") OrElse l.StartsWith("exit=")))
+            ' On a fresh start both tabs' filters are empty.
+            Assert.Contains("filters=18991231 ????????????? 18991231", lines)
         End Using
     End Sub
 

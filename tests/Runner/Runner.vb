@@ -44,6 +44,7 @@ Module Runner
             Case "rights"
                 Console.WriteLine("add=" & OnUi(Function() window.tsbAdd.Enabled) & " change=" & OnUi(Function() window.tsbChange.Enabled) &
                                   " delete=" & OnUi(Function() window.tsbDelete.Enabled) & " inspect=" & OnUi(Function() window.tsbInspect.Enabled))
+                Console.WriteLine("filters=" & OnUi(Function() window.ARS010qdteFromDate.DateOnScreen.ToString("yyyyMMdd") & " " & window.ARS010qactAccount.ClipText & " " & window.ARS020qdteFromDate.DateOnScreen.ToString("yyyyMMdd")))
                 Return 0
             Case "exit", "clearexit"
                 OnUi(Sub()
