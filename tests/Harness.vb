@@ -108,30 +108,11 @@ Public Module App
 
     ''' <summary>Starts the program as a user does, signed on with the session id given.</summary>
     Public Sub Launch(ByVal port As Integer, ByVal sid As String, ByVal printDir As String)
-        WaitForDisplay()
         Dim args() As String = {"SERVER=127.0.0.1,", "PORT=" & port & ",", "SID=" & sid & ",", "PRINTDIR=" & printDir}
         Dim ui As New Thread(Sub() EntryPoint.main(args))
         ui.SetApartmentState(ApartmentState.STA)
         ui.IsBackground = True
         ui.Start()
-    End Sub
-
-    Private Declare Function XOpenDisplay Lib "libX11.so.6" (ByVal name As IntPtr) As IntPtr
-    Private Declare Function XCloseDisplay Lib "libX11.so.6" (ByVal display As IntPtr) As Integer
-
-    ''' <summary>
-    ''' xvfb-run now and then hands over its display before the X server takes connections; Windows
-    ''' Forms, failing its first connection, would stay without a display for the whole run.
-    ''' </summary>
-    Private Sub WaitForDisplay()
-        For attempt As Integer = 1 To 50
-            Dim display As IntPtr = XOpenDisplay(IntPtr.Zero)
-            If display <> IntPtr.Zero Then
-                XCloseDisplay(display)
-                Exit Sub
-            End If
-            Thread.Sleep(200)
-        Next
     End Sub
 
     Public Sub WaitForMainWindow()
