@@ -334,10 +334,11 @@ Namespace TELTANORSystem.GUI.Controls
     ''' An account-class entry box. Setup takes the layout from FldCount, FldLen, FldDelimiter and FldNumeric.
     ''' In account mode Text shows the account with the delimiters, ClipText is it without them. In pseudo
     ''' mode Text (and ClipText) is the pseudo code typed. F3 toggles the mode (AllowPseudo); F2 or a
-    ''' double-click raises RequestLookUp (AllowLookUp). AcctTitle is shown as the tool tip.
+    ''' double-click raises RequestLookUp (AllowLookUp). AcctTitle is shown as the tool tip. Editable and
+    ''' the colour and label settings are the text box's.
     ''' </summary>
     Public Class TELTANORAccountClass
-        Inherits TextBox
+        Inherits TELTANORTextBox
 
         Public Event PseudoModeChanged(ByVal sender As Object, ByVal pseudo As Boolean)
         Public Event RequestLookUp As EventHandler
@@ -353,8 +354,6 @@ Namespace TELTANORSystem.GUI.Controls
         Private _segDelim() As Char = {}
         Private _segNumeric() As Boolean = {}
 
-        Private _editable As Boolean = True
-        Private _editableBackColor As Color = SystemColors.Window
         Private _pseudoMode As Boolean
         Private _acctTitle As String = ""
         ' While in pseudo mode: the account text and title of account mode.
@@ -367,20 +366,11 @@ Namespace TELTANORSystem.GUI.Controls
         Public Property AllowPseudo As Boolean
         Public Property AllowQuestionMark As Boolean = True
         Public Property AllowQuestionMarksHistory As Boolean
-        Public Property AssociateLabelAutoSize As Boolean
-        Public Property AssociateLabelHighlightOnFocus As Boolean
-        Public Property AssociateLabelPadding As Integer
-        Public Property AssociateLabelPosition As TELTANORCaptionlabelPosition
-        Public Property AssociateLabelText As String
-        Public Property BackColorOnFocus As Color = Color.FromArgb(240, 248, 255)
-        Public Property BackColorOnUnEditable As Color = Color.FromArgb(255, 250, 205)
-        Public Property ChangeBackColorOnFocus As Boolean
         Public Property DataName As String = ""
         Public Property FldPresetAllFields As String = ""
         Public Property FormattingEnabled As Boolean
         Public Property GrowOnGotFocus As Boolean
         Public Property GrowToFit As TELTANORControlGrowToFitSpecs
-        Public Property HasAssociateLabel As Boolean
         Public Property HeaderToolTip As String = ""
         Public Property IsMasterFile As Boolean
         Public Property PromptChar As Char = "_"c
@@ -601,28 +591,8 @@ Namespace TELTANORSystem.GUI.Controls
             End Get
         End Property
 
-        ''' <summary>False makes the box read-only and shows it in BackColorOnUnEditable; it stays enabled.</summary>
-        Public Property Editable As Boolean
-            Get
-                Return _editable
-            End Get
-            Set(ByVal value As Boolean)
-                If value = _editable Then Return
-                If value Then
-                    _editable = True
-                    MyBase.ReadOnly = False
-                    BackColor = _editableBackColor
-                Else
-                    If BackColor <> BackColorOnUnEditable Then _editableBackColor = BackColor
-                    _editable = False
-                    MyBase.ReadOnly = True
-                    BackColor = BackColorOnUnEditable
-                End If
-            End Set
-        End Property
-
         Protected Overrides Sub OnKeyDown(ByVal e As KeyEventArgs)
-            If _editable AndAlso Not MyBase.ReadOnly Then
+            If Editable AndAlso Not MyBase.ReadOnly Then
                 If e.KeyData = Keys.F2 AndAlso AllowLookUp Then
                     e.Handled = True
                     RaiseEvent RequestLookUp(Me, EventArgs.Empty)
@@ -638,7 +608,7 @@ Namespace TELTANORSystem.GUI.Controls
 
         Protected Overrides Sub OnMouseDoubleClick(ByVal e As MouseEventArgs)
             MyBase.OnMouseDoubleClick(e)
-            If _editable AndAlso Not MyBase.ReadOnly AndAlso AllowLookUp Then RaiseEvent RequestLookUp(Me, EventArgs.Empty)
+            If Editable AndAlso Not MyBase.ReadOnly AndAlso AllowLookUp Then RaiseEvent RequestLookUp(Me, EventArgs.Empty)
         End Sub
 
         ''' <summary>In account mode a typed character must fit the field it goes into.</summary>
