@@ -299,11 +299,10 @@ Partial Public Class frmMain
                     ARS010qgrdSetUp.Columns("Account").HeaderCell.Style.Alignment = DataGridViewContentAlignment.MiddleLeft
 
                     'If no ARS010 Redim creates an empty array with lBound = 0 & uBound = -1, which is fine. It is the zeroth array element that is getting populated with (null)
-                    If arrDARExpected010(0).DiNo = Nothing Then
-                        ARS010qnbrEstablishedRecs.Text() = "0"
-                        ARS010qmnyTotal.Text() = "0.00"
-                        GoTo LoadARSetUpGrid_Exit
-                    End If
+                    ' An empty result jumps past the loop; the count and total then show no records.
+                    ARS010qnbrEstablishedRecs.Text() = "0"
+                    ARS010qmnyTotal.Text() = "0.00"
+                    If arrDARExpected010(0).DiNo = Nothing Then GoTo LoadARSetUpGrid_Exit
 
                     For intCounter = 0 To arrDARExpected010.Length - 1
 
