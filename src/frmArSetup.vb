@@ -1224,14 +1224,14 @@ Public Class frmArSetup
                     SndRcvOdometer = "AR"
                 End If
 
-                ' ValidateOdometer returns False whenever booValidate is False, so this reports
-                ' the odometer as missing unless booValidate was left True, as ResetDataAfterAdd
-                ' leaves it.
+                ' ValidateOdometer asks the server only while booValidate is True.
+                booValidate = True
                 If Not ValidateOdometer(StrCommand, SndRcvOdometer) Then
                     modValidations.StatusBarSetMSG(tslStatus, "Odometer not set up for " & SndRcvOdometer)
                     qtxtRecNum.Text = ""
                     e.Cancel = True
                 End If
+                booValidate = False
             End If
         End If
 
@@ -1311,8 +1311,7 @@ Public Class frmArSetup
             qtxtRecNum.Text = ""
             qtxtRecNum.Focus()
         End If
-        ' booValidate is left True after the reset, and later Validating checks of the record
-        ' number depend on that.
+        ' booValidate is left True after the reset.
         booValidate = True
 
         ' ValidateOdometer may clear the status bar, so the message from the save is restored when

@@ -267,8 +267,8 @@ Partial Public Class frmMain
 #Region " Change Routines "
 
     ''' <summary>
-    ''' Runs only when the ARS010 tab is in Change or Inspect. The dialog is shown only in Change,
-    ''' so Inspect falls through without opening anything.
+    ''' Runs only when the ARS010 tab is in Change or Inspect, and opens the row's receivable in
+    ''' that mode when the user has the right for its type.
     ''' </summary>
     Private Sub ChangeExpectedReceivables(ByVal RowIndex As Integer)
         Dim tmpFormType As String
@@ -326,6 +326,9 @@ Partial Public Class frmMain
 
                     pfmARSetup.ShowDialog()
 
+                ElseIf (tmpFormType = "AR" AndAlso _canInspectARS010) OrElse (tmpFormType = "XR" AndAlso _canInspectARS011) Then
+                    pfmARSetup.LoadParms(OptionType.Inspect, tmpFormType, objArExpected)
+                    pfmARSetup.ShowDialog()
                 End If
             End If
         End If

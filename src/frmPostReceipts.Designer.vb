@@ -1,5 +1,5 @@
-' Stand-in for the program's missing receipts window (designer part): the expected receivable at the
-' top, its receipts in qgrdPostRecs below. Text buttons only, so no resources.
+' The receipts window (designer part): the expected receivable at the top, its receipts in
+' qgrdPostRecs below. Text buttons only, so no resources.
 <Global.Microsoft.VisualBasic.CompilerServices.DesignerGenerated()> _
 Partial Class frmPostReceipts
     Inherits System.Windows.Forms.Form

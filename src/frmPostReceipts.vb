@@ -1,5 +1,5 @@
-' Stand-in for the program's missing receipts window: lists the receipts posted against one expected
-' receivable and opens the receipt detail (frmPostReceipt) to add, change or inspect them.
+' The receipts window: lists the receipts posted against one expected receivable and opens the
+' receipt detail (frmPostReceipt) to add, change or inspect them.
 Imports TELTANORSystem.TELTANORNetBase
 Imports TELTANORSystem.Databases.GLDSYS
 Imports TELTANORSystem.ConstantsAndStructures.TELTANORDataStructures
@@ -90,6 +90,7 @@ Partial Public Class frmPostReceipts
     Private Sub LoadReceipts()
         Dim strKey As String = pobjDARExpected.DiNo & pobjDARExpected.YrNo & pobjDARExpected.No
         Dim decRecsToDate As Decimal = 0D
+        Dim booFinal As Boolean = False
 
         qgrdPostRecs.ClearGrid()
         booServerResponse = False
@@ -109,16 +110,28 @@ Partial Public Class frmPostReceipts
             For Each de As KeyValuePair(Of String, D_AR_RECEIVED) In dctDARReceived
                 AddReceiptRow(de.Key, de.Value)
                 decRecsToDate = decRecsToDate + de.Value.Amount
+                booFinal = booFinal OrElse de.Value.Kind = "F"
             Next
         Else
             For Each de As KeyValuePair(Of String, AR_RECEIVED) In dctARReceived
                 AddReceiptRow(de.Key, de.Value)
                 decRecsToDate = decRecsToDate + de.Value.Amount
+                booFinal = booFinal OrElse de.Value.Kind = "F"
             Next
         End If
 
         txtRecsToDate.Text = String.Format("{0:###,###,##0.00}", decRecsToDate)
         txtRemaining.Text = String.Format("{0:###,###,##0.00}", pobjDARExpected.Amount - decRecsToDate)
+
+        ' A final receipt closes the receivable, as the detail window does after posting one.
+        If booFinal Then
+            tsbAdd.Enabled = False
+            mnuAdd.Enabled = False
+            tsbChange.Enabled = False
+            mnuChange.Enabled = False
+            tsbDelete.Enabled = False
+            mnuDelete.Enabled = False
+        End If
     End Sub
 
     ''' <summary>

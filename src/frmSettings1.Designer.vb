@@ -331,7 +331,7 @@ Partial Class frmSettings1
         Me.chkARS010ViaReserve.Name = "chkARS010ViaReserve"
         Me.chkARS010ViaReserve.Size = New System.Drawing.Size(88, 17)
         Me.chkARS010ViaReserve.TabIndex = 2
-        Me.chkARS010ViaReserve.Text = "Via Revenue"
+        Me.chkARS010ViaReserve.Text = "Via Reserve"
         Me.chkARS010ViaReserve.UseVisualStyleBackColor = True
         '
         'rdoARS010XR

@@ -194,6 +194,42 @@ Public Module App
         Post(Sub() raise.Invoke(item.Owner, New Object() {New ToolStripItemClickedEventArgs(item)}))
     End Sub
 
+    ''' <summary>
+    ''' A key as the keyboard gives it to a control: the key-down first goes through the command keys
+    ''' of the control and its window (the menu shortcuts among them), then to the control itself.
+    ''' </summary>
+    Public Sub PressKey(ByVal target As Control, ByVal key As Keys)
+        Post(Sub()
+                 Dim msg As Message = Message.Create(target.Handle, &H100, New IntPtr(key), IntPtr.Zero)
+                 If target.PreProcessControlMessage(msg) <> PreProcessControlState.MessageProcessed Then Dispatch(target, msg)
+             End Sub)
+    End Sub
+
+    ''' <summary>Characters typed into a control, each as the keyboard's WM_CHAR.</summary>
+    Public Sub TypeText(ByVal target As Control, ByVal text As String)
+        OnUi(Sub()
+                 For Each c As Char In text
+                     Dispatch(target, Message.Create(target.Handle, &H102, New IntPtr(AscW(c)), IntPtr.Zero))
+                 Next
+             End Sub)
+    End Sub
+
+    Private Sub Dispatch(ByVal target As Control, ByVal msg As Message)
+        GetType(Control).GetMethod("WndProc", BindingFlags.Instance Or BindingFlags.NonPublic).Invoke(target, New Object() {msg})
+    End Sub
+
+    ''' <summary>Whether a saved screen print shows more than one colour (a blank one is flat).</summary>
+    Public Function ShowsMoreThanOneColour(ByVal png As String) As Boolean
+        Using image As New Bitmap(png)
+            For y As Integer = 0 To image.Height - 1 Step 4
+                For x As Integer = 0 To image.Width - 1 Step 4
+                    If image.GetPixel(x, y) <> image.GetPixel(0, 0) Then Return True
+                Next
+            Next
+        End Using
+        Return False
+    End Function
+
     ''' <summary>Closes whatever a failed test left open over the main window.</summary>
     Public Sub CloseDialogs()
         For attempt As Integer = 1 To 10

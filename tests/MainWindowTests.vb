@@ -57,8 +57,9 @@ Public Class MainWindowTests
     <Fact>
     Public Sub CommandStates_FollowTheStateAndTheUsersRights()
         Dim main As frmMain = App.Main
+        ' Selecting a tab puts it in state 4 (Inspect).
+        OnUi(Sub() main.SSTMain.SelectedIndex = 1)
         OnUi(Sub() main.SSTMain.SelectedIndex = 0)
-        OnUi(Sub() main.SetState(4))
         Assert.True(OnUi(Function() main.tsbAdd.Enabled AndAlso main.tsbChange.Enabled AndAlso main.tsbDelete.Enabled AndAlso Not main.tsbInspect.Enabled))
         ClickTool(main.tsbChange)
         WaitUntil(Function() main.tspOption.Text = "Change")
@@ -114,18 +115,27 @@ Public Class MainWindowTests
         settings = WaitForForm(Of frmSettings1)()
         Assert.False(OnUi(Function() settings.chkARS010SearchXR.Checked))
         OnUi(Sub() settings.chkARS010SearchXR.Checked = True)
+        ' The default via box is the reserve one: ticked, Add opens with Via Revenue unticked.
+        Assert.Equal("Via Reserve", OnUi(Function() settings.chkARS010ViaReserve.Text))
+        OnUi(Sub() settings.chkARS010ViaReserve.Checked = True)
         ClickTool(settings.tsbSaveandExit)
         WaitUntil(Function() Not settings.Visible)
+        ClickTool(main.tsbAdd)
+        Dim add As frmArSetup = WaitForForm(Of frmArSetup)()
+        Assert.False(OnUi(Function() add.chkRevenue.Checked))
+        CloseDialogs()
     End Sub
 
     <Fact>
     Public Sub Exit_SavesWindowPlaceAndColumnOrderWhichTheNextStartApplies_OrClearsThemWhenAsked()
         Using server As New ServerProcess()
-            File.AppendAllText(Path.Combine(server.WorkDir, "settings.txt"), "ARCLERK|QFINANCE|GLAR|GENERAL|FRMMAINLOCSIZE|40,30,900,600" & vbLf)
+            File.AppendAllText(Path.Combine(server.WorkDir, "settings.txt"), "ARCLERK|QFINANCE|GLAR|GENERAL|FRMMAINLOCSIZE|40,30,900,600" & vbLf &
+                               "ARCLERK|QFINANCE|GLAR|GENERAL|DEFAULTTAB|1" & vbLf)
             server.ConsoleCommand("reload")
             Thread.Sleep(500)
             Dim output As String = RunProgram(server, "exit", "A1B2C3D4")
             Assert.Contains("place 40,30", output)
+            Assert.Contains("start tab 1", output)
             Assert.EndsWith("exit=0", output.Trim)
             Dim saved As String() = SavedSettings(server)
             Assert.Contains("ARCLERK|QFINANCE|GLAR|GENERAL|FRMMAINLOCSIZE|40,30,900,600", saved)

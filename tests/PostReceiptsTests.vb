@@ -153,6 +153,11 @@ Public Class PostReceiptsTests
         Assert.False(OnUi(Function() d.tsbSaveandStay.Enabled OrElse d.qmnypAmount.Editable OrElse d.rdoPartial.Enabled))
         Assert.False(OnUi(Function() list.tsbAdd.Enabled OrElse list.tsbChange.Enabled OrElse list.tsbDelete.Enabled))
         CloseAll(list)
+        ' Opened again, the receivable with its final receipt still offers only Inspect.
+        list = OpenReceipts("XR", "102")
+        Assert.False(OnUi(Function() list.tsbAdd.Enabled OrElse list.tsbChange.Enabled OrElse list.tsbDelete.Enabled))
+        Assert.True(OnUi(Function() list.tsbInspect.Enabled))
+        CloseAll(list)
     End Sub
 
     <Fact>
@@ -265,6 +270,7 @@ Public Class PostReceiptsTests
         Dim before As Integer = If(Directory.Exists(folder), Directory.GetFiles(folder, "frmPostReceipt_*.png").Length, 0)
         Assert.Equal("Screen print has been routed to local printer", Run(d, d.tsbPrintScreen))
         Assert.Equal(before + 1, Directory.GetFiles(folder, "frmPostReceipt_*.png").Length)
+        Assert.True(ShowsMoreThanOneColour(Directory.GetFiles(folder, "frmPostReceipt_*.png").Max()))
         CloseAll(list)
     End Sub
 

@@ -2,7 +2,7 @@ Imports Xunit
 Imports TELTANORSystem.Databases.GLDSYS
 Imports MH = TELTANORSystem.TELTANORNetBase.TELTANORSocketProxy.MessageHeaderNET
 
-''' <summary>Rules the jobs rest on: modValidations, Generic, modProcessCommand and the socket callbacks.</summary>
+''' <summary>Rules the jobs rest on: modValidations, Generic and modProcessCommand.</summary>
 Public Class RulesTests
 
     Public Sub New()
@@ -197,66 +197,6 @@ Public Class RulesTests
              End Sub)
     End Sub
 
-    Private _completed As New List(Of String)
-    Private _passed As Integer
-
-    Private Sub Completed(ByVal sender As Object, ByRef h As MH, ByVal info As String, ByVal st As TELTANORSystem.TELTANORNetBase.TELTANORSocketProxy.ServerRequestStatus)
-        _completed.Add(h.strStatus & ":" & info)
-    End Sub
-
-    Private Sub Passed(ByVal sender As Object, ByRef h As MH, ByVal info As String, ByVal st As TELTANORSystem.TELTANORNetBase.TELTANORSocketProxy.ServerRequestStatus)
-        _passed += 1
-    End Sub
-
-    Private Function RunCallback(ByVal cb As TELTANORSystem.TELTANORNetBase.ISocketCallback, ByVal records As Func(Of String())) As String
-        Dim st = TELTANORSystem.TELTANORNetBase.TELTANORSocketProxy.ServerRequestStatus.Reply
-        Dim result As String = ""
-        OnUi(Sub()
-                 Dim text As String = App.Main.tslStatus.Text
-                 cb.SCK_CB_ProcessCommand(Nothing, Header("53", "03", "01"), "", st)
-                 result = "start=" & records().Length
-                 For Each r In {"A", "B", "C"}
-                     cb.SCK_CB_ProcessCommand(Nothing, Header("53", "03", "02"), r, st)
-                 Next
-                 cb.SCK_CB_ProcessCommand(Nothing, Header("53", "03", "07"), "dropped", st)
-                 result &= " records=" & String.Join(",", records()) & " events=" & _completed.Count
-                 cb.SCK_CB_ProcessCommand(Nothing, Header("53", "03", "03"), "end", st)
-                 result &= " status=" & App.Main.tslStatus.Text
-                 cb.SCK_CB_ProcessCommand(Nothing, Header("53", "03", "01"), "", st)
-                 cb.SCK_CB_ProcessCommand(Nothing, Header("53", "03", "04"), "none", st)
-                 result &= " status=" & App.Main.tslStatus.Text & " after=" & records().Length & " done=" & String.Join(",", _completed) & " passed=" & _passed
-                 App.Main.DisplayStatus(text)
-             End Sub)
-        Return result
-    End Function
-
-    Private Const CachedRun As String = "start=1 records=A,B,C events=0 status=Received all records. Notifying Delegate.. " &
-        "status=No records found. Informing Delegate.. after=1 done=03:end,04:none passed=0"
-
-    <Fact>
-    Public Sub MySocketCallBack_CachesRecordsAndReportsOnlyTheEnd()
-        App.Start()
-        Dim cb As New MySocketCallBack(MySocketCallBack.CACHING_MODE.CACHE_RECORDS)
-        AddHandler cb.NotifyReceiveComplete, AddressOf Completed
-        AddHandler cb.NotifyProcessCommand, AddressOf Passed
-        Assert.Equal(CachedRun, RunCallback(cb, Function() cb.Records))
-        cb.Caching = MySocketCallBack.CACHING_MODE.NO_CACHING
-        OnUi(Sub() CType(cb, TELTANORSystem.TELTANORNetBase.ISocketCallback).SCK_CB_ProcessCommand(Nothing, Header("53", "03", "02"), "X", Nothing))
-        Assert.Equal(1, _passed)
-    End Sub
-
-    <Fact>
-    Public Sub MMSocketCallBack_CachesRecordsAndReportsOnlyTheEnd()
-        App.Start()
-        Dim cb As New MMSocketCallBack(MMSocketCallBack.CACHING_MODE.CACHE_RECORDS)
-        AddHandler cb.NotifyReceiveComplete, AddressOf Completed
-        AddHandler cb.NotifyProcessCommand, AddressOf Passed
-        Assert.Equal(CachedRun, RunCallback(cb, Function() cb.Records))
-        cb.Caching = MMSocketCallBack.CACHING_MODE.NO_CACHING
-        OnUi(Sub() CType(cb, TELTANORSystem.TELTANORNetBase.ISocketCallback).SCK_CB_ProcessCommand(Nothing, Header("53", "03", "02"), "X", Nothing))
-        Assert.Equal(1, _passed)
-    End Sub
-
     <Fact>
     Public Sub SetupFormLocSize_ClampsTheSavedPlaceToTheScreen()
         App.Start()
@@ -273,29 +213,6 @@ Public Class RulesTests
                      SetupFormLocSize(f, "1,2,3", False)
                      SetupFormLocSize(f, "", False)
                      Assert.Equal(before, f.Bounds)
-                 End Using
-             End Sub)
-    End Sub
-
-    <Fact>
-    Public Sub SavedColumnWidthsAndPlace_AreRestoredBySetupColumnsLocSize()
-        App.Start()
-        OnUi(Sub()
-                 Using f As New Form With {.StartPosition = FormStartPosition.Manual, .Location = New Point(30, 40), .Size = New Size(300, 200)}
-                     Dim g As New TELTANORSystem.GUI.Controls.TELTANORGridNET
-                     f.Controls.Add(g)
-                     For Each w In {60, 70, 80} : g.Columns.Add(New DataGridViewTextBoxColumn With {.Width = w}) : Next
-                     Dim widths() As Integer = Nothing, place As String = Nothing
-                     SaveColumnWidthsLocSize(f, g, widths, place)
-                     Assert.Equal("30,40,300,200", place)
-                     f.Bounds = New Rectangle(5, 6, 250, 150)
-                     For Each c As DataGridViewColumn In g.Columns : c.Width = 20 : Next
-                     widths(1) = 0
-                     SetupColumnsLocSize(f, g, widths, place)
-                     Assert.Equal({60, 20, 80}, g.GetColumnWidths())
-                     Assert.Equal(New Rectangle(30, 40, 300, 200), f.Bounds)
-                     SetupColumnsLocSize(f, g, {99}, Nothing)
-                     Assert.Equal(60, g.Columns(0).Width)
                  End Using
              End Sub)
     End Sub

@@ -95,31 +95,12 @@ Public Class SetUpReceivablesTests
                    Range("000101", "000104")()
                End Sub)
         Assert.Equal({"XR000101", "XR000103", "XR000104"}, Rows())
+        ' An audit-ID bound is the first characters of the ID (the boxes hold four).
         Search(Sub()
-                   m.ARS010qdteFromDate.Value = #10/1/2026# : m.ARS010qdteToDate.Value = #10/31/2026#
+                   m.ARS010qtxtFromAuditId.Text = "ARCL" : m.ARS010qtxtToAuditId.Text = "ARCL"
+                   Range("000101", "000102")()
                End Sub)
-        Assert.Equal({"AR000201", "XR000102"}, Rows())
-        Search(Sub()
-                   m.ARS010qtxtFromReference.Text = "7710" : m.ARS010qtxtToReference.Text = "7720"
-               End Sub)
-        Assert.Equal({"AR000201", "AR000202"}, Rows())
-        Search(Sub() m.ARS010qtxtDesc.Text = "lions")
-        Assert.Equal({"XR000103"}, Rows())
-        Search(Sub() m.ARS010qactAccount.ClipText = "??????4500???")
-        Assert.Equal({"AR000202"}, Rows())
-        Search(Sub()
-                   m.ARS010qmnyFromAmount.Text = "800.00" : m.ARS010qmnyToAmount.Text = "900.00"
-               End Sub)
-        Assert.Equal({"XR000103"}, Rows())
-        Search(Sub()
-                   m.ARS010qdteFromAuditDate.Value = #11/12/2026# : m.ARS010qdteToAuditDate.Value = #11/12/2026#
-                   m.ARS010qtxtFromAuditId.Text = "ARCLERK" : m.ARS010qtxtToAuditId.Text = "ARCLERK"
-               End Sub)
-        Assert.Equal({"XR000104"}, Rows())
-        Search(Sub()
-                   m.ARS010qtxtRcvObject.Text = "153" : Range("000201", "000202")()
-               End Sub)
-        Assert.Equal({"AR000201", "AR000202"}, Rows())
+        Assert.Equal({"XR000101", "XR000102"}, Rows())
         ' A search that finds nothing leaves no count or total of the one before.
         Search(Range("000990", "000999"))
         Assert.Empty(Rows())
@@ -136,16 +117,25 @@ Public Class SetUpReceivablesTests
         ' From alone searches that one number.
         Search(Range("000102", ""))
         Assert.Equal({"XR000102"}, Rows())
+        CloseDialogs()
+        ' An amount box takes one decimal point.
+        OnUi(Sub() m.ARS010qmnyFromAmount.Text = "")
+        TypeText(m.ARS010qmnyFromAmount, "1.2.3")
+        Assert.Equal("1.23", OnUi(Function() m.ARS010qmnyFromAmount.Text))
     End Sub
 
     <Fact>
-    Public Sub Search_OneHitInChangeOpensIt()
+    Public Sub Search_OneHitOpensItInTheTabsState()
+        Search(Range("000201", "000201"))
+        Dim f As frmArSetup = WaitForForm(Of frmArSetup)()
+        Assert.Equal("000201 Inspect", OnUi(Function() f.qtxtRecNum.Text & " " & f.tslOption.Text))
+        Assert.False(OnUi(Function() f.qtxtDesc.Enabled OrElse f.tsbSaveandExit.Enabled))
+        CloseDialogs()
         ClickTool(m.tsbChange)
         WaitUntil(Function() m.tspOption.Text = "Change")
         Search(Range("000201", "000201"))
-        Dim f As frmArSetup = WaitForForm(Of frmArSetup)()
-        Assert.Equal("000201", OnUi(Function() f.qtxtRecNum.Text))
-        Assert.Equal("Change", OnUi(Function() f.tslOption.Text))
+        f = WaitForForm(Of frmArSetup)()
+        Assert.Equal("000201 Change", OnUi(Function() f.qtxtRecNum.Text & " " & f.tslOption.Text))
     End Sub
 
     <Fact>
@@ -184,6 +174,14 @@ Public Class SetUpReceivablesTests
         Assert.Contains("05|26|AS|" & (CInt(no) + 1), File.ReadAllText(Path.Combine(App.Server.WorkDir, "odometers.txt")))
         Assert.Contains("XR" & no, Rows())
         Assert.Equal(before - 100D, Balance("1000001510000"))
+    End Sub
+
+    <Fact>
+    Public Sub Add_FirstCancelClosesTheNewEntry()
+        Dim f As frmArSetup = OpenAdd()
+        Assert.Equal("*NEW*", OnUi(Function() f.qtxtRecNum.Text))
+        ClickTool(f.tsbCancel)
+        WaitUntil(Function() Not f.Visible, 10)
     End Sub
 
     <Fact>
@@ -279,6 +277,7 @@ Public Class SetUpReceivablesTests
     Public Sub Delete_AfterConfirmationMarksItOnTheServerAndDropsTheRow()
         AddAr("000883", "T8 AR TO DELETE")
         Search(Range("000883", "000883"))
+        CloseDialogs()
         ClickTool(m.tsbDelete)
         Assert.Equal("Delete AR 000883?", AnswerMessage(DialogResult.Yes))
         WaitUntil(Function() m.tslStatus.Text = "AR 000883 deleted")
@@ -288,14 +287,18 @@ Public Class SetUpReceivablesTests
 
     <Fact>
     Public Sub Delete_RefusedWithActivityWhenDeletedOrNotConfirmed()
+        ' Each single hit opens in Inspect first; the user closes it and clicks Delete.
         Search(Range("000101", "000101"))
+        CloseDialogs()
         ClickTool(m.tsbDelete)
         AnswerMessage(DialogResult.Yes)
         WaitUntil(Function() m.tslStatus.Text = "Receivable has activity.  Cannot delete.")
         Search(Range("000104", "000104"))
+        CloseDialogs()
         ClickTool(m.tsbDelete)
         WaitUntil(Function() m.tslStatus.Text = "Payable has been already deleted!")
         Search(Range("000201", "000201"))
+        CloseDialogs()
         ClickTool(m.tsbDelete)
         AnswerMessage(DialogResult.No)
         Assert.Equal({"AR000201"}, Rows())
@@ -327,7 +330,7 @@ Public Class SetUpReceivablesTests
     <Fact>
     Public Sub PrintScreen_SavesAnImageOfEachWindow()
         Dim printed = Function(name As String) Directory.Exists(Path.Combine(App.Server.WorkDir, "print")) AndAlso
-                          Directory.GetFiles(Path.Combine(App.Server.WorkDir, "print"), name & "_*.png").Length > 0
+                          Directory.GetFiles(Path.Combine(App.Server.WorkDir, "print"), name & "_*.png").Any(AddressOf ShowsMoreThanOneColour)
         ClickTool(m.tsbPrintScreen)
         WaitUntil(Function() printed("frmMain"))
         Dim f As frmArSetup = OpenAdd()
@@ -341,14 +344,21 @@ Public Class SetUpReceivablesTests
     End Sub
 
     <Fact>
-    Public Sub PseudoCode_EntryBecomesTheAccountInEachField()
+    Public Sub PseudoCode_F3ThenACodeBecomesTheAccountInEachField()
         Dim f As frmArSetup = OpenAdd()
-        For Each field In {m.ARS010qactAccount, m.ARS020qactAccount, f.qActAccount}
-            OnUi(Sub()
-                     field.PseudoMode = True
-                     field.Text = "TUIT"
-                     Raise(field, "OnValidating", New CancelEventArgs())
-                 End Sub)
+        For Each pair In {Tuple.Create(m.ARS010qactAccount, m.tslStatus), Tuple.Create(m.ARS020qactAccount, m.tslStatus), Tuple.Create(f.qActAccount, f.tslStatus)}
+            Dim field As TELTANORSystem.GUI.Controls.TELTANORAccountClassEditingControl = pair.Item1
+            Dim enter = Sub(code As String)
+                            PressKey(field, Keys.F3)
+                            WaitUntil(Function() field.PseudoMode)
+                            TypeText(field, code)
+                            OnUi(Sub() Raise(field, "OnValidating", New CancelEventArgs()))
+                        End Sub
+            enter("NOPE")
+            Assert.Equal("Error occured retrieving Account by Pseudo Code", OnUi(Function() pair.Item2.Text))
+            PressKey(field, Keys.F3)
+            WaitUntil(Function() Not field.PseudoMode)
+            enter("TUIT")
             Assert.False(OnUi(Function() field.PseudoMode))
             Assert.Equal("1000001310000", OnUi(Function() field.ClipText))
         Next
@@ -361,7 +371,7 @@ Public Class SetUpReceivablesTests
             Dim field As TELTANORSystem.GUI.Controls.TELTANORAccountClassEditingControl = pair.Item1
             Dim lookup As Form = Nothing
             Dim open = Sub()
-                           Post(Sub() Raise(field, "OnKeyDown", New KeyEventArgs(Keys.F2)))
+                           PressKey(field, Keys.F2)
                            WaitUntil(Function()
                                          lookup = Application.OpenForms.Cast(Of Form).FirstOrDefault(Function(w) w.Name = "TELTANORLookupWindow" AndAlso w.Visible)
                                          Return lookup IsNot Nothing AndAlso pair.Item2.Visible

@@ -496,7 +496,8 @@ Module AppCommands
         If fromCents <> 0 AndAlso cents < fromCents Then Return False
         If toCents <> 0 AndAlso cents > toCents Then Return False
         If Not InRange(DateText(r.AuditDate), f(16), f(17)) Then Return False
-        If Not InRange(r.AuditId, f(18), f(19)) Then Return False
+        ' An audit-ID bound is compared with as many of the stored ID's first characters as it has.
+        If Not InRange(Left(r.AuditId, f(18).Length), f(18), "") OrElse Not InRange(Left(r.AuditId, f(19).Length), "", f(19)) Then Return False
         If f(20) <> "" AndAlso Not DataStore.SameCode(r.GlOb, f(20)) Then Return False
         Return True
     End Function

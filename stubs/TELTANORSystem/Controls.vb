@@ -79,7 +79,9 @@ Namespace TELTANORSystem.GUI.Controls
                 Case TELTANORTextSpec.Numeric, TELTANORTextSpec.IntegerNumber, TELTANORTextSpec.NewContType
                     Return Char.IsDigit(c)
                 Case TELTANORTextSpec.Money, TELTANORTextSpec.Cash, TELTANORTextSpec.Comma, TELTANORTextSpec.PrintTotals
-                    Return Char.IsDigit(c) OrElse c = "."c OrElse c = ","c OrElse (c = "-"c AndAlso AllowNegativeNumbers)
+                    ' One decimal point: a second is refused unless the selection it replaces holds the first.
+                    Return Char.IsDigit(c) OrElse (c = "."c AndAlso Not Text.Remove(SelectionStart, SelectionLength).Contains(".")) OrElse
+                        c = ","c OrElse (c = "-"c AndAlso AllowNegativeNumbers)
                 Case TELTANORTextSpec.Alphanumeric
                     Return Char.IsLetterOrDigit(c) OrElse c = " "c
                 Case Else
@@ -591,20 +593,19 @@ Namespace TELTANORSystem.GUI.Controls
             End Get
         End Property
 
-        Protected Overrides Sub OnKeyDown(ByVal e As KeyEventArgs)
+        ''' <summary>F2 and F3 reach the box before the window's menu shortcuts while it has focus.</summary>
+        Protected Overrides Function ProcessCmdKey(ByRef msg As Message, ByVal keyData As Keys) As Boolean
             If Editable AndAlso Not MyBase.ReadOnly Then
-                If e.KeyData = Keys.F2 AndAlso AllowLookUp Then
-                    e.Handled = True
+                If keyData = Keys.F2 AndAlso AllowLookUp Then
                     RaiseEvent RequestLookUp(Me, EventArgs.Empty)
-                    Return
-                ElseIf e.KeyData = Keys.F3 AndAlso AllowPseudo Then
-                    e.Handled = True
+                    Return True
+                ElseIf keyData = Keys.F3 AndAlso AllowPseudo Then
                     ToggleAccountMode()
-                    Return
+                    Return True
                 End If
             End If
-            MyBase.OnKeyDown(e)
-        End Sub
+            Return MyBase.ProcessCmdKey(msg, keyData)
+        End Function
 
         Protected Overrides Sub OnMouseDoubleClick(ByVal e As MouseEventArgs)
             MyBase.OnMouseDoubleClick(e)

@@ -646,8 +646,10 @@ Namespace TELTANORSystem.TELTANORNetBase
             Directory.CreateDirectory(folder)
             Dim formName As String = If(String.IsNullOrEmpty(form.Name), form.GetType().Name, form.Name)
             Dim fileName As String = Path.Combine(folder, formName & "_" & DateTime.Now.ToString("yyyyMMdd_HHmmss_fff") & ".png")
-            Using image As New Bitmap(Math.Max(1, form.Width), Math.Max(1, form.Height))
-                form.DrawToBitmap(image, New Rectangle(0, 0, image.Width, image.Height))
+            ' The window's area is copied from the screen: Mono's DrawToBitmap paints only the background.
+            Dim area As Rectangle = form.RectangleToScreen(form.ClientRectangle)
+            Using image As New Bitmap(Math.Max(1, area.Width), Math.Max(1, area.Height)), g As Graphics = Graphics.FromImage(image)
+                g.CopyFromScreen(area.Location, Point.Empty, image.Size)
                 image.Save(fileName, System.Drawing.Imaging.ImageFormat.Png)
             End Using
         End Sub

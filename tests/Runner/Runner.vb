@@ -47,6 +47,7 @@ Module Runner
                 Console.WriteLine("filters=" & OnUi(Function() window.ARS010qdteFromDate.DateOnScreen.ToString("yyyyMMdd") & " " & window.ARS010qactAccount.ClipText & " " & window.ARS020qdteFromDate.DateOnScreen.ToString("yyyyMMdd")))
                 Return 0
             Case "exit", "clearexit"
+                Console.WriteLine("start tab " & OnUi(Function() window.SSTMain.SelectedIndex))
                 OnUi(Sub()
                          window.ARS010qgrdSetUp.Columns(1).DisplayIndex = 0
                          If scenario = "clearexit" Then window.mnuClearSettings.PerformClick()
