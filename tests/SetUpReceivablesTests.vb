@@ -41,6 +41,13 @@ Public Class SetUpReceivablesTests
         Return OnUi(Function() m.ARS010qgrdSetUp.Rows.Cast(Of DataGridViewRow).Select(Function(r) CStr(r.Cells(0).Value) & CStr(r.Cells(1).Value)).ToList)
     End Function
 
+    ''' <summary>A single hit opens in frmArSetup: waits for that window and cancels it, as the user does.</summary>
+    Private Sub CloseTheOneHit()
+        Dim f As frmArSetup = WaitForForm(Of frmArSetup)()
+        ClickTool(f.tsbCancel)
+        WaitUntil(Function() Not f.Visible AndAlso m.Enabled)
+    End Sub
+
     Private Function OpenAdd() As frmArSetup
         ClickTool(m.tsbAdd)
         Return WaitForForm(Of frmArSetup)()
@@ -117,7 +124,7 @@ Public Class SetUpReceivablesTests
         ' From alone searches that one number.
         Search(Range("000102", ""))
         Assert.Equal({"XR000102"}, Rows())
-        CloseDialogs()
+        CloseTheOneHit()
         ' An amount box takes one decimal point.
         OnUi(Sub() m.ARS010qmnyFromAmount.Text = "")
         TypeText(m.ARS010qmnyFromAmount, "1.2.3")
@@ -277,7 +284,7 @@ Public Class SetUpReceivablesTests
     Public Sub Delete_AfterConfirmationMarksItOnTheServerAndDropsTheRow()
         AddAr("000883", "T8 AR TO DELETE")
         Search(Range("000883", "000883"))
-        CloseDialogs()
+        CloseTheOneHit()
         ClickTool(m.tsbDelete)
         Assert.Equal("Delete AR 000883?", AnswerMessage(DialogResult.Yes))
         WaitUntil(Function() m.tslStatus.Text = "AR 000883 deleted")
@@ -289,16 +296,16 @@ Public Class SetUpReceivablesTests
     Public Sub Delete_RefusedWithActivityWhenDeletedOrNotConfirmed()
         ' Each single hit opens in Inspect first; the user closes it and clicks Delete.
         Search(Range("000101", "000101"))
-        CloseDialogs()
+        CloseTheOneHit()
         ClickTool(m.tsbDelete)
         AnswerMessage(DialogResult.Yes)
         WaitUntil(Function() m.tslStatus.Text = "Receivable has activity.  Cannot delete.")
         Search(Range("000104", "000104"))
-        CloseDialogs()
+        CloseTheOneHit()
         ClickTool(m.tsbDelete)
         WaitUntil(Function() m.tslStatus.Text = "Payable has been already deleted!")
         Search(Range("000201", "000201"))
-        CloseDialogs()
+        CloseTheOneHit()
         ClickTool(m.tsbDelete)
         AnswerMessage(DialogResult.No)
         Assert.Equal({"AR000201"}, Rows())
