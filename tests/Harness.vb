@@ -109,14 +109,19 @@ Public Module App
     ''' <summary>Starts the program as a user does, signed on with the session id given.</summary>
     Public Sub Launch(ByVal port As Integer, ByVal sid As String, ByVal printDir As String)
         Dim args() As String = {"SERVER=127.0.0.1,", "PORT=" & port & ",", "SID=" & sid & ",", "PRINTDIR=" & printDir}
+        ' The wait's deadline is taken here, before the program's thread starts: Mono can deadlock when
+        ' two threads first set up the culture's comparer at once (Now here, the program's start there).
+        _mainWindowDeadline = Now.AddSeconds(90)
         Dim ui As New Thread(Sub() EntryPoint.main(args))
         ui.SetApartmentState(ApartmentState.STA)
         ui.IsBackground = True
         ui.Start()
     End Sub
 
+    Private _mainWindowDeadline As Date
+
     Public Sub WaitForMainWindow()
-        Dim deadline As Date = Now.AddSeconds(90)
+        Dim deadline As Date = _mainWindowDeadline
         Do Until EntryPoint._frmMain IsNot Nothing AndAlso LoadHasRun(EntryPoint._frmMain) AndAlso
                  CBool(EntryPoint._frmMain.Invoke(Function() EntryPoint._frmMain.Visible)) AndAlso Not String.IsNullOrEmpty(__ARSCTLDiNo)
             If Now > deadline Then Throw New TimeoutException("the main window did not open")

@@ -18,13 +18,18 @@ Public Class MainWindowTests
         info.EnvironmentVariables("MONO_IOMAP") = "all"
         Using child As Process = Process.Start(info)
             Dim output As New Text.StringBuilder
-            Dim line As String = child.StandardOutput.ReadLine()
-            Do While line IsNot Nothing
-                output.AppendLine(line)
-                If line = "ready" AndAlso whenReady IsNot Nothing Then whenReady()
-                line = child.StandardOutput.ReadLine()
-            Loop
-            Assert.True(child.WaitForExit(60000))
+            Dim reading As Task = Task.Run(Sub()
+                                               Dim line As String = child.StandardOutput.ReadLine()
+                                               Do While line IsNot Nothing
+                                                   output.AppendLine(line)
+                                                   If line = "ready" AndAlso whenReady IsNot Nothing Then whenReady()
+                                                   line = child.StandardOutput.ReadLine()
+                                               Loop
+                                           End Sub)
+            Dim ended As Boolean = child.WaitForExit(60000)
+            If Not ended Then child.Kill()
+            reading.Wait()
+            Assert.True(ended, "the program did not end within 60 s; it printed:" & vbLf & output.ToString())
             Return output.ToString() & "exit=" & child.ExitCode
         End Using
     End Function
