@@ -223,8 +223,9 @@ Module EntryPoint
 
             _ReadyToShowForm = True
         Catch ex As Exception
-            ' Any failure while processing master files still releases the wait loop. Startup then
-            ' continues with whichever dictionaries were filled before the error.
+            ' Any failure while processing master files is reported and still releases the wait
+            ' loop. Startup then continues with whichever dictionaries were filled before the error.
+            TELTANORExceptionManager.LogException(ex, True)
             _ReadyToShowForm = True
         End Try
     End Sub

@@ -31,11 +31,17 @@ Module Generic
         actin.Setup()
     End Sub
 
+    ' How long ServerResponse waits for a reply before the caller's timed-out branch runs.
+    Friend ServerTimeoutSeconds As Integer = 60
+
     Friend Function ServerResponse(ByRef BooToCheckFor As Boolean) As Boolean
-        ' Spins until the flag passed in becomes True, keeping the window processing messages
-        ' meanwhile. There is no time limit, and the function always returns True.
+        ' Waits until the flag passed in becomes True, keeping the window processing messages
+        ' meanwhile. Returns False when no reply has come within ServerTimeoutSeconds.
+        Dim waited As Stopwatch = Stopwatch.StartNew()
         While BooToCheckFor = False
+            If waited.Elapsed.TotalSeconds > ServerTimeoutSeconds Then Return False
             Application.DoEvents()
+            Threading.Thread.Sleep(1)
         End While
         Return True
     End Function
@@ -217,10 +223,10 @@ Module Generic
 
             ' make sure we aren't trying to set the location off the screen
             Dim rectScreen As New Rectangle(My.Computer.Screen.WorkingArea.Left, My.Computer.Screen.WorkingArea.Top, My.Computer.Screen.WorkingArea.Size.Width, My.Computer.Screen.WorkingArea.Size.Height)
-            ' Only the second screen is checked. A saved left at or past its left edge clamps to
-            ' that screen instead of the primary.
+            ' Only the second screen is checked. A saved place that lies on it clamps to that
+            ' screen instead of the primary.
             If Screen.AllScreens.Length > 1 Then
-                If li_Left >= Screen.AllScreens(1).WorkingArea.Left Then
+                If Screen.AllScreens(1).WorkingArea.Contains(li_Left, li_Top) Then
                     rectScreen = New Rectangle(Screen.AllScreens(1).WorkingArea.Left, Screen.AllScreens(1).WorkingArea.Top, Screen.AllScreens(1).WorkingArea.Size.Width, Screen.AllScreens(1).WorkingArea.Size.Height)
                 End If
             End If

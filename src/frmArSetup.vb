@@ -24,6 +24,10 @@ Public Class frmArSetup
     Private Sub frmArSetup_FormClosing(sender As Object, e As FormClosingEventArgs) Handles Me.FormClosing
 
         tmrStatus.Enabled = False
+        ' The shared status callback outlives the form, so its handlers are released here.
+        RemoveHandler EntryPoint._SSCB.StartProgress, AddressOf StartProgressInStatusBar
+        RemoveHandler EntryPoint._SSCB.Progress, AddressOf UpdateProgressinStatusBar
+        RemoveHandler EntryPoint._SSCB.CloseProgress, AddressOf CloseProgressInStatusBar
         Try
             If BackgroundWorkerAR.IsBusy Then
                 If BackgroundWorkerAR.WorkerSupportsCancellation Then
@@ -75,20 +79,21 @@ Public Class frmArSetup
 
     ''' <summary>
     ''' The three progress handlers swap in and out so that StartProgress and Progress are never
-    ''' both subscribed. Close re-arms Start for the next run.
+    ''' both subscribed. Start arms Close once a run, and Close re-arms Start for the next run.
     ''' </summary>
     Private Sub UpdateProgressinStatusBar(sender As Object, progress As Integer, MSG As String)
-        AddHandler EntryPoint._SSCB.CloseProgress, AddressOf CloseProgressInStatusBar
         tspStatus.Value = progress
     End Sub
 
     Private Sub StartProgressInStatusBar(sender As Object)
         RemoveHandler EntryPoint._SSCB.StartProgress, AddressOf StartProgressInStatusBar
         AddHandler EntryPoint._SSCB.Progress, AddressOf UpdateProgressinStatusBar
+        AddHandler EntryPoint._SSCB.CloseProgress, AddressOf CloseProgressInStatusBar
         tspStatus.Visible = True
     End Sub
 
     Private Sub CloseProgressInStatusBar(sender As Object)
+        RemoveHandler EntryPoint._SSCB.CloseProgress, AddressOf CloseProgressInStatusBar
         RemoveHandler EntryPoint._SSCB.Progress, AddressOf UpdateProgressinStatusBar
         AddHandler EntryPoint._SSCB.StartProgress, AddressOf StartProgressInStatusBar
         tspStatus.Visible = False
@@ -472,23 +477,25 @@ Public Class frmArSetup
         'checked to prevent reentrant
         If Not blnIsCommandRunning Then
             blnIsCommandRunning = True
-
-            Select Case strCommand
-                Case "SaveandExit"
-                    cmdSaveandExit()
-                Case "SaveandStay"
-                    cmdSaveandStay()
-                Case "Cancel"
-                    cmdCancel()
-                Case "PrintScreen"
-                    cmdPrintScreen()
-                Case "Prev"
-                    MoveCursor("Prev")
-                Case "Next"
-                    MoveCursor("Next")
-            End Select
-
-            blnIsCommandRunning = False
+            Try
+                Select Case strCommand
+                    Case "SaveandExit"
+                        cmdSaveandExit()
+                    Case "SaveandStay"
+                        cmdSaveandStay()
+                    Case "Cancel"
+                        cmdCancel()
+                    Case "PrintScreen"
+                        cmdPrintScreen()
+                    Case "Prev"
+                        MoveCursor("Prev")
+                    Case "Next"
+                        MoveCursor("Next")
+                End Select
+            Finally
+                ' Cleared even when the command throws, so later commands are not dropped.
+                blnIsCommandRunning = False
+            End Try
         End If
     End Sub
 
@@ -504,8 +511,9 @@ Public Class frmArSetup
         booError = False
         ValidateAllfields()
         If Not booError Then
+            ' SaveData sets booError when the record was not stored, and the form then stays open.
             SaveData()
-            cmdCancel()
+            If Not booError Then cmdCancel()
         End If
     End Sub
 
@@ -739,6 +747,8 @@ Public Class frmArSetup
             SndRcvOdometer = CreateOdometer(StrCommand, strOdoType)
             If SndRcvOdometer = "-1" Then
                 modValidations.StatusBarSetMSG(tslStatus, "Error occurred attemping to create Odometer")
+                booError = True
+                Exit Sub
             Else
                 If ValidateRefNo(SndRcvOdometer) Then
                     ' New numbers are drawn until one is not already on file, so a counter that
@@ -751,6 +761,8 @@ Public Class frmArSetup
                         qtxtRecNum.Text = String.Format("{0:000000}", CInt(SndRcvOdometer))
                     Else
                         modValidations.StatusBarSetMSG(tslStatus, "Error occurred attemping to create Odometer")
+                        booError = True
+                        Exit Sub
                     End If
                 Else
                     objDARExpected.No = String.Format("{0:000000}", CInt(SndRcvOdometer))
@@ -789,12 +801,6 @@ Public Class frmArSetup
             objDARExpected.MapFlag = "Y"
         End If
 
-        ' The main form receives the changed record before the server save, whatever the save's
-        ' outcome.
-        If pStatein = Declarations.OptionType.Change Then
-            EntryPoint._frmMain.ReturnARSetupData(objDARExpected)
-        End If
-
         booServerResponse = False
         If rdoTypeXR.Checked Then
             EntryPoint._MySocketProxy.SendCommand( _
@@ -813,6 +819,11 @@ Public Class frmArSetup
             If booValidRecord Then
                 modValidations.StatusBarSetMSG(tslStatus, strRetMsg)
                 modValidations.StatusBarSetMSG(EntryPoint._frmMain.tslStatus, strRetMsg)
+
+                ' The main form receives a changed record only once the server has stored it.
+                If pStatein = Declarations.OptionType.Change Then
+                    EntryPoint._frmMain.ReturnARSetupData(objDARExpected)
+                End If
 
                 If pStatein = Declarations.OptionType.Add Then
                     ' And binds tighter than Or here, so this reads as (XR And via-revenue) Or
@@ -841,11 +852,13 @@ Public Class frmArSetup
                 modValidations.StatusBarSetMSG(EntryPoint._frmMain.tslStatus, strRetMsg)
                 ' A rejected save leaves the form as it was, so the user can correct it and save
                 ' again.
+                booError = True
                 Exit Sub
             End If
         Else
             modValidations.StatusBarSetMSG(tslStatus, _
               "Timeout occurred Updating Record")
+            booError = True
         End If
 
     End Sub
@@ -966,7 +979,7 @@ Public Class frmArSetup
     End Sub
 
     Private Sub qtxtRcvObject_LostFocus(sender As Object, e As EventArgs) Handles qtxtRcvObject.LostFocus
-        If qtxtRcvObject.Text.Trim <> "" Then
+        If IsNumeric(qtxtRcvObject.Text) Then
             qtxtRcvObject.Text = String.Format(strObjFormat, CInt(qtxtRcvObject.Text))
         End If
     End Sub
@@ -1007,6 +1020,7 @@ Public Class frmArSetup
         ' If a worker from an earlier lookup is still polling, no second one starts. The running
         ' worker takes whichever account comes back next.
         If Not BackgroundWorkerAR.IsBusy Then
+            tslAccountLookupActive.Visible = True
             BackgroundWorkerAR.RunWorkerAsync()
         End If
 
@@ -1496,7 +1510,6 @@ Public Class frmArSetup
     Private Sub BackgroundWorkerAR_DoWork(sender As Object, e As System.ComponentModel.DoWorkEventArgs) Handles BackgroundWorkerAR.DoWork
         Dim strAccountLookupReturned As String = ""
 
-        tslAccountLookupActive.Visible = True
         ' The loop never reads CancellationPending. Only a non-blank AccountReturned ends it,
         ' which is why every canceller also writes the sentinel string after CancelAsync.
         Do Until strAccountLookupReturned.Trim.Length > 0

@@ -334,8 +334,8 @@ Partial Public Class frmMain
                             Columns(C_GARS10_REV) = "N/A"
                         End If
                         ' GlOb is converted to Integer before formatting, so a value that
-                        ' cannot convert raises, and the empty Catch ends the load at that row
-                        ' with no message.
+                        ' cannot convert raises, and the Catch ends the load at that row with
+                        ' the error on the status bar.
                         Columns(C_GARS10_RCV_OBJECT) = String.Format(_frmMain.strObjFormat, CType(arrDARExpected010(intCounter).GlOb, Integer))
                         Columns(C_GARS10_VENDOR) = arrDARExpected010(intCounter).Vendor
                         Columns(C_GARS10_PO_NUM) = arrDARExpected010(intCounter).Po
@@ -345,10 +345,10 @@ Partial Public Class frmMain
                         Columns(C_GARS10_ARR_INDEX) = intCounter
 
                         ' In quick change or search mode the grid was not cleared, so the row
-                        ' found by QuickType and QuickNum is overwritten in place and no row
+                        ' of this record's type and number is overwritten in place and no row
                         ' is added. If no row matches, the record is appended below as usual.
                         If QuickChange OrElse QuickSearch Then
-                            intRec = GetGridRow(QuickType, QuickNum)
+                            intRec = GetGridRow(arrDARExpected010(intCounter).Filler & "01", arrDARExpected010(intCounter).No)
                             If intRec >= 0 Then
                                 obRow = ARS010qgrdSetUp.Rows(intRec)
                                 obRow.SetValues(Columns)
@@ -432,7 +432,7 @@ Partial Public Class frmMain
                             Columns(C_GARS20_ARR_INDEX) = intCounter
 
                             If QuickChange OrElse QuickSearch Then
-                                intRec = GetGridRow(QuickType, QuickNum)
+                                intRec = GetGridRow(arrDARExpected020(intCounter).Filler & "02", arrDARExpected020(intCounter).No)
                                 If intRec >= 0 Then
                                     obRow = ARS020qgrdPostRecs.Rows(intRec)
                                     obRow.SetValues(Columns)
@@ -469,8 +469,8 @@ Partial Public Class frmMain
 
 LoadARSetUpGrid_Exit:
 
-        Catch
-
+        Catch ex As Exception
+            DisplayStatus("Error loading the grid: " & ex.Message)
         End Try
 
     End Sub
@@ -484,24 +484,26 @@ LoadARSetUpGrid_Exit:
         ' while another is still running is dropped, not queued.
         Static OneTimeOnly As Boolean
 
-        ' The flag is cleared only after the called routine returns.
+        ' The flag is cleared once the called routine returns or throws.
         If OneTimeOnly = True Then Exit Sub
         OneTimeOnly = True
 
         ' Command names not listed here do nothing.
-        Select Case strCommand
-            Case "Add" : cmdAdd()
-            Case "Change" : cmdChange()
-            Case "Inspect" : cmdInspect()
-            Case "Delete" : cmdDelete()
-            Case "ClearFields" : cmdClearFields()
-            Case "GridOutput" : cmdGridOutput()
-            Case "Report" : cmdReport()
-            Case "Search" : cmdSearch()
-            Case "PrintScreen" : cmdPrintScreen()
-        End Select
-
-        OneTimeOnly = False
+        Try
+            Select Case strCommand
+                Case "Add" : cmdAdd()
+                Case "Change" : cmdChange()
+                Case "Inspect" : cmdInspect()
+                Case "Delete" : cmdDelete()
+                Case "ClearFields" : cmdClearFields()
+                Case "GridOutput" : cmdGridOutput()
+                Case "Report" : cmdReport()
+                Case "Search" : cmdSearch()
+                Case "PrintScreen" : cmdPrintScreen()
+            End Select
+        Finally
+            OneTimeOnly = False
+        End Try
 
     End Sub
 

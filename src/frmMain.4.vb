@@ -39,13 +39,10 @@ Partial Public Class frmMain
                     booError = False
                 End If
                 If IsNumeric(ARS010qtxtFromRecNum.Text) AndAlso IsNumeric(ARS010qtxtToRecNum.Text) Then
-                    Dim intFrom As Integer
-                    Dim intTo As Integer
-                    ' IsNumeric has already passed, but it also accepts text such as "1.5".
-                    ' TryParse then leaves 0 in the variable, so the comparison can differ from
-                    ' what is shown.
-                    Integer.TryParse(ARS010qtxtFromRecNum.Text, intFrom)
-                    Integer.TryParse(ARS010qtxtToRecNum.Text, intTo)
+                    ' IsNumeric also accepts text such as "1.5", so the numbers are compared as
+                    ' shown, decimals included.
+                    Dim intFrom As Decimal = CDec(ARS010qtxtFromRecNum.Text)
+                    Dim intTo As Decimal = CDec(ARS010qtxtToRecNum.Text)
                     If intTo < intFrom Then
                         DisplayStatus("'To' number cannot be less than 'From' number")
                         ARS010qtxtToRecNum.Focus()
@@ -60,6 +57,12 @@ Partial Public Class frmMain
                     ARS010qtxtToRecNum.Focus()
                     booError = True
                 End If
+                ' The object is sent as a number, so text that is not one is refused here.
+                If ARS010qtxtRcvObject.Text.Trim <> "" AndAlso Not IsNumeric(ARS010qtxtRcvObject.Text) Then
+                    DisplayStatus("Invalid Rcv Object")
+                    ARS010qtxtRcvObject.Focus()
+                    booError = True
+                End If
             Case "ARS020"
                 If Not ARS020chkTypeAR.Checked And Not ARS020chkTypeXR.Checked Then
                     DisplayStatus("At least one type must be selected")
@@ -69,10 +72,8 @@ Partial Public Class frmMain
                     booError = False
                 End If
                 If IsNumeric(ARS020qtxtFromRecNum.Text) AndAlso IsNumeric(ARS020qtxtToRecNum.Text) Then
-                    Dim intFrom As Integer
-                    Dim intTo As Integer
-                    Integer.TryParse(ARS020qtxtFromRecNum.Text, intFrom)
-                    Integer.TryParse(ARS020qtxtToRecNum.Text, intTo)
+                    Dim intFrom As Decimal = CDec(ARS020qtxtFromRecNum.Text)
+                    Dim intTo As Decimal = CDec(ARS020qtxtToRecNum.Text)
                     If intTo < intFrom Then
                         DisplayStatus("Receivable 'To' number cannot be less than 'From' number")
                         ARS020qtxtToRecNum.Focus()
@@ -83,6 +84,11 @@ Partial Public Class frmMain
                 ElseIf Not IsNumeric(ARS020qtxtFromRecNum.Text) AndAlso IsNumeric(ARS020qtxtToRecNum.Text) Then
                     DisplayStatus("Receivable 'From' number must be entered if 'To' number is entered")
                     ARS020qtxtToRecNum.Focus()
+                    booError = True
+                End If
+                If ARS020qtxtRcvObject.Text.Trim <> "" AndAlso Not IsNumeric(ARS020qtxtRcvObject.Text) Then
+                    DisplayStatus("Invalid Rcv Object")
+                    ARS020qtxtRcvObject.Focus()
                     booError = True
                 End If
         End Select
@@ -161,8 +167,8 @@ Partial Public Class frmMain
                     strParameters &= ARS010qtxtFromAuditId.Text & "|"
                     strParameters &= ARS010qtxtToAuditId.Text & "|"
                     If ARS010qtxtRcvObject.Text.Trim <> "" Then
-                        ' Padded to eight digits, for example "123" becomes "00000123". CInt
-                        ' throws if the text is not numeric.
+                        ' Padded to eight digits, for example "123" becomes "00000123". Text that
+                        ' is not numeric was refused above.
                         strParameters &= String.Format("{0:00000000}", CInt(ARS010qtxtRcvObject.Text)) & "|"
                     Else
                         strParameters &= "|"

@@ -258,6 +258,7 @@ Partial Public Class frmMain
         Dim frmChildForm As New frmArSetup
         frmChildForm.LoadParms(tmpOption, tmpFormType, arrDARExpected010(intIndex))
         frmChildForm.ShowDialog()
+        frmChildForm.Dispose()
 
     End Sub
 
@@ -325,10 +326,12 @@ Partial Public Class frmMain
 
 
                     pfmARSetup.ShowDialog()
+                    pfmARSetup.Dispose()
 
                 ElseIf (tmpFormType = "AR" AndAlso _canInspectARS010) OrElse (tmpFormType = "XR" AndAlso _canInspectARS011) Then
                     pfmARSetup.LoadParms(OptionType.Inspect, tmpFormType, objArExpected)
                     pfmARSetup.ShowDialog()
+                    pfmARSetup.Dispose()
                 End If
             End If
         End If
@@ -352,6 +355,7 @@ Partial Public Class frmMain
             Dim frmPostReceipts As New frmPostReceipts
             frmPostReceipts.LoadParms(tmpFormType, ExpectedSearchInfo, 0, QuickChange)
             frmPostReceipts.ShowDialog(Me)
+            frmPostReceipts.Dispose()
         End If
 
     End Sub
@@ -609,20 +613,20 @@ Partial Public Class frmMain
             EntryPoint._frmMain.ARS020chkTypeAR.Checked = False
         End If
 
-        If Not EntryPoint._frmMain.ARS020chkTypeAR.Checked AndAlso EntryPoint._frmMain.ARS020chkTypeXR.Checked Then
-            EntryPoint._frmMain.optQuickAR02.Checked = False
-            EntryPoint._frmMain.optQuickXR02.Checked = True
-        Else
-            EntryPoint._frmMain.optQuickXR02.Checked = False
-            EntryPoint._frmMain.optQuickAR02.Checked = True
-        End If
-
         strTab = QSSXDSProxy.SettingValue("GENERAL", "ARS020SEARCHXR", CStr(1))
 
         If strTab = "1" Then
             EntryPoint._frmMain.ARS020chkTypeXR.Checked = True
         Else
             EntryPoint._frmMain.ARS020chkTypeXR.Checked = False
+        End If
+
+        If Not EntryPoint._frmMain.ARS020chkTypeAR.Checked AndAlso EntryPoint._frmMain.ARS020chkTypeXR.Checked Then
+            EntryPoint._frmMain.optQuickAR02.Checked = False
+            EntryPoint._frmMain.optQuickXR02.Checked = True
+        Else
+            EntryPoint._frmMain.optQuickXR02.Checked = False
+            EntryPoint._frmMain.optQuickAR02.Checked = True
         End If
 
 

@@ -288,7 +288,8 @@ Partial Public Class frmMain
             GLLookupWrapper.ShowLookUp(ARS010qactAccount.Text)
             ' If the worker is still running from an earlier lookup, it is not restarted.
             If BackgroundWorker1.IsBusy <> True Then
-                ' Start the asynchronous operation.
+                ' Show that the lookup is active, then start the asynchronous operation.
+                tslAccountLookupActive.Visible = True
                 BackgroundWorker1.RunWorkerAsync()
             End If
         End If
@@ -342,11 +343,11 @@ Partial Public Class frmMain
             ' If building the caption from ApplicationFriendlyName throws, the dialog is shown
             ' with the fixed name "GLAR" instead.
             Call SetupFormCaption(frm, ApplicationFriendlyName, UserDiNo & " - " & UserDiName, "TELTANOR/OASIS")
-            frm.ShowDialog()
         Catch ex As Exception
             Call SetupFormCaption(frm, "GLAR", UserDiNo & " - " & UserDiName, "TELTANOR/OASIS")
-            frm.ShowDialog()
         End Try
+        frm.ShowDialog()
+        frm.Dispose()
 
     End Sub
     Private Sub ARS020qgrdPostRecs_CellDoubleClick(ByVal sender As Object, ByVal e As System.Windows.Forms.DataGridViewCellEventArgs) Handles ARS020qgrdPostRecs.CellDoubleClick
@@ -418,7 +419,8 @@ Partial Public Class frmMain
         Else
             GLLookupWrapper.ShowLookUp(ARS020qactAccount.Text)
             If BackgroundWorker1.IsBusy <> True Then
-                ' Start the asynchronous operation.
+                ' Show that the lookup is active, then start the asynchronous operation.
+                tslAccountLookupActive.Visible = True
                 BackgroundWorker1.RunWorkerAsync()
             End If
         End If

@@ -142,7 +142,7 @@ Partial Public Class frmPostReceipt
                     ' amount or object, even when the kind says otherwise.
                     If objDARReceived.Kind = "F" Or _
                        objDARReceived.ReconAmount <> 0 Or _
-                       CInt(objDARReceived.ReconOb) <> 0 Then
+                       CInt(Val(objDARReceived.ReconOb)) <> 0 Then
                         rdoFinal.Checked = True
                         rdoPartial.Checked = False
                     Else
@@ -156,7 +156,7 @@ Partial Public Class frmPostReceipt
                     qmnyRemaining.Text = (objDARExpected.Amount - CDbl(Convert.ToDecimal(strRecstoDate)) + CDbl(Convert.ToDecimal(objDARReceived.Amount))).ToString
                     qmnyRecsToDate.Text = Decimal.Subtract(Convert.ToDecimal(strRecstoDate), Convert.ToDecimal(objDARReceived.Amount)).ToString
                     qnbrpDepositNo.Text = objDARReceived.Deposit
-                    If CInt(objDARReceived.ReconOb) > 0 Then
+                    If CInt(Val(objDARReceived.ReconOb)) > 0 Then
                         qtxtpOUObject.Text = String.Format(strObjFormat, CInt(objDARReceived.ReconOb))
                     Else
                         qtxtpOUObject.Text = ""
@@ -167,7 +167,7 @@ Partial Public Class frmPostReceipt
                 Else
                     If objARReceived.Kind = "F" Or _
                        objARReceived.ReconAmount <> 0 Or _
-                       CInt(objARReceived.ReconOb) <> 0 Then
+                       CInt(Val(objARReceived.ReconOb)) <> 0 Then
                         rdoFinal.Checked = True
                     Else
                         rdoPartial.Checked = True
@@ -176,7 +176,7 @@ Partial Public Class frmPostReceipt
                     qmnyRemaining.Text = (objDARExpected.Amount - CDbl(Convert.ToDecimal(strRecstoDate)) + CDbl(Convert.ToDecimal(objARReceived.Amount))).ToString
                     qmnyRecsToDate.Text = Decimal.Subtract(Convert.ToDecimal(strRecstoDate), Convert.ToDecimal(objARReceived.Amount)).ToString
                     qnbrpDepositNo.Text = objARReceived.Deposit
-                    If CInt(objARReceived.ReconOb) > 0 Then
+                    If CInt(Val(objARReceived.ReconOb)) > 0 Then
                         qtxtpOUObject.Text = String.Format(strObjFormat, CInt(objARReceived.ReconOb))
                     Else
                         qtxtpOUObject.Text = ""
@@ -261,7 +261,7 @@ Partial Public Class frmPostReceipt
                     qmnypOUAmount.Text = Format(objDARReceived.ReconAmount, "#,##0.00")
                     ' Unlike Change, Inspect formats the over/under object even when it is zero,
                     ' so it shows all zeros.
-                    qtxtpOUObject.Text = String.Format(strObjFormat, CInt(objDARReceived.ReconOb))
+                    qtxtpOUObject.Text = String.Format(strObjFormat, CInt(Val(objDARReceived.ReconOb)))
                     qdtepDate.Value = objDARReceived.DateStamp
                     qtxtpDesc.Text = objDARReceived.Desc
 
@@ -283,7 +283,7 @@ Partial Public Class frmPostReceipt
                     qmnypAmount.Text = Format(objARReceived.Amount, "#,##0.00")
                     qnbrpDepositNo.Text = objARReceived.Deposit
                     qmnypOUAmount.Text = Format(objARReceived.ReconAmount, "#,##0.00")
-                    qtxtpOUObject.Text = String.Format(strObjFormat, CInt(objARReceived.ReconOb))
+                    qtxtpOUObject.Text = String.Format(strObjFormat, CInt(Val(objARReceived.ReconOb)))
                     qdtepDate.Value = objARReceived.DateStamp
                     qtxtpDesc.Text = objARReceived.Desc
 

@@ -210,6 +210,7 @@ Partial Public Class frmPostReceipts
         frmDetail.X = Me
         frmDetail.LoadParms(modein, pARTypein, CStr(intRow), pobjDARExpected, objDARReceived, txtRecsToDate.Text, txtRemaining.Text, intRow >= intLastRow, objARReceived, strKey)
         frmDetail.ShowDialog(Me)
+        frmDetail.Dispose()
     End Sub
 
     ''' <summary>

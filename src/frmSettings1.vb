@@ -14,6 +14,10 @@ Public Class frmSettings1
     Private Sub frmSettings1_FormClosing(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosingEventArgs) Handles MyBase.FormClosing
         ' Stops the clock timer so no Tick arrives while the form is closing.
         Me.tmrStatus.Enabled = False
+        ' The shared status callback outlives the form, so its handlers are released here.
+        RemoveHandler _SSCB.StartProgress, AddressOf StartProgressInStatusBar
+        RemoveHandler _SSCB.Progress, AddressOf UpdateProgressinStatusBar
+        RemoveHandler _SSCB.CloseProgress, AddressOf CloseProgressInStatusBar
     End Sub
 
     Private Sub frmSettings1_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
@@ -156,7 +160,6 @@ Public Class frmSettings1
         'NOTE:  don't display message.  Routine is designed to allow for updating the message string to change progress message
         '       however, I want a consistent message throughout the program; therefore, msg is not changed at all and return is not used.
 
-        AddHandler _SSCB.CloseProgress, AddressOf CloseProgressInStatusBar
         ' The value must lie within the bar's Minimum and Maximum, which the designer leaves at
         ' their defaults.
         tspStatus.Value = progress
@@ -167,17 +170,19 @@ Public Class frmSettings1
 
     ''' <summary>
     ''' Progress handling rotates handlers. On start, this handler removes itself and subscribes to
-    ''' Progress, so a second StartProgress has no effect until CloseProgressInStatusBar puts it
-    ''' back.
+    ''' Progress and CloseProgress, so a second StartProgress has no effect until
+    ''' CloseProgressInStatusBar puts it back.
     ''' </summary>
     Private Sub StartProgressInStatusBar(ByVal sender As Object)
         RemoveHandler _SSCB.StartProgress, AddressOf StartProgressInStatusBar
         AddHandler _SSCB.Progress, AddressOf UpdateProgressinStatusBar
+        AddHandler _SSCB.CloseProgress, AddressOf CloseProgressInStatusBar
         Me.tspStatus.Visible = True
     End Sub
     Private Sub CloseProgressInStatusBar(ByVal sender As Object)
         ' This reverses StartProgressInStatusBar: it stops progress updates and re-arms the start
         ' handler for the next run.
+        RemoveHandler _SSCB.CloseProgress, AddressOf CloseProgressInStatusBar
         RemoveHandler _SSCB.Progress, AddressOf UpdateProgressinStatusBar
         AddHandler _SSCB.StartProgress, AddressOf StartProgressInStatusBar
         Me.tspStatus.Visible = False
@@ -237,12 +242,16 @@ Public Class frmSettings1
         ' The toolbar passes the clicked button's Text, so tsbSaveandExit, tsbCancel and
         ' tsbPrintScreen must keep the Text values "SaveandExit", "Cancel" and "PrintScreen". A
         ' button whose Text matches no Case does nothing.
-        Select Case strCommand
-            Case "SaveandExit" : Call cmdSaveandExit()
-            Case "Cancel" : Call cmdCancel()
-            Case "PrintScreen" : Call cmdPrintScreen()
-        End Select
-        pintCentralOn = False
+        Try
+            Select Case strCommand
+                Case "SaveandExit" : Call cmdSaveandExit()
+                Case "Cancel" : Call cmdCancel()
+                Case "PrintScreen" : Call cmdPrintScreen()
+            End Select
+        Finally
+            ' Cleared even when the command throws, so later commands are not dropped.
+            pintCentralOn = False
+        End Try
     End Sub
 
 #Region "Command Buttons"
@@ -339,11 +348,11 @@ Public Class frmSettings1
             TELTANORSystem.TELTANORNetBase.QSSXDSProxy.UpdateSettings()
 
             ' The form closes only after UpdateSettings returns. If any step above throws, the
-            ' catch skips the close and the form stays open.
+            ' catch skips the close, says the settings were not saved and the form stays open.
             Call cmdCancel()
 
         Catch ex As Exception
-
+            DisplayStatus("Settings were not saved: " & ex.Message)
         End Try
 
     End Sub

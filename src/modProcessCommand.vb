@@ -281,7 +281,8 @@ Module modProcessCommand
                                 objDARReceived = objDARReceived.FromString(flddef, EntryPoint._MySocketProxy.ServerDataType)
                                 ' For QDBI the key is SeqNo and the position in this chunk, each
                                 ' padded to four with '0'. SeqNo 7 at position 2 gives "00070002".
-                                If EntryPoint._MySocketProxy.ServerDataType = "QDBI" Then dctDARReceived.Add(CoreRoutines.GetFixedLengthString(objDARReceived.SeqNo, 4, "0"c, False) & CoreRoutines.GetFixedLengthString(x, 4, "0"c, False), objDARReceived) Else dctDARReceived.Add(x.ToString, objDARReceived)
+                                ' Otherwise it is the running record count, unique across chunks.
+                                If EntryPoint._MySocketProxy.ServerDataType = "QDBI" Then dctDARReceived.Add(CoreRoutines.GetFixedLengthString(objDARReceived.SeqNo, 4, "0"c, False) & CoreRoutines.GetFixedLengthString(x, 4, "0"c, False), objDARReceived) Else dctDARReceived.Add(iNumberRecStat.ToString, objDARReceived)
                                 iNumberRecStat = iNumberRecStat + 1
                                 irec = CInt(irec + Val(MH.strRec_Size))
                             Next

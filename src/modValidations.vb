@@ -88,7 +88,7 @@ Module modValidations
             Beep()
             CheckNumeric = True
             booError = True
-        ElseIf Positive And CLng(Value) < 0 Then
+        ElseIf Positive And CDec(Value) < 0 Then
             StatusBarSetMSG(sbr, FieldTitle & " value must be a postive number")
             Beep()
             CheckNumeric = True
@@ -206,11 +206,11 @@ Module modValidations
             If (s Is Nothing OrElse s.Length = 0) Then
                 Return ""
             Else
-                ' Each value goes through Chr, so 44 removes commas. A value Chr rejects ends the
+                ' Each value goes through ChrW, so 44 removes commas. A value ChrW rejects ends the
                 ' loop through the Catch.
                 For i As Integer = asciiValues.GetLowerBound(0) To asciiValues.GetUpperBound(0)
-                    If strTemp.Contains(Chr(asciiValues(i))) Then
-                        strTemp = Replace(strTemp, Chr(asciiValues(i)), "")
+                    If strTemp.Contains(ChrW(asciiValues(i))) Then
+                        strTemp = Replace(strTemp, ChrW(asciiValues(i)), "")
                     End If
                 Next
             End If
@@ -318,9 +318,9 @@ Module modValidations
         End If
 
         dist5 = New TELTANORSystem.Databases.GLDSYS.DISTRICT
-        ' The key is district followed by year, e.g. "05" and "24" give "0524". The same key
-        ' prefixes the class sent to the server.
-        strdistyear = String.Format("{0:00}", lngcurdist) & String.Format("{0:00}", lngcuryear)
+        ' The key is district followed by year, each padded to two digits, e.g. "5" and "24" give
+        ' "0524". The same key prefixes the class sent to the server.
+        strdistyear = String.Format("{0:00}", CInt(lngcurdist)) & String.Format("{0:00}", CInt(lngcuryear))
         If dctDistrict.ContainsKey(strdistyear) Then
             dist5 = CType(dctDistrict.Item(strdistyear), TELTANORSystem.Databases.GLDSYS.DISTRICT)
         Else
@@ -338,7 +338,7 @@ Module modValidations
             strCidtype = "01"
         End If
 
-        If Not PseudoMode Then
+        If Not PseudoMode AndAlso ValidateAccount Then
             If Len(AcctClass) <> dist5.AcctclassLen Then
                 AcctStatusOUT = "Account Class does not contain enough characters" & strLineNo
                 If DisplayError Then
@@ -355,13 +355,13 @@ Module modValidations
                 ' Cleared before each send so ServerResponse waits on this command.
                 ' booValidAcctClass and intAcctStat are read only after it returns True.
                 booServerResponse = False
+                If DisplayError Then
+                    VELLADEX.modValidations.StatusBarSetMSG(sbin, "Validating Acct Class, Please Wait...")
+                End If
+                System.Windows.Forms.Cursor.Current = System.Windows.Forms.Cursors.WaitCursor
+                frmMain.Enabled = False
                 _MySocketProxy.SendCommand(New TELTANORSystem.ConstantsAndStructures.TELTANORDataStructures.ServerCommandInfo(_MySocketProxy.TaskInfo, "18", "02", strCidtype, "Y", strdistyear & AcctClass))
                 If ServerResponse(booServerResponse) Then
-                    If DisplayError Then
-                        VELLADEX.modValidations.StatusBarSetMSG(sbin, "Validating Acct Class, Please Wait...")
-                    End If
-                    System.Windows.Forms.Cursor.Current = System.Windows.Forms.Cursors.WaitCursor
-                    frmMain.Enabled = False
                     If Not booValidAcctClass Then
                         Select Case intAcctStat
                             Case -1
@@ -387,7 +387,7 @@ Module modValidations
                                 Dim intlen2, intstart2 As Integer
                                 Dim strCode As String
                                 If dctMFieldMaster.ContainsKey(Trim(dist5.AcFieldId(intFieldErr))) Then
-                                    strError = CType(dctMFieldMaster.Item(dist5.AcFieldId(intFieldErr)), TELTANORSystem.Databases.GLDSYS.M_FIELD_MASTER).FieldName
+                                    strError = CType(dctMFieldMaster.Item(Trim(dist5.AcFieldId(intFieldErr))), TELTANORSystem.Databases.GLDSYS.M_FIELD_MASTER).FieldName
                                 Else
                                     strError = dist5.AcFieldId(intFieldErr)
                                 End If
@@ -454,7 +454,7 @@ Module modValidations
     Public Function GetAccountByPseudo(ByRef strAccountIn As String, ByRef strDist As String) As String
         Dim strReturn As String
         booServerResponse = False
-        _MySocketProxy.SendCommand(New TELTANORSystem.ConstantsAndStructures.TELTANORDataStructures.ServerCommandInfo(_MySocketProxy.TaskInfo, "18", "03", "00", "Y", String.Format("{0:00}", strDist) & String.Format("{0:00}", TELTANORSystem.TELTANORNetBase.TELTANORClass.UserYear) & strAccountIn))
+        _MySocketProxy.SendCommand(New TELTANORSystem.ConstantsAndStructures.TELTANORDataStructures.ServerCommandInfo(_MySocketProxy.TaskInfo, "18", "03", "00", "Y", String.Format("{0:00}", CInt(strDist)) & String.Format("{0:00}", CInt(TELTANORSystem.TELTANORNetBase.TELTANORClass.UserYear)) & strAccountIn))
         If ServerResponse(booServerResponse) Then
             If booValidAcctClass Then
                 strReturn = strRetAcct
