@@ -110,6 +110,14 @@ Public Class PostReceiptsTests
         rows = Search(False, True, 0)
         Assert.Contains("XR000101/26", rows)
         Assert.DoesNotContain(rows, Function(r) r.StartsWith("AR"))
+
+        ' An object that is not a number is refused, and the window stays usable.
+        OnUi(Sub()
+                 App.Main.ARS020qtxtRcvObject.Text = "AB"
+                 App.Main.mnuSearch.PerformClick()
+             End Sub)
+        Assert.Equal("Invalid Rcv Object", OnUi(Function() App.Main.tslStatus.Text))
+        Assert.True(OnUi(Function() App.Main.Enabled))
     End Sub
 
     <Fact>
@@ -225,6 +233,31 @@ Public Class PostReceiptsTests
         WaitUntil(Function() d.qtxtpDesc.Text = descs.Last AndAlso list.qgrdPostRecs.GetCurrentRow = descs.Count - 1)
         Assert.Equal("Inspect", OnUi(Function() d.tslOption.Text))
         CloseAll(list)
+    End Sub
+
+    <Fact>
+    Public Sub Job9_InspectAndChange_OpenAReceiptStoredWithABlankOverUnderObject()
+        For Each receivable In {Tuple.Create("XR", "090"), Tuple.Create("AR", "150")}
+            For Each mode In {"Inspect", "Change"}
+                Dim list As frmPostReceipts = OpenReceipts(receivable.Item1, receivable.Item2)
+                OnUi(Sub()
+                         Dim key As String = CStr(list.qgrdPostRecs.GetCellValue(C_GPRS_ARR_INDEX, 0))
+                         If receivable.Item1 = "XR" Then
+                             Dim r As TELTANORSystem.Databases.GLDSYS.D_AR_RECEIVED = dctDARReceived(key)
+                             r.ReconOb = ""
+                             dctDARReceived(key) = r
+                         Else
+                             Dim r As TELTANORSystem.Databases.GLDSYS.AR_RECEIVED = dctARReceived(key)
+                             r.ReconOb = ""
+                             dctARReceived(key) = r
+                         End If
+                     End Sub)
+                Dim d As frmPostReceipt = OpenDetail(list, If(mode = "Inspect", list.tsbInspect, list.tsbChange), 0)
+                Assert.Equal(mode, OnUi(Function() d.tslOption.Text))
+                Assert.True(OnUi(Function() d.rdoPartial.Checked))
+                CloseAll(list)
+            Next
+        Next
     End Sub
 
     <Fact>

@@ -72,6 +72,37 @@ Public Class RulesTests
         Assert.Equal("Account Class is blank", run("             ", False, False, 0, "05"))
         Assert.Equal("", sbr.Text)
         Assert.True(OnUi(Function() App.Main.Enabled))
+        ' A one-digit district is padded into the key.
+        Assert.Equal("OK", run("1000001310000", False, True, 0, "5"))
+        ' A segment id held with trailing spaces still finds its field name.
+        Dim ids() As String = CType(dctDistrict("0526"), DISTRICT).AcFieldId
+        Dim id As String = ids(2)
+        Try
+            ids(2) = id & " "
+            Assert.Equal("Account not on file: No such OBJECT (1399) on file", run("1000001399000", False, True, 0, "05"))
+        Finally
+            ids(2) = id
+        End Try
+    End Sub
+
+    <Fact>
+    Public Sub ServerResponse_GivesUpWhenNoReplyComes()
+        App.Start()
+        Dim saved As Integer = ServerTimeoutSeconds
+        Dim never As Boolean = False
+        Dim answer As Boolean = True
+        Dim done As New Threading.ManualResetEventSlim
+        Try
+            ServerTimeoutSeconds = 1
+            Post(Sub()
+                     answer = ServerResponse(never)
+                     done.Set()
+                 End Sub)
+            Assert.True(done.Wait(20000), "ServerResponse did not give up")
+            Assert.False(answer)
+        Finally
+            ServerTimeoutSeconds = saved
+        End Try
     End Sub
 
     <Fact>
@@ -79,6 +110,7 @@ Public Class RulesTests
         App.Start()
         Assert.Equal("05261000001310000", OnUi(Function() GetAccountByPseudo("TUIT", "05")).Trim)
         Assert.Equal("-1", OnUi(Function() GetAccountByPseudo("NOPE", "05")))
+        Assert.Equal("05261000001310000", OnUi(Function() GetAccountByPseudo("TUIT", "5")).Trim)
     End Sub
 
     <Fact>
@@ -175,8 +207,9 @@ Public Class RulesTests
                      dctDARReceived("stale") = Nothing
                      Feed(Header("55", "01", "01"), "")
                      Feed(Header("55", "01", "02", , "2", CStr(xr(1).Length)), xr(1) & xr(2))
+                     Feed(Header("55", "01", "02", , "1", CStr(xr(1).Length)), xr(3))
                      Feed(Header("55", "01", "03"), "")
-                     Assert.Equal({"0", "1"}, dctDARReceived.Keys.ToArray())
+                     Assert.Equal({"0", "1", "2"}, dctDARReceived.Keys.ToArray())
                      Assert.True(booValidRecord)
                      Feed(Header("56", "01", "01"), "")
                      Feed(Header("56", "01", "02", , "2", CStr(ar(1).Length)), ar(1) & ar(2))

@@ -1,6 +1,8 @@
 Imports System.ComponentModel
 Imports System.IO
 Imports System.Reflection
+Imports TELTANORSystem.TELTANORNetBase
+Imports TELTANORSystem.Databases.GLDSYS
 Imports Xunit
 
 ''' <summary>Issue 8: the Set Up Receivables tab (ARS010) and frmArSetup, driven as a user drives them.</summary>
@@ -75,6 +77,12 @@ Public Class SetUpReceivablesTests
         Return OnUi(Function() f.tslStatus.Text)
     End Function
 
+    ''' <summary>Waits until the window's command (its cmdCentral) has run to its end.</summary>
+    Private Sub WaitForCommand(ByVal f As frmArSetup)
+        Dim busy As FieldInfo = GetType(frmArSetup).GetFields(BindingFlags.Instance Or BindingFlags.NonPublic).First(Function(x) x.Name.EndsWith("$blnIsCommandRunning"))
+        WaitUntil(Function() Not CBool(busy.GetValue(f)))
+    End Sub
+
     Private Function Stored(ByVal type As String, ByVal no As String) As String
         Return File.ReadAllLines(Path.Combine(App.Server.WorkDir, "D_AR_EXPECTED.txt")).FirstOrDefault(Function(l) l.StartsWith("0526" & no & type))
     End Function
@@ -112,6 +120,15 @@ Public Class SetUpReceivablesTests
         Search(Range("000990", "000999"))
         Assert.Empty(Rows())
         Assert.Equal("0 0.00", OnUi(Function() m.ARS010qnbrEstablishedRecs.Text & " " & m.ARS010qmnyTotal.Text))
+        ' A record whose object is not a number is reported, not dropped in silence.
+        Search(Range("000101", "000102"))
+        OnUi(Sub()
+                 m.tslStatus.Text = ""
+                 arrDARExpected010(1).GlOb = "ABC"
+                 m.LoadARSetUpGrid()
+             End Sub)
+        Assert.StartsWith("Error loading the grid: ", OnUi(Function() m.tslStatus.Text))
+        Assert.Equal({"XR000101"}, Rows())
     End Sub
 
     <Fact>
@@ -121,6 +138,7 @@ Public Class SetUpReceivablesTests
                                                                     End Sub))
         Assert.Equal("'To' number cannot be less than 'From' number", Search(Range("000102", "000101")))
         Assert.Equal("'From' number must be entered if 'To' number is entered", Search(Range("", "000101")))
+        Assert.Equal("Invalid Rcv Object", Search(Sub() m.ARS010qtxtRcvObject.Text = "AB"))
         ' From alone searches that one number.
         Search(Range("000102", ""))
         Assert.Equal({"XR000102"}, Rows())
@@ -225,8 +243,34 @@ Public Class SetUpReceivablesTests
         check(Sub() f.qtxtReference.Text = "AB1", "Invalid value for Field")
         check(Sub() f.qtxtRecNum.Text = "201", "This record already exists")
         check(Sub() f.qtxtRcvObject.Text = "0901", "Cannot be a Cash or Control Object")
+        ' Leaving an object that is not a number keeps the text for the checks.
+        OnUi(Sub()
+                 f.qtxtRcvObject.Text = "AB"
+                 Raise(f.qtxtRcvObject, "OnLostFocus", EventArgs.Empty)
+             End Sub)
+        Assert.Equal("AB", OnUi(Function() f.qtxtRcvObject.Text))
         OnUi(Sub() f.qtxtRcvObject.Text = "0153")
         Assert.DoesNotContain("T8 REFUSED", File.ReadAllText(Path.Combine(App.Server.WorkDir, "D_AR_EXPECTED.txt")))
+    End Sub
+
+    <Fact>
+    Public Sub Add_WhenNoNumberCanBeTaken_SaveAndExitSaysSoAndKeepsTheEntry()
+        Dim f As frmArSetup = OpenAdd()
+        FillAr(f, "", "1000001910001", "T8 NO NUMBER")
+        ' Auto-numbering turned off after the form took *NEW*.
+        Dim saved As IMasterfileRetriever = dctProgramOption("05ARS010")
+        Dim off As PROGRAM_OPTION = CType(saved, PROGRAM_OPTION)
+        off.Data = "NN" & off.Data.Substring(2)
+        Try
+            dctProgramOption("05ARS010") = off
+            Assert.Equal("Error occurred attemping to create Odometer", Save(f, f.tsbSaveandExit))
+            WaitForCommand(f)
+        Finally
+            dctProgramOption("05ARS010") = saved
+        End Try
+        Assert.True(OnUi(Function() f.Visible))
+        Assert.Equal("*NEW*", OnUi(Function() f.qtxtRecNum.Text))
+        Assert.DoesNotContain("T8 NO NUMBER", File.ReadAllText(Path.Combine(App.Server.WorkDir, "D_AR_EXPECTED.txt")))
     End Sub
 
     Private Sub AddAr(ByVal no As String, ByVal desc As String)
@@ -348,6 +392,54 @@ Public Class SetUpReceivablesTests
         Dim s As frmSettings1 = WaitForForm(Of frmSettings1)()
         ClickTool(s.tsbPrintScreen)
         WaitUntil(Function() printed("frmSettings1"))
+    End Sub
+
+    <Fact>
+    Public Sub PrintScreen_AFailedPrintLeavesEachWindowsCommandsWorking()
+        Dim saved As String = TELTANORGlobal.CmdLineDictionary("PRINTDIR")
+        Try
+            ' No printer to be had: the print folder cannot be made under a file. Each window's next
+            ' command must still run.
+            TELTANORGlobal.CmdLineDictionary("PRINTDIR") = Path.Combine(GetType(ServerProcess).Assembly.Location, "print")
+            ClickTool(m.tsbPrintScreen)
+            ClickTool(m.tsbChange)
+            WaitUntil(Function() m.tspOption.Text = "Change")
+            Dim f As frmArSetup = OpenAdd()
+            ClickTool(f.tsbPrintScreen)
+            ClickTool(f.tsbCancel)
+            WaitUntil(Function() Not f.Visible)
+            Post(Sub() m.mnuSettings.PerformClick())
+            Dim s As frmSettings1 = WaitForForm(Of frmSettings1)()
+            ClickTool(s.tsbPrintScreen)
+            ClickTool(s.tsbCancel)
+            WaitUntil(Function() Not s.Visible)
+        Finally
+            TELTANORGlobal.CmdLineDictionary("PRINTDIR") = saved
+        End Try
+    End Sub
+
+    <Fact>
+    Public Sub ProgressRuns_LeaveEachWindowOneStartHandlerAndNoOther()
+        Dim count = Function(name As String, target As Form) As Integer
+                        Dim handlers = CType(GetType(MyServerStatusCallBack).GetField(name & "Event", BindingFlags.Instance Or BindingFlags.NonPublic).GetValue(EntryPoint._SSCB), [Delegate])
+                        Return If(handlers Is Nothing, 0, handlers.GetInvocationList().Count(Function(h) h.Target Is target))
+                    End Function
+        Dim twoRuns = Sub(target As Form)
+                          For run As Integer = 1 To 2
+                              OnUi(Sub()
+                                       EntryPoint._SSCB.NotifyStartProgress(Nothing)
+                                       EntryPoint._SSCB.NotifyProgress(Nothing, 10, "")
+                                       EntryPoint._SSCB.NotifyProgress(Nothing, 20, "")
+                                       EntryPoint._SSCB.NotifyCloseProgress(Nothing)
+                                   End Sub)
+                          Next
+                          Assert.Equal({1, 0, 0}, {"StartProgress", "Progress", "CloseProgress"}.Select(Function(n) OnUi(Function() count(n, target))).ToArray())
+                      End Sub
+        twoRuns(OpenAdd())
+        CloseDialogs()
+        Post(Sub() m.mnuSettings.PerformClick())
+        twoRuns(WaitForForm(Of frmSettings1)())
+        CloseDialogs()
     End Sub
 
     <Fact>
