@@ -189,6 +189,13 @@ Partial Public Class frmPostReceipt
 		
 		X.ReturnPostReceipt(pStatein, aobjDARReceivedAdd)
 		UpdateTotals()
+		' In Change the saved line stays backed out of the totals, as LoadParms shows it, so the
+		' over/under of a Final is what remains less this line.
+		If pStatein = OptionType.Change Then
+			Dim decLine As Decimal = If(pARTypein = "XR", pobjDARReceived.Amount, pobjARReceived.Amount)
+			CType(qmnyRecsToDate, System.Windows.Forms.TextBox).Text = String.Format("{0:###,###,##0.00}", CDec(CType(qmnyRecsToDate, System.Windows.Forms.TextBox).Text) - decLine)
+			CType(qmnyRemaining, System.Windows.Forms.TextBox).Text = String.Format("{0:###,###,##0.00}", CDec(CType(qmnyRemaining, System.Windows.Forms.TextBox).Text) + decLine)
+		End If
 		' A final posting locks the entry into Inspect. Only Prev/Next stay usable, and the
 		' owner's Add/Change/Delete are disabled.
 		If rdoFinal.Checked Then

@@ -204,6 +204,7 @@ Public Class PostReceiptsTests
         d = OpenDetail(list, list.tsbChange, last)
         Assert.Equal("Change", OnUi(Function() d.tslOption.Text))
         Assert.Equal("TO CHANGE", OnUi(Function() d.qtxtpDesc.Text))
+        Dim remaining As Decimal = Amount(OnUi(Function() d.qmnyRemaining.Text))
         OnUi(Sub() d.lblAuditData.Text = "")
         Type(d, "25", "CHANGED")
         Assert.Contains("changed", Run(d, d.tsbSaveandStay))
@@ -211,6 +212,10 @@ Public Class PostReceiptsTests
         Assert.EndsWith("Audit ID: ARCLERK", OnUi(Function() d.lblAuditData.Text).TrimEnd)
         WaitUntil(Function() CStr(list.qgrdPostRecs.Rows(last).Cells(C_GPRS_DESC).Value) = "CHANGED")
         Assert.Equal("25.00", OnUi(Function() CStr(list.qgrdPostRecs.Rows(last).Cells(C_GPRS_AMOUNT_REC).Value)))
+        ' The saved line stays out of the totals, so Final's over/under is what remains less it.
+        Assert.Equal(remaining, Amount(OnUi(Function() d.qmnyRemaining.Text)))
+        OnUi(Sub() d.rdoFinal.PerformClick())
+        Assert.Equal(String.Format("{0:#,##0.00}", remaining - 25D), OnUi(Function() d.qmnypOUAmount.Text))
         CloseAll(list)
     End Sub
 
