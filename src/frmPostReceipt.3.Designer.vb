@@ -1,4 +1,0 @@
-Partial Class frmPostReceipt
-    Inherits System.Windows.Forms.Form
-
-End Class
