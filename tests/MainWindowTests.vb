@@ -3,7 +3,8 @@ Imports System.Threading
 Imports TELTANORSystem.TELTANORNetBase
 Imports Xunit
 
-''' <summary>The main window's jobs (1, 10, 11, 15, 16, 19, 20), through the program as EntryPoint starts it.</summary>
+''' <summary>The main window: start, command states, clear selection, the settings window, settings kept on exit, the
+''' status bar menu and the server's messages, through the program as EntryPoint starts it.</summary>
 Public Class MainWindowTests
 
     Public Sub New()

@@ -2,7 +2,8 @@ Imports System.IO
 Imports System.Reflection
 Imports Xunit
 
-''' <summary>Issue 9, Post Receipts: jobs 7, 8 and 9 (frmPostReceipts and frmPostReceipt), and 14 on frmPostReceipt.</summary>
+''' <summary>Post Receipts: the tab's search and quick search, posting through frmPostReceipts and frmPostReceipt, and the
+''' print screen of frmPostReceipt.</summary>
 Public Class PostReceiptsTests
     Implements IDisposable
 
@@ -92,10 +93,10 @@ Public Class PostReceiptsTests
         Return OnUi(Function() list.qgrdPostRecs.Rows.Cast(Of DataGridViewRow).Sum(Function(r) CDec(r.Cells(C_GPRS_AMOUNT_REC).Value)))
     End Function
 
-    ' ---- one test a job ----
+    ' ---- the commands, as a user gives them ----
 
     <Fact>
-    Public Sub Job7_PostTab_SearchFindsReceivablesByTypeAndYearsBack()
+    Public Sub PostTab_SearchFindsReceivablesByTypeAndYearsBack()
         Dim rows As List(Of String) = Search(True, True, 0)
         Assert.Contains("XR000101/26", rows)
         Assert.Contains("XR000090/25", rows)
@@ -121,7 +122,7 @@ Public Class PostReceiptsTests
     End Sub
 
     <Fact>
-    Public Sub Job8_QuickSearchByNumber_OpensTheReceiptsWindow_XRAndAR()
+    Public Sub QuickSearchByNumber_OpensTheReceiptsWindow_XRAndAR()
         Dim list As frmPostReceipts = OpenReceipts("XR", "101")
         Assert.Equal("000101 XR 125,000.00", OnUi(Function() list.txtRecNum.Text & " " & list.txtType.Text & " " & list.txtAmount.Text))
         Assert.Equal("FIRST HALF COLLECTIONS", OnUi(Function() CStr(list.qgrdPostRecs.Rows(0).Cells(C_GPRS_DESC).Value)))
@@ -137,7 +138,7 @@ Public Class PostReceiptsTests
     End Sub
 
     <Fact>
-    Public Sub Job9_XR_AddPartialThenFinal_TotalsUpdateAndFinalSwitchesToInspect()
+    Public Sub XR_AddPartialThenFinal_TotalsUpdateAndFinalSwitchesToInspect()
         Dim list As frmPostReceipts = OpenReceipts("XR", "102")
         Dim rows As Integer = OnUi(Function() list.qgrdPostRecs.RowCount)
         Dim remaining As Decimal = Amount(OnUi(Function() list.txtRemaining.Text))
@@ -169,7 +170,7 @@ Public Class PostReceiptsTests
     End Sub
 
     <Fact>
-    Public Sub Job9_AR_FinalReceipt_PostsTheOverUnderToTheFundBalanceObject()
+    Public Sub AR_FinalReceipt_PostsTheOverUnderToTheFundBalanceObject()
         Dim accounts As String = Path.Combine(App.Server.WorkDir, "accounts.txt")
         Dim list As frmPostReceipts = OpenReceipts("AR", "201")
         Dim remaining As Decimal = Amount(OnUi(Function() list.txtRemaining.Text))
@@ -193,7 +194,7 @@ Public Class PostReceiptsTests
     End Function
 
     <Fact>
-    Public Sub Job9_ChangeAReceipt_TheReplyRecordUpdatesTheAuditLine()
+    Public Sub ChangeAReceipt_TheReplyRecordUpdatesTheAuditLine()
         Dim list As frmPostReceipts = OpenReceipts("AR", "202")
         Dim d As frmPostReceipt = OpenDetail(list, list.tsbAdd)
         Type(d, "10", "TO CHANGE")
@@ -220,7 +221,7 @@ Public Class PostReceiptsTests
     End Sub
 
     <Fact>
-    Public Sub Job9_InspectShowsNothingEditable_PrevAndNextMoveThroughTheList()
+    Public Sub InspectShowsNothingEditable_PrevAndNextMoveThroughTheList()
         Dim list As frmPostReceipts = OpenReceipts("XR", "090")
         Dim descs As List(Of String) = OnUi(Function() list.qgrdPostRecs.Rows.Cast(Of DataGridViewRow).Select(Function(r) CStr(r.Cells(C_GPRS_DESC).Value)).ToList())
         Assert.True(descs.Count >= 2)
@@ -241,7 +242,7 @@ Public Class PostReceiptsTests
     End Sub
 
     <Fact>
-    Public Sub Job9_InspectAndChange_OpenAReceiptStoredWithABlankOverUnderObject()
+    Public Sub InspectAndChange_OpenAReceiptStoredWithABlankOverUnderObject()
         For Each receivable In {Tuple.Create("XR", "090"), Tuple.Create("AR", "150")}
             For Each mode In {"Inspect", "Change"}
                 Dim list As frmPostReceipts = OpenReceipts(receivable.Item1, receivable.Item2)
@@ -266,7 +267,7 @@ Public Class PostReceiptsTests
     End Sub
 
     <Fact>
-    Public Sub Job9_DeleteAReceipt_AsksAndRemovesTheLine()
+    Public Sub DeleteAReceipt_AsksAndRemovesTheLine()
         Dim list As frmPostReceipts = OpenReceipts("XR", "103")
         Dim d As frmPostReceipt = OpenDetail(list, list.tsbAdd)
         Type(d, "50", "TO DELETE")
@@ -286,7 +287,7 @@ Public Class PostReceiptsTests
     End Sub
 
     <Fact>
-    Public Sub Job9_CancelOnAChangedReceipt_AsksBeforeLeaving()
+    Public Sub CancelOnAChangedReceipt_AsksBeforeLeaving()
         Dim list As frmPostReceipts = OpenReceipts("XR", "101")
         Dim d As frmPostReceipt = OpenDetail(list, list.tsbAdd)
         Type(d, "12", "NOT SAVED")
@@ -301,7 +302,7 @@ Public Class PostReceiptsTests
     End Sub
 
     <Fact>
-    Public Sub Job14_PrintScreen_SavesAnImageOfTheReceiptWindow()
+    Public Sub PrintScreen_SavesAnImageOfTheReceiptWindow()
         Dim folder As String = Path.Combine(App.Server.WorkDir, "print")
         Dim list As frmPostReceipts = OpenReceipts("XR", "101")
         Dim d As frmPostReceipt = OpenDetail(list, list.tsbInspect, 0)
@@ -312,7 +313,7 @@ Public Class PostReceiptsTests
         CloseAll(list)
     End Sub
 
-    ' ---- the rules the jobs rest on ----
+    ' ---- the rules the commands rest on ----
 
     <Fact>
     Public Sub Checks_DateAmountAndOverUnderObject_RefuseTheSave()

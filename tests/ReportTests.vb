@@ -1,7 +1,7 @@
 Imports System.IO
 Imports Xunit
 
-''' <summary>Job 12: Report starts the report program with the criteria of the selected tab.</summary>
+''' <summary>Report starts the report program with the criteria of the selected tab.</summary>
 Public Class ReportTests
 
     Public Sub New()

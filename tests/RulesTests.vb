@@ -2,7 +2,7 @@ Imports Xunit
 Imports TELTANORSystem.Databases.GLDSYS
 Imports MH = TELTANORSystem.TELTANORNetBase.TELTANORSocketProxy.MessageHeaderNET
 
-''' <summary>Rules the jobs rest on: modValidations, Generic and modProcessCommand.</summary>
+''' <summary>The rules of modValidations, Generic and modProcessCommand that the windows rest on.</summary>
 Public Class RulesTests
 
     Public Sub New()

@@ -5,7 +5,7 @@ Imports TELTANORSystem.TELTANORNetBase
 Imports TELTANORSystem.Databases.GLDSYS
 Imports Xunit
 
-''' <summary>Issue 8: the Set Up Receivables tab (ARS010) and frmArSetup, driven as a user drives them.</summary>
+''' <summary>The Set Up Receivables tab (ARS010) and frmArSetup, driven as a user drives them.</summary>
 Public Class SetUpReceivablesTests
 
     Private ReadOnly m As frmMain

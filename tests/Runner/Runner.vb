@@ -1,4 +1,4 @@
-' Test helper: runs the program in a process of its own, for the tests whose job ends the process
+' Test helper: runs the program in a process of its own, for the tests in which the program ends its own process
 ' (Exit, the control centre's terminate, a district/year not on file) or signs on as another user.
 ' Usage: VELLADEX.TestRunner SCENARIO PORT SID PRINTDIR; it reports on standard output.
 Imports System.Threading
