@@ -482,11 +482,11 @@ LoadARSetUpGrid_Exit:
     Private Sub cmdCentral(ByVal strCommand As String)
         ' A Static local acts as a re-entrancy guard shared by all commands. A command raised
         ' while another is still running is dropped, not queued.
-        Static OneTimeOnly As Boolean
+        Static blnIsCommandRunning As Boolean
 
         ' The flag is cleared once the called routine returns or throws.
-        If OneTimeOnly = True Then Exit Sub
-        OneTimeOnly = True
+        If blnIsCommandRunning = True Then Exit Sub
+        blnIsCommandRunning = True
 
         ' Command names not listed here do nothing.
         Try
@@ -502,7 +502,7 @@ LoadARSetUpGrid_Exit:
                 Case "PrintScreen" : cmdPrintScreen()
             End Select
         Finally
-            OneTimeOnly = False
+            blnIsCommandRunning = False
         End Try
 
     End Sub
