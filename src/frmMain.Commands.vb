@@ -41,9 +41,9 @@ Partial Public Class frmMain
                 If IsNumeric(ARS010qtxtFromRecNum.Text) AndAlso IsNumeric(ARS010qtxtToRecNum.Text) Then
                     ' IsNumeric also accepts text such as "1.5", so the numbers are compared as
                     ' shown, decimals included.
-                    Dim intFrom As Decimal = CDec(ARS010qtxtFromRecNum.Text)
-                    Dim intTo As Decimal = CDec(ARS010qtxtToRecNum.Text)
-                    If intTo < intFrom Then
+                    Dim decFrom As Decimal = CDec(ARS010qtxtFromRecNum.Text)
+                    Dim decTo As Decimal = CDec(ARS010qtxtToRecNum.Text)
+                    If decTo < decFrom Then
                         DisplayStatus("'To' number cannot be less than 'From' number")
                         ARS010qtxtToRecNum.Focus()
                         booError = True
@@ -72,9 +72,9 @@ Partial Public Class frmMain
                     booError = False
                 End If
                 If IsNumeric(ARS020qtxtFromRecNum.Text) AndAlso IsNumeric(ARS020qtxtToRecNum.Text) Then
-                    Dim intFrom As Decimal = CDec(ARS020qtxtFromRecNum.Text)
-                    Dim intTo As Decimal = CDec(ARS020qtxtToRecNum.Text)
-                    If intTo < intFrom Then
+                    Dim decFrom As Decimal = CDec(ARS020qtxtFromRecNum.Text)
+                    Dim decTo As Decimal = CDec(ARS020qtxtToRecNum.Text)
+                    If decTo < decFrom Then
                         DisplayStatus("Receivable 'To' number cannot be less than 'From' number")
                         ARS020qtxtToRecNum.Focus()
                         booError = True
@@ -475,8 +475,8 @@ Partial Public Class frmMain
 
         End If
 
-        Dim strEXEFileArguments As String
-        strEXEFileArguments = TELTANORGlobal.TELTANORPathEXE
+        Dim strEXEPath As String
+        strEXEPath = TELTANORGlobal.TELTANORPathEXE
         Dim strCriteria As String
         Dim strServerName = " SERVER=" & TELTANORStartup.ClientSocket.Server
         Dim strPort = ", PORT=" & TELTANORStartup.ClientSocket.Port
@@ -493,7 +493,7 @@ Partial Public Class frmMain
 
         ' The executable path is quoted so spaces in the install folder are allowed. Passing False
         ' means Shell returns at once without waiting for the report program to exit.
-        Shell("""" & IO.Path.Combine(strEXEFileArguments, "TELTANORControlCenter", "TELTANORReportsFIN.exe") & """" _
+        Shell("""" & IO.Path.Combine(strEXEPath, "TELTANORControlCenter", "TELTANORReportsFIN.exe") & """" _
                       & strCriteria, AppWinStyle.MinimizedFocus, False)
 
     End Sub

@@ -267,7 +267,7 @@ Partial Public Class frmMain
     Friend Sub LoadARSetUpGrid()
         Dim intCounter As Integer
 
-        Dim dblTotalAmount As Decimal
+        Dim decTotalAmount As Decimal
         Dim intRec As Integer
         Dim intTotalRecords As Integer
         Dim obRow As DataGridViewRow
@@ -275,7 +275,7 @@ Partial Public Class frmMain
 
         Dim Columns() As String
 
-        dblTotalAmount = 0.0#
+        decTotalAmount = 0.0#
 
         intTotalRecords = 0
 
@@ -320,7 +320,7 @@ Partial Public Class frmMain
                         ' For example, 1234567.5 shows as "1,234,567.50" and 0 shows as
                         ' "0.00".
                         Columns(C_GARS10_AMOUNT) = Format(arrDARExpected010(intCounter).Amount, "##,###,##0.00")
-                        dblTotalAmount += arrDARExpected010(intCounter).Amount
+                        decTotalAmount += arrDARExpected010(intCounter).Amount
                         intTotalRecords += 1
                         ' Filler is trimmed only for this test. Only XR rows show Yes or No
                         ' for Kind "1"; every other type shows N/A.
@@ -380,7 +380,7 @@ Partial Public Class frmMain
                     ' Quick mode still counts and totals every record in the array, not only
                     ' the updated row.
                     ARS010qnbrEstablishedRecs.Text() = CStr(intTotalRecords)
-                    ARS010qmnyTotal.Text() = String.Format("{0:###,###,##0.00}", dblTotalAmount)
+                    ARS010qmnyTotal.Text() = String.Format("{0:###,###,##0.00}", decTotalAmount)
 
                 Case "ARS020"
                     If QuickChange = False And QuickSearch = False Then     ' just add to the grid, else modify record
@@ -413,7 +413,7 @@ Partial Public Class frmMain
                             Columns(C_GARS20_ACCT) = ARS020qactAccount.FormatAcct(arrDARExpected020(intCounter).Acctclass)
                             Columns(C_GARS20_DESC) = arrDARExpected020(intCounter).Desc
                             Columns(C_GARS20_AMOUNT) = Format(arrDARExpected020(intCounter).Amount, "##,###,##0.00")
-                            dblTotalAmount += arrDARExpected020(intCounter).Amount
+                            decTotalAmount += arrDARExpected020(intCounter).Amount
                             intTotalRecords += 1
                             If arrDARExpected020(intCounter).Filler.Trim = "XR" Then
                                 If arrDARExpected020(intCounter).Kind = "1" Then
@@ -461,7 +461,7 @@ Partial Public Class frmMain
                         ARS020qgrdPostRecs.SortByColumn(C_GARS20_TYPE, SortOrder.None)
 
                         ARS020qnbrEstablishedRecs.Text() = CStr(intTotalRecords)
-                        ARS020qmnyTotal.Text() = String.Format("{0:###,###,##0.00}", dblTotalAmount)
+                        ARS020qmnyTotal.Text() = String.Format("{0:###,###,##0.00}", decTotalAmount)
 
                     End If
 
