@@ -427,7 +427,7 @@ Partial Public Class frmMain
         Dim strDatePar = ", fromdate="
         Dim strDateParT = ", todate="
 
-        If SSTMain.SelectedIndex = 0 Then 'account searches
+        If SSTMain.SelectedIndex = TAB_ARS010 Then 'account searches
             strInputFile = "ARS100"
             strRecPar &= ARS010qtxtFromRecNum.Text
             strRecParT &= ARS010qtxtToRecNum.Text
@@ -452,7 +452,7 @@ Partial Public Class frmMain
                 MessageBox.Show("From Date cannot be greater than To Date")
                 Exit Sub
             End If
-        ElseIf SSTMain.SelectedIndex = 1 Then 'function searches
+        ElseIf SSTMain.SelectedIndex = TAB_ARS020 Then 'function searches
             strInputFile = "ARS200"
             strRecPar &= ARS020qtxtFromRecNum.Text
             strRecParT &= ARS020qtxtToRecNum.Text

@@ -139,10 +139,10 @@ Partial Public Class frmMain
         CanDeleteARS(_canDeleteARS010, _canDeleteARS011, _canDeleteARS020, _canDeleteARS021)
         CanInspectARS(_canInspectARS010, _canInspectARS011, _canInspectARS020, _canInspectARS021)
 
-        ' States 3 and anything else change no command, so each button keeps whatever the last
+        ' Delete and any other state change no command, so each button keeps whatever the last
         ' state set.
         Select Case intStatein
-            Case 4
+            Case OptionType.Inspect
                 tsbInspect.Enabled = False
                 mnuInspect.Enabled = False
 
@@ -173,12 +173,12 @@ Partial Public Class frmMain
                     mnuDelete.Enabled = False
                 End If
 
-                ' In state 4 the set-up grid is read-only, whatever the command rights.
+                ' In Inspect state the set-up grid is read-only, whatever the command rights.
                 ARS010qgrdSetUp.Editable = False
 
-            ' In state 2 add, change and delete are always off whatever the user's rights,
+            ' In Change state add, change and delete are always off whatever the user's rights,
             ' while inspect is on.
-            Case 2
+            Case OptionType.Change
                 tsbInspect.Enabled = True
                 mnuInspect.Enabled = True
 
@@ -198,8 +198,8 @@ Partial Public Class frmMain
                    TELTANORGlobal.GlobalWriteAccess Then
                 End If
 
-            ' State 1 leaves report and search as the previous state left them.
-            Case 1
+            ' Add state leaves report and search as the previous state left them.
+            Case OptionType.Add
                 tsbAdd.Enabled = False
                 mnuAdd.Enabled = False
 
@@ -212,7 +212,7 @@ Partial Public Class frmMain
                 tsbInspect.Enabled = True
                 mnuInspect.Enabled = True
 
-            Case 3
+            Case OptionType.Delete
                 ' safe run-time values initialized controlled by XML
             Case Else
 
