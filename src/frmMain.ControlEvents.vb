@@ -351,7 +351,6 @@ Partial Public Class frmMain
 
     End Sub
     Private Sub ARS020qgrdPostRecs_CellDoubleClick(ByVal sender As Object, ByVal e As System.Windows.Forms.DataGridViewCellEventArgs) Handles ARS020qgrdPostRecs.CellDoubleClick
-        Dim iRow As Integer = ARS020qgrdPostRecs.GetCurrentRow
         ChangePostReceipts(e.RowIndex)
     End Sub
     Private Sub ARS020qgrdPostRecs_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles ARS020qgrdPostRecs.KeyDown

@@ -8,8 +8,6 @@ Partial Public Class frmMain
     Inherits System.Windows.Forms.Form
     Implements ITerminator
 
-    Private d As Boolean
-
 
 #Region " Populate ARS010 Arrays"
 
@@ -273,7 +271,6 @@ Partial Public Class frmMain
     ''' </summary>
     Private Sub ChangeExpectedReceivables(ByVal RowIndex As Integer)
         Dim tmpFormType As String
-        Dim tmpOption As OptionType = OptionType.Change
         Dim objArExpected As D_AR_EXPECTED
         Dim intCurrentRow As Integer
 
