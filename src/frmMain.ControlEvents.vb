@@ -27,15 +27,12 @@ Partial Public Class frmMain
 
     Friend Sub GetAppDates()
 
-        Dim s As ToolStripStatusLabel
         Dim yp As String
 
 
         booServerResponse = False
         _MySocketProxy.SendCommand(New ServerCommandInfo(_MySocketProxy.TaskInfo, "36", "01", "00", "N", UserYear))
-        s = Me.tslStatus
-        Call StatusBarSetMSG(s, "Retrieving Application Dates, Please Wait...")
-        Me.tslStatus = s
+        Call StatusBarSetMSG(Me.tslStatus, "Retrieving Application Dates, Please Wait...")
         If ServerResponse(booServerResponse) = True Then
             If booValidRecord Then
                 ' Substring throws on a reply shorter than 26 characters. Only the fiscal year
@@ -62,9 +59,7 @@ Partial Public Class frmMain
                 If IsDate(yp) Then AppDateCurFY.fy_date_end = CDate(strRetMsg.Substring(22, 2) & "/" & strRetMsg.Substring(24, 2) & "/" & strRetMsg.Substring(18, 4))
             End If
         End If
-        s = Me.tslStatus
-        Call StatusBarClearMsg(s)
-        Me.tslStatus = s
+        Call StatusBarClearMsg(Me.tslStatus)
     End Sub
     Public Sub TerminateApplication(ByVal sender As Object, ByVal reason As String) Implements ITerminator.TerminateApplication
         ' Ends the process at once with exit code 0, whatever the reason given. Form closing
@@ -203,8 +198,7 @@ Partial Public Class frmMain
 
     End Sub
     Private Sub ARS010qgrdSetUp_DblClickdataRow() Handles ARS010qgrdSetUp.DblClickdataRow
-        Dim iRow As Integer = ARS010qgrdSetUp.GetCurrentRow
-        ChangeExpectedReceivables(iRow)
+        ChangeExpectedReceivables(ARS010qgrdSetUp.GetCurrentRow)
     End Sub
     Private Sub ARS010qgrdSetUp_EnterKeyPressed(ByVal RowNumber As Integer, ByVal ColumnNumber As Integer) Handles ARS010qgrdSetUp.EnterKeyPressed
         ChangeExpectedReceivables(RowNumber)
@@ -214,8 +208,7 @@ Partial Public Class frmMain
             ' Suppressing the key keeps the grid from moving to the next row on Enter, so the
             ' current row is the one opened.
             e.SuppressKeyPress = True
-            Dim iRow As Integer = ARS010qgrdSetUp.GetCurrentRow
-            ChangeExpectedReceivables(iRow)
+            ChangeExpectedReceivables(ARS010qgrdSetUp.GetCurrentRow)
         End If
     End Sub
     Private Sub ARS010qgrdSetUp_RowPostPaint(ByVal sender As Object, ByVal e As System.Windows.Forms.DataGridViewRowPostPaintEventArgs) Handles ARS010qgrdSetUp.RowPostPaint
@@ -301,13 +294,9 @@ Partial Public Class frmMain
         Application.DoEvents()
     End Sub
     Private Sub UpdateClipText(ByVal clipText As String)
-        Dim s As String
-
-        s = strGLSource
-
         ' strGLSource was set by whichever RequestLookUp handler ran last. It decides which
         ' account box receives the returned text; any other value drops the text.
-        Select Case s
+        Select Case strGLSource
             Case "ARS010"
                 ' PseudoMode is switched off before ClipText is assigned, so the text lands in
                 ' normal account mode.
@@ -358,8 +347,7 @@ Partial Public Class frmMain
             ' Suppressing the key keeps the grid on the current row so that row is the one
             ' changed.
             e.SuppressKeyPress = True
-            Dim iRow As Integer = ARS020qgrdPostRecs.GetCurrentRow
-            ChangePostReceipts(iRow)
+            ChangePostReceipts(ARS020qgrdPostRecs.GetCurrentRow)
         End If
 
     End Sub

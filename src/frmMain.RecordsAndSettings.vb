@@ -202,8 +202,6 @@ Partial Public Class frmMain
         Dim intIndex As Integer
         Dim tmpFormType As String
 
-        Dim tmpOption As OptionType = OptionType.Add
-
         Try
             ' A missing or empty array becomes a single slot. Otherwise the array grows by one and
             ' the new entry takes the last index.
@@ -254,7 +252,7 @@ Partial Public Class frmMain
 
 
         Dim frmChildForm As New frmArSetup
-        frmChildForm.LoadParms(tmpOption, tmpFormType, arrDARExpected010(intIndex))
+        frmChildForm.LoadParms(OptionType.Add, tmpFormType, arrDARExpected010(intIndex))
         frmChildForm.ShowDialog()
         frmChildForm.Dispose()
 
