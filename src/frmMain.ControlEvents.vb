@@ -27,7 +27,7 @@ Partial Public Class frmMain
 
     Friend Sub GetAppDates()
 
-        Dim yp As String
+        Dim strDate As String
 
 
         booServerResponse = False
@@ -46,17 +46,17 @@ Partial Public Class frmMain
                 ' offset 2 is the application date, offset 10 the fiscal year start, offset 18
                 ' its end. Each is rebuilt as month/day/year, so "0120240915" gives fy_no 1
                 ' and "09/15/2024".
-                yp = (strRetMsg.Substring(6, 2) & "/" & strRetMsg.Substring(8, 2) & "/" & strRetMsg.Substring(2, 4))
-                If IsDate(yp) Then AppDateCurFY.App_date = CDate(yp)
+                strDate = (strRetMsg.Substring(6, 2) & "/" & strRetMsg.Substring(8, 2) & "/" & strRetMsg.Substring(2, 4))
+                If IsDate(strDate) Then AppDateCurFY.App_date = CDate(strDate)
 
                 ' Mid is 1-based, so Mid(strRetMsg, 15, 2) reads the same characters as
                 ' Substring(14, 2). The IsDate test and the CDate conversion look at the same
                 ' field.
-                yp = (Mid(strRetMsg, 15, 2) & "/" & Mid(strRetMsg, 17, 2) & "/" & Mid(strRetMsg, 11, 4))
-                If IsDate(yp) Then AppDateCurFY.fy_date_beg = CDate(strRetMsg.Substring(14, 2) & "/" & strRetMsg.Substring(16, 2) & "/" & strRetMsg.Substring(10, 4))
+                strDate = (Mid(strRetMsg, 15, 2) & "/" & Mid(strRetMsg, 17, 2) & "/" & Mid(strRetMsg, 11, 4))
+                If IsDate(strDate) Then AppDateCurFY.fy_date_beg = CDate(strRetMsg.Substring(14, 2) & "/" & strRetMsg.Substring(16, 2) & "/" & strRetMsg.Substring(10, 4))
 
-                yp = (Mid(strRetMsg, 23, 2) & "/" & Mid(strRetMsg, 25, 2) & "/" & Mid(strRetMsg, 19, 4))
-                If IsDate(yp) Then AppDateCurFY.fy_date_end = CDate(strRetMsg.Substring(22, 2) & "/" & strRetMsg.Substring(24, 2) & "/" & strRetMsg.Substring(18, 4))
+                strDate = (Mid(strRetMsg, 23, 2) & "/" & Mid(strRetMsg, 25, 2) & "/" & Mid(strRetMsg, 19, 4))
+                If IsDate(strDate) Then AppDateCurFY.fy_date_end = CDate(strRetMsg.Substring(22, 2) & "/" & strRetMsg.Substring(24, 2) & "/" & strRetMsg.Substring(18, 4))
             End If
         End If
         Call StatusBarClearMsg(Me.tslStatus)
@@ -460,7 +460,7 @@ Partial Public Class frmMain
         End If
 
 
-        Dim ReturnData As String = GetSearchParmsARS01(Header, ReceivableNumber)
+        Dim SearchParms As String = GetSearchParmsARS01(Header, ReceivableNumber)
 
         '-- change current state of buttons
         Me.Enabled = False
@@ -476,7 +476,7 @@ Partial Public Class frmMain
         QuickType = Header
         QuickNum = ReceivableNumber
 
-        _MySocketProxy.SendCommand(New ServerCommandInfo(_MySocketProxy.TaskInfo, "53", "03", "01", "N", ReturnData))
+        _MySocketProxy.SendCommand(New ServerCommandInfo(_MySocketProxy.TaskInfo, "53", "03", "01", "N", SearchParms))
 
         Call ServerResponse(booServerResponse)
 
@@ -522,7 +522,7 @@ Partial Public Class frmMain
         End If
 
         Dim Header As String
-        Dim ReturnData As String
+        Dim SearchParms As String
 
         Cursor.Current = Cursors.WaitCursor
         '-- change current state of buttons
@@ -536,7 +536,7 @@ Partial Public Class frmMain
         End If
 
 
-        ReturnData = GetSearchParmsARS02(Header, ReceivableNumber)
+        SearchParms = GetSearchParmsARS02(Header, ReceivableNumber)
 
 
         ReDim arrDARExpected020(0)
@@ -548,7 +548,7 @@ Partial Public Class frmMain
         QuickType = Header
 
 
-        _MySocketProxy.SendCommand(New ServerCommandInfo(_MySocketProxy.TaskInfo, "53", "03", "02", "N", ReturnData))
+        _MySocketProxy.SendCommand(New ServerCommandInfo(_MySocketProxy.TaskInfo, "53", "03", "02", "N", SearchParms))
 
         Call ServerResponse(booServerResponse)
 

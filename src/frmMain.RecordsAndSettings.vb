@@ -471,16 +471,16 @@ Partial Public Class frmMain
             Dim intCntr As Integer
             Dim strCurrentIndex As String
             Dim strColLoc As String
-            Dim strFuncName As String = ""
+            Dim strLocSize As String = ""
 
 
             'Save Main Form Location and Size
-            Generic.SaveFormLocSize(Me, strFuncName)
+            Generic.SaveFormLocSize(Me, strLocSize)
 
             ' Each column's DisplayIndex is stored under its own Index. If column 2 is shown
             ' first, "frmMain-ARS010qgrdSetUp2" holds "0". ApplySettings reads the same keys, so
             ' the key names must stay in step with it.
-            QSSXDSProxy.AddSettingsUpdate("GENERAL", "FRMMAINLOCSIZE", strFuncName, "main form - LOCSIZE", True)
+            QSSXDSProxy.AddSettingsUpdate("GENERAL", "FRMMAINLOCSIZE", strLocSize, "main form - LOCSIZE", True)
             'save ARS010qgrdSetUp column order
             For intCntr = 0 To EntryPoint._frmMain.ARS010qgrdSetUp.ColumnCount - 1
                 strColLoc = CStr(EntryPoint._frmMain.ARS010qgrdSetUp.Columns(intCntr).DisplayIndex)
@@ -511,21 +511,21 @@ Partial Public Class frmMain
         Dim intCntr As Integer
         Dim strCurrentIndex As String
 
-        Dim strFuncName As String = ""
+        Dim strLocSize As String = ""
 
         'Apply Main Form Location and Size
-        Generic.ApplySettingFormLocSize(strFuncName, "FRMMAINLOCSIZE")
+        Generic.ApplySettingFormLocSize(strLocSize, "FRMMAINLOCSIZE")
 
         ' With nothing saved, the form opens at 0,0 and sizes to 958 by 654.
-        If strFuncName = "" Then
+        If strLocSize = "" Then
 
             'new default position and size
-            strFuncName = "0" & "," & "0" & "," & "958" & "," & "654"
+            strLocSize = "0" & "," & "0" & "," & "958" & "," & "654"
             'end new point * end new size
 
         End If
 
-        Generic.SetupFormLocSize(Me, strFuncName, False)
+        Generic.SetupFormLocSize(Me, strLocSize, False)
 
         'Apply ARS010qgrdSetUp column order
         For intCntr = 0 To EntryPoint._frmMain.ARS010qgrdSetUp.ColumnCount - 1
@@ -545,27 +545,27 @@ Partial Public Class frmMain
                 CInt(QSSXDSProxy.SettingValue("GENERAL", "frmMain-ARS020qgrdPostRecs" & strCurrentIndex, strCurrentIndex))
         Next
 
-        Dim strTab As String = QSSXDSProxy.SettingValue("GENERAL", "DEFAULTTAB", CStr(0))
+        Dim strValue As String = QSSXDSProxy.SettingValue("GENERAL", "DEFAULTTAB", CStr(0))
         ' The default tab is 0. A saved index that is out of range for SSTMain makes SelectTab
         ' throw.
-        SSTMain.SelectTab(CInt(strTab))
+        SSTMain.SelectTab(CInt(strValue))
         'end get forms tab settings
 
 
-        strTab = QSSXDSProxy.SettingValue("GENERAL", "ARS010SEARCHAR", CStr(1))
+        strValue = QSSXDSProxy.SettingValue("GENERAL", "ARS010SEARCHAR", CStr(1))
 
 
         ' Every search checkbox defaults to "1", so a user with no saved settings sees all types
         ' checked.
-        If strTab = "1" Then
+        If strValue = "1" Then
             EntryPoint._frmMain.ARS010chkTypeAR.Checked = True
         Else
             EntryPoint._frmMain.ARS010chkTypeAR.Checked = False
         End If
 
-        strTab = QSSXDSProxy.SettingValue("GENERAL", "ARS010SEARCHXR", CStr(1))
+        strValue = QSSXDSProxy.SettingValue("GENERAL", "ARS010SEARCHXR", CStr(1))
 
-        If strTab = "1" Then
+        If strValue = "1" Then
             EntryPoint._frmMain.ARS010chkTypeXR.Checked = True
         Else
             EntryPoint._frmMain.ARS010chkTypeXR.Checked = False
@@ -581,17 +581,17 @@ Partial Public Class frmMain
             EntryPoint._frmMain.optQuickAR01.Checked = True
         End If
 
-        strTab = QSSXDSProxy.SettingValue("GENERAL", "ARS010SEARCHRESERVE", CStr(1))
+        strValue = QSSXDSProxy.SettingValue("GENERAL", "ARS010SEARCHRESERVE", CStr(1))
 
-        If strTab = "1" Then
+        If strValue = "1" Then
             EntryPoint._frmMain.ARS010chkViaReserve.Checked = True
         Else
             EntryPoint._frmMain.ARS010chkViaReserve.Checked = False
         End If
 
-        strTab = QSSXDSProxy.SettingValue("GENERAL", "ARS010SEARCHREVENUE", CStr(1))
+        strValue = QSSXDSProxy.SettingValue("GENERAL", "ARS010SEARCHREVENUE", CStr(1))
 
-        If strTab = "1" Then
+        If strValue = "1" Then
             EntryPoint._frmMain.ARS010chkViaRevenue.Checked = True
         Else
             EntryPoint._frmMain.ARS010chkViaRevenue.Checked = False
@@ -599,18 +599,18 @@ Partial Public Class frmMain
         'end get ARS010 checkbox settings
 
 
-        strTab = QSSXDSProxy.SettingValue("GENERAL", "ARS020SEARCHAR", CStr(1))
+        strValue = QSSXDSProxy.SettingValue("GENERAL", "ARS020SEARCHAR", CStr(1))
 
 
-        If strTab = "1" Then
+        If strValue = "1" Then
             EntryPoint._frmMain.ARS020chkTypeAR.Checked = True
         Else
             EntryPoint._frmMain.ARS020chkTypeAR.Checked = False
         End If
 
-        strTab = QSSXDSProxy.SettingValue("GENERAL", "ARS020SEARCHXR", CStr(1))
+        strValue = QSSXDSProxy.SettingValue("GENERAL", "ARS020SEARCHXR", CStr(1))
 
-        If strTab = "1" Then
+        If strValue = "1" Then
             EntryPoint._frmMain.ARS020chkTypeXR.Checked = True
         Else
             EntryPoint._frmMain.ARS020chkTypeXR.Checked = False
@@ -625,18 +625,18 @@ Partial Public Class frmMain
         End If
 
 
-        strTab = QSSXDSProxy.SettingValue("GENERAL", "ARS020SEARCHRESERVE", CStr(1))
+        strValue = QSSXDSProxy.SettingValue("GENERAL", "ARS020SEARCHRESERVE", CStr(1))
 
-        If strTab = "1" Then
+        If strValue = "1" Then
             EntryPoint._frmMain.ARS020chkViaReserve.Checked = True
         Else
             EntryPoint._frmMain.ARS020chkViaReserve.Checked = False
         End If
 
 
-        strTab = QSSXDSProxy.SettingValue("GENERAL", "ARS020SEARCHREVENUE", CStr(1))
+        strValue = QSSXDSProxy.SettingValue("GENERAL", "ARS020SEARCHREVENUE", CStr(1))
 
-        If strTab = "1" Then
+        If strValue = "1" Then
             EntryPoint._frmMain.ARS020chkViaRevenue.Checked = True
         Else
             EntryPoint._frmMain.ARS020chkViaRevenue.Checked = False
