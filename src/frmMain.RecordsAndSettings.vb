@@ -290,7 +290,7 @@ Partial Public Class frmMain
                 ' Tag cannot be changed.
                 tmpFormType = Trim(objArExpected.Filler)
 
-                Dim pfmARSetup As New frmArSetup
+                Dim frmChildForm As New frmArSetup
 
                 If Tabstates.ARS010 = OptionType.Change Then
                     intCurrentRow = Me.ARS010qgrdSetUp.GetCurrentRow()
@@ -305,14 +305,14 @@ Partial Public Class frmMain
                     ' right, the dialog is not opened and no message is shown.
                     If tmpFormType = "AR" Then
                         If _canChangeARS010 Then
-                            pfmARSetup.LoadParms(OptionType.Change, tmpFormType, objArExpected)
+                            frmChildForm.LoadParms(OptionType.Change, tmpFormType, objArExpected)
                         Else
                             Exit Sub
                         End If
 
                     ElseIf tmpFormType = "XR" Then
                         If _canChangeARS011 Then
-                            pfmARSetup.LoadParms(OptionType.Change, tmpFormType, objArExpected)
+                            frmChildForm.LoadParms(OptionType.Change, tmpFormType, objArExpected)
                         Else
                             Exit Sub
                         End If
@@ -320,13 +320,13 @@ Partial Public Class frmMain
                     End If
 
 
-                    pfmARSetup.ShowDialog()
-                    pfmARSetup.Dispose()
+                    frmChildForm.ShowDialog()
+                    frmChildForm.Dispose()
 
                 ElseIf (tmpFormType = "AR" AndAlso _canInspectARS010) OrElse (tmpFormType = "XR" AndAlso _canInspectARS011) Then
-                    pfmARSetup.LoadParms(OptionType.Inspect, tmpFormType, objArExpected)
-                    pfmARSetup.ShowDialog()
-                    pfmARSetup.Dispose()
+                    frmChildForm.LoadParms(OptionType.Inspect, tmpFormType, objArExpected)
+                    frmChildForm.ShowDialog()
+                    frmChildForm.Dispose()
                 End If
             End If
         End If
@@ -347,10 +347,10 @@ Partial Public Class frmMain
             ExpectedSearchInfo = DirectCast(Me.ARS020qgrdPostRecs.Rows(RowIndex).Tag, D_AR_EXPECTED)
             tmpFormType = Trim(ExpectedSearchInfo.Filler)
 
-            Dim frmPostReceipts As New frmPostReceipts
-            frmPostReceipts.LoadParms(tmpFormType, ExpectedSearchInfo, 0, QuickChange)
-            frmPostReceipts.ShowDialog(Me)
-            frmPostReceipts.Dispose()
+            Dim frmChildForm As New frmPostReceipts
+            frmChildForm.LoadParms(tmpFormType, ExpectedSearchInfo, 0, QuickChange)
+            frmChildForm.ShowDialog(Me)
+            frmChildForm.Dispose()
         End If
 
     End Sub
