@@ -35,7 +35,7 @@ Module EntryPoint
         Application.EnableVisualStyles()
         ' With no arguments, PORT and SID fall back to string resources. If parsing fails, neither
         ' the parsed pairs nor those defaults are added.
-        If cmdArgs.Length > 0D Then
+        If cmdArgs.Length > 0 Then
             If TELTANORCommandLineParser.ParseCmdLineString(Join(cmdArgs, " ")) Then
                 ' Replaces the whole dictionary with the parsed pairs.
                 TELTANORGlobal.CmdLineDictionary = TELTANORCommandLineParser.GetCmdLineKeyPairs
@@ -55,7 +55,7 @@ Module EntryPoint
         TELTANORStartup.TELTANORStartUp(False, 9, -1)
         TELTANORStartup.SetupQCC()
 
-        If Application.OpenForms.Count > 0D Then TELTANORGlobal.AddStatus(1, "Setup communication to TELTANORControlCenter")
+        If Application.OpenForms.Count > 0 Then TELTANORGlobal.AddStatus(1, "Setup communication to TELTANORControlCenter")
 
         ' We can use this to specify the required services
         With _TaskInformation
@@ -152,7 +152,6 @@ Module EntryPoint
 
 
     Private Sub _XDSCB_DoneGettingMF(ByVal sender As Object) Handles _XDSCB.DoneGettingMF
-        Dim AllMasterFiles As New Dictionary(Of String, IMasterfileRetriever)
         Dim strDistrictKey As String
         Dim dctOptions As New Dictionary(Of String, Object)
 
@@ -192,8 +191,7 @@ Module EntryPoint
             ' No more district masterfiles coming.
 
 
-            Dim tmpDistrictMasterList As New Dictionary(Of String, Dictionary(Of String, String()))
-            tmpDistrictMasterList = QSSXDSProxy.ReturnMFAsArrayDictionary(dctOptions, False)
+            QSSXDSProxy.ReturnMFAsArrayDictionary(dctOptions, False)
 
 
             dctOptions.Clear()
