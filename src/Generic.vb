@@ -21,7 +21,7 @@ Module Generic
             actin.FldLen(i) = Districtin.AcFieldLen(i)
             actin.FldDelimiter(i) = CChar(Districtin.AcFieldDelim(i))
             ' Only a field type of "N" marks a segment as numeric.
-            actin.FldNumeric(i) = CType(IIf(Districtin.AcFieldType(i) = "N", True, False), Boolean)
+            actin.FldNumeric(i) = (Districtin.AcFieldType(i) = "N")
         Next
         actin.AcctTitle = Districtin.AcctTitle
         actin.AllowLookUp = True
