@@ -118,7 +118,7 @@ Module Declarations
         Dim strFieldName As String
         Dim strSelectValue As String
         Dim lngPosInField As Long
-        Dim lngLength As Integer
+        Dim intLength As Integer
         Dim strFormat As String
         Dim booEqualToValue As Boolean
     End Structure
