@@ -32,16 +32,15 @@ Module modProcessCommand
     End Sub
 
     ''' <summary>
-    ''' x, k and ii are Static, but status 1 resets k and ii on every call, so no count carries over
+    ''' x and ii are Static, but status 1 resets ii on every call, so no position carries over
     ''' between replies.
     ''' </summary>
     Sub ProcessOdometer(ByRef MH As TELTANORSocketProxy.MessageHeaderNET, strInfo As String)
-        Static x&, k&, ii&, flddef$
+        Static x&, ii&, flddef$
         Try
             Select Case CLng(MH.strOption)
                 Case 4 : Select Case CLng(MH.strStatus)
                         Case 1 'First Record 
-                            k = 0 'Zero number of records
                             ii = 1 'Set record begin position
 
                             ' Val gives 0 for a blank or non-numeric count, so the loop then does
@@ -54,7 +53,6 @@ Module modProcessCommand
                                 ' Each pass replaces objOdometer, so only the last record in
                                 ' strInfo remains afterwards.
                                 objOdometer = objOdometer.FromString(flddef, EntryPoint._MySocketProxy.ServerDataType)
-                                k = k + 1
                                 ii = CLng(ii + Val(MH.strRec_Size))
                             Next
                             booValidRecord = True
@@ -261,9 +259,8 @@ Module modProcessCommand
         booServerResponse = True
     End Sub
     Sub ProcessDARReceived(ByRef MH As TELTANORSocketProxy.MessageHeaderNET, strInfo As String)
-        ' iNumberRecStat is reset only by status 01. ichkNumRecStat is never reset and keeps
-        ' counting across retrievals.
-        Static iNumberRecStat%, ichkNumRecStat%
+        ' iNumberRecStat is reset only by status 01.
+        Static iNumberRecStat%
         Dim irec%, x%, flddef$
         Try
             Select Case MH.strOption
@@ -275,7 +272,6 @@ Module modProcessCommand
                         Case "02"
                             irec = 1
                             For x = 0 To CInt(Val(MH.strNum_Recs)) - 1
-                                ichkNumRecStat = ichkNumRecStat + 1
                                 flddef = Mid$(strInfo, irec, CInt(MH.strRec_Size))
                                 Dim objDARReceived As New D_AR_RECEIVED
                                 objDARReceived = objDARReceived.FromString(flddef, EntryPoint._MySocketProxy.ServerDataType)
@@ -298,7 +294,7 @@ Module modProcessCommand
         End Try
     End Sub
     Sub ProcessARReceived(ByRef MH As TELTANORSocketProxy.MessageHeaderNET, strInfo As String)
-        Static iNumberRecStat%, ichkNumRecStat%
+        Static iNumberRecStat%
         Dim irec%, x%, flddef$
         Try
             Select Case MH.strOption
@@ -308,7 +304,6 @@ Module modProcessCommand
                         Case "02"
                             irec = 1
                             For x = 0 To CInt(Val(MH.strNum_Recs)) - 1
-                                ichkNumRecStat = ichkNumRecStat + 1
                                 flddef = Mid$(strInfo, irec, CInt(MH.strRec_Size))
                                 ' The key is the running record count, so keys stay unique across
                                 ' chunks: "0", "1", "2" and so on. Item assignment overwrites any
@@ -335,7 +330,6 @@ Module modProcessCommand
     ''' Task value below. Other command 13 replies are ignored.
     ''' </summary>
     Friend Sub ProcessGLMT04ControlObjects(ByRef MH As TELTANORSocketProxy.MessageHeaderNET, strInfo As String)
-        Static iNumberRecStat%, ichkNumRecStat%
         Dim Task$ = "GLD.GLD.GENERAL.13.01"
         ' The header fields are trimmed because they arrive space-padded. The command and option
         ' are not trimmed, so they must match exactly.
@@ -348,7 +342,6 @@ Module modProcessCommand
                                 ' The collection is rebuilt from scratch for every retrieval, and
                                 ' status 02 chunks then append to it.
                                 Generic.__GLMT04.Initialize() 'Reinitialize the collection
-                                iNumberRecStat = 0
 
                             Case "02" 'res record or records that exists, process them
                                 Dim InteL As Integer
@@ -356,13 +349,11 @@ Module modProcessCommand
                                 Dim flddef As String
                                 InteL = 1
                                 For x = 0 To CInt(Val(MH.strNum_Recs)) - 1
-                                    ichkNumRecStat += 1
                                     ' Each chunk restarts at position 1 of its own strInfo. Record
                                     ' n is at 1 + n*size, with n counted from 0 within the chunk.
                                     flddef = Mid$(strInfo, InteL, CInt(MH.strRec_Size))
 
                                     Generic.__GLMT04.AddRec(flddef) 'Add record
-                                    iNumberRecStat += 1
                                     InteL = CInt(InteL + Val(MH.strRec_Size))
                                 Next
 
