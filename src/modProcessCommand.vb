@@ -32,28 +32,28 @@ Module modProcessCommand
     End Sub
 
     ''' <summary>
-    ''' x and ii are Static, but status 1 resets ii on every call, so no position carries over
+    ''' x and irec are Static, but status 1 resets irec on every call, so no position carries over
     ''' between replies.
     ''' </summary>
     Sub ProcessOdometer(ByRef MH As TELTANORSocketProxy.MessageHeaderNET, strInfo As String)
-        Static x&, ii&, flddef$
+        Static x&, irec&, flddef$
         Try
             Select Case CLng(MH.strOption)
                 Case 4 : Select Case CLng(MH.strStatus)
                         Case 1 'First Record 
-                            ii = 1 'Set record begin position
+                            irec = 1 'Set record begin position
 
                             ' Val gives 0 for a blank or non-numeric count, so the loop then does
                             ' not run at all.
                             For x = 1 To CLng(Val(MH.strNum_Recs)) 'Total records to retrieve
                                 ' Mid$ is 1-based. Record n starts at 1 + (n-1)*size. With a size
                                 ' of 120, records start at 1, 121 and 241.
-                                flddef = Mid$(strInfo, CInt(ii), CInt(Val(MH.strRec_Size)))
+                                flddef = Mid$(strInfo, CInt(irec), CInt(Val(MH.strRec_Size)))
                                 objOdometer = Nothing
                                 ' Each pass replaces objOdometer, so only the last record in
                                 ' strInfo remains afterwards.
                                 objOdometer = objOdometer.FromString(flddef, EntryPoint._MySocketProxy.ServerDataType)
-                                ii = CLng(ii + Val(MH.strRec_Size))
+                                irec = CLng(irec + Val(MH.strRec_Size))
                             Next
                             booValidRecord = True
                             booServerResponse = True
@@ -150,7 +150,7 @@ Module modProcessCommand
     Sub ProcessDARExpected(ByRef MH As TELTANORSocketProxy.MessageHeaderNET, strInfo As String)
         ' These Statics carry counts across the replies of one retrieval. Status 01 zeroes them,
         ' each 02 chunk adds to them, and 03 reports them.
-        Static iNumberRecStat%, iNumqualified%, iPctInc%
+        Static iNumberRecStat%, iNumqualified%, iNumReceived%
         Dim irec%, x%, flddef$, iNumsearchRecStat%
 
         Try
@@ -170,13 +170,13 @@ Module modProcessCommand
                             Select Case MH.strStatus
                                 ' This resets the count that indexes the array, so the 02 chunks
                                 ' that follow rebuild it from index 0.
-                                Case "01" : iNumberRecStat = 0 : iPctInc = 0
+                                Case "01" : iNumberRecStat = 0 : iNumReceived = 0
                                 Case "02"
                                     irec = 1
                                     For x = 0 To CInt(Val(MH.strNum_Recs)) - 1
                                         ' This counts records received in all chunks. It is the
                                         ' "N" shown in "N of M qualified".
-                                        iPctInc = iPctInc + 1
+                                        iNumReceived = iNumReceived + 1
                                         flddef = Mid$(strInfo, irec, CInt(MH.strRec_Size))
 
                                         ' The array grows one slot per record. Its index continues
@@ -192,7 +192,7 @@ Module modProcessCommand
                                     ' iNumqualified comes from the status 05 reply, so this moves
                                     ' the bar to its maximum when the list is complete.
                                     EntryPoint._frmMain.tspStatus.Value = iNumqualified
-                                    EntryPoint._frmMain.DisplayStatus(iPctInc & " of " & iNumqualified & " qualified")
+                                    EntryPoint._frmMain.DisplayStatus(iNumReceived & " of " & iNumqualified & " qualified")
                                     EntryPoint._frmMain.tspStatus.Visible = False
                                     EntryPoint._frmMain.LoadARSetUpGrid()
                                     booServerResponse = True
@@ -207,11 +207,11 @@ Module modProcessCommand
                             End Select
                         Case "02"
                             Select Case MH.strStatus
-                                Case "01" : iNumberRecStat = 0 : iPctInc = 0
+                                Case "01" : iNumberRecStat = 0 : iNumReceived = 0
                                 Case "02"
                                     irec = 1
                                     For x = 0 To CInt(Val(MH.strNum_Recs)) - 1
-                                        iPctInc = iPctInc + 1
+                                        iNumReceived = iNumReceived + 1
                                         flddef = Mid$(strInfo, irec, CInt(MH.strRec_Size))
 
                                         ReDim Preserve arrDARExpected020((iNumberRecStat))
@@ -224,11 +224,11 @@ Module modProcessCommand
                                     EntryPoint._frmMain.tspStatus.Value = iNumqualified
                                     ' Here the text is shown before the sort, and the final count
                                     ' replaces it once the grid has loaded.
-                                    EntryPoint._frmMain.DisplayStatus(iPctInc & " of " & iNumqualified & " qualified.  Sorting records ...")
+                                    EntryPoint._frmMain.DisplayStatus(iNumReceived & " of " & iNumqualified & " qualified.  Sorting records ...")
                                     EntryPoint._frmMain.tspStatus.Visible = False
                                     arrDARExpected020 = DoSortObjectArray(arrDARExpected020, "Filler", True, True, "No", True, True, Nothing, True, True, Nothing, True, True)
                                     EntryPoint._frmMain.LoadARSetUpGrid()
-                                    EntryPoint._frmMain.DisplayStatus(iPctInc & " of " & iNumqualified & " qualified")
+                                    EntryPoint._frmMain.DisplayStatus(iNumReceived & " of " & iNumqualified & " qualified")
                                     booServerResponse = True
                                 Case "04" : EntryPoint._frmMain.DisplayStatus(strInfo)
                                 Case "05" : iNumqualified = CInt(strInfo) : EntryPoint._frmMain.DisplayStatus("Will search " & strInfo & " records") : EntryPoint._frmMain.tspStatus.Visible = True : EntryPoint._frmMain.tspStatus.Maximum = CInt(strInfo) : EntryPoint._frmMain.tspStatus.Enabled = True : EntryPoint._frmMain.tspStatus.Minimum = 0 : EntryPoint._frmMain.tspStatus.Style = ProgressBarStyle.Marquee
@@ -344,17 +344,17 @@ Module modProcessCommand
                                 Generic.__GLMT04.Initialize() 'Reinitialize the collection
 
                             Case "02" 'res record or records that exists, process them
-                                Dim InteL As Integer
+                                Dim irec As Integer
                                 Dim x As Integer
                                 Dim flddef As String
-                                InteL = 1
+                                irec = 1
                                 For x = 0 To CInt(Val(MH.strNum_Recs)) - 1
                                     ' Each chunk restarts at position 1 of its own strInfo. Record
                                     ' n is at 1 + n*size, with n counted from 0 within the chunk.
-                                    flddef = Mid$(strInfo, InteL, CInt(MH.strRec_Size))
+                                    flddef = Mid$(strInfo, irec, CInt(MH.strRec_Size))
 
                                     Generic.__GLMT04.AddRec(flddef) 'Add record
-                                    InteL = CInt(InteL + Val(MH.strRec_Size))
+                                    irec = CInt(irec + Val(MH.strRec_Size))
                                 Next
 
                             ' Completion is flagged only here and at 04. Chunks alone never
