@@ -294,11 +294,11 @@ Module modValidations
 
     '------------------------------------------------------------------------------------------------------
     Public Function ValidateAccount(ByRef sbin As System.Windows.Forms.ToolStripStatusLabel,
-                                    ByVal lngcurdist As String, ByVal lngcuryear As String, ByVal AcctClass As String,
+                                    ByVal strCurDist As String, ByVal strCurYear As String, ByVal AcctClass As String,
                                     Optional ByVal PseudoMode As Boolean = False, Optional ByVal DisplayError As Boolean = True,
-                                    Optional ByVal lngLineNo As Integer = 0, Optional ByRef AcctStatusOUT As String = "") As Boolean
+                                    Optional ByVal intLineNo As Integer = 0, Optional ByRef AcctStatusOUT As String = "") As Boolean
 
-        Dim dist5 As TELTANORSystem.Databases.GLDSYS.DISTRICT
+        Dim objDist As TELTANORSystem.Databases.GLDSYS.DISTRICT
         Dim strError As String
         Dim strCidtype As String
         Dim strLineNo As String
@@ -311,18 +311,18 @@ Module modValidations
         strError = ""
         StatusBarClearMsg(sbin)
 
-        If lngLineNo <> 0 Then
-            strLineNo = " - See Line Number " & lngLineNo
+        If intLineNo <> 0 Then
+            strLineNo = " - See Line Number " & intLineNo
         Else
             strLineNo = ""
         End If
 
-        dist5 = New TELTANORSystem.Databases.GLDSYS.DISTRICT
+        objDist = New TELTANORSystem.Databases.GLDSYS.DISTRICT
         ' The key is district followed by year, each padded to two digits, e.g. "5" and "24" give
         ' "0524". The same key prefixes the class sent to the server.
-        strdistyear = String.Format("{0:00}", CInt(lngcurdist)) & String.Format("{0:00}", CInt(lngcuryear))
+        strdistyear = String.Format("{0:00}", CInt(strCurDist)) & String.Format("{0:00}", CInt(strCurYear))
         If dctDistrict.ContainsKey(strdistyear) Then
-            dist5 = CType(dctDistrict.Item(strdistyear), TELTANORSystem.Databases.GLDSYS.DISTRICT)
+            objDist = CType(dctDistrict.Item(strdistyear), TELTANORSystem.Databases.GLDSYS.DISTRICT)
         Else
             AcctStatusOUT = "Account not on file: District Year error has occured"
             If DisplayError Then
@@ -339,7 +339,7 @@ Module modValidations
         End If
 
         If Not PseudoMode AndAlso ValidateAccount Then
-            If Len(AcctClass) <> dist5.AcctclassLen Then
+            If Len(AcctClass) <> objDist.AcctclassLen Then
                 AcctStatusOUT = "Account Class does not contain enough characters" & strLineNo
                 If DisplayError Then
                     VELLADEX.modValidations.StatusBarSetMSG(sbin, AcctStatusOUT)
@@ -384,18 +384,18 @@ Module modValidations
                                 ' district's field arrays from zero, and afterward intFieldErr
                                 ' keeps the lowered value for any other reader.
                                 intFieldErr -= 1
-                                Dim intlen2, intstart2 As Integer
+                                Dim intLen, intStart As Integer
                                 Dim strCode As String
-                                If dctMFieldMaster.ContainsKey(Trim(dist5.AcFieldId(intFieldErr))) Then
-                                    strError = CType(dctMFieldMaster.Item(Trim(dist5.AcFieldId(intFieldErr))), TELTANORSystem.Databases.GLDSYS.M_FIELD_MASTER).FieldName
+                                If dctMFieldMaster.ContainsKey(Trim(objDist.AcFieldId(intFieldErr))) Then
+                                    strError = CType(dctMFieldMaster.Item(Trim(objDist.AcFieldId(intFieldErr))), TELTANORSystem.Databases.GLDSYS.M_FIELD_MASTER).FieldName
                                 Else
-                                    strError = dist5.AcFieldId(intFieldErr)
+                                    strError = objDist.AcFieldId(intFieldErr)
                                 End If
-                                intlen2 = dist5.AcFieldLen(intFieldErr)
-                                intstart2 = dist5.AcFieldStart(intFieldErr)
+                                intLen = objDist.AcFieldLen(intFieldErr)
+                                intStart = objDist.AcFieldStart(intFieldErr)
                                 ' AcFieldStart is used as a 1-based position for Mid. With start 3
                                 ' and length 2, class "ABCDEF" yields code "CD".
-                                strCode = Mid(AcctClass, intstart2, intlen2)
+                                strCode = Mid(AcctClass, intStart, intLen)
                                 AcctStatusOUT = "Account not on file: No such " & Trim(strError) & " (" & strCode & ") on file" & strLineNo
                                 If DisplayError Then
                                     VELLADEX.modValidations.StatusBarSetMSG(sbin, AcctStatusOUT)
