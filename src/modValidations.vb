@@ -46,18 +46,18 @@ Module modValidations
             ' fresh one, and an outside call with reset False appends to the last result.
             ctlArrayList = New ArrayList
         End If
-        Dim someControls As Control
-        For Each someControls In container.Controls
+        Dim ctlChild As Control
+        For Each ctlChild In container.Controls
             'if the control has no sub control ...
-            If someControls.Controls.Count = 0 Then
+            If ctlChild.Controls.Count = 0 Then
                 'add it to the ArrayList
-                ctlArrayList.Add(someControls)
+                ctlArrayList.Add(ctlChild)
             Else
-                ctlArrayList.Add(someControls)
+                ctlArrayList.Add(ctlChild)
                 'get all the controls on that control recursively
-                getAllControlsOnContainer(someControls, False)
+                getAllControlsOnContainer(ctlChild, False)
             End If
-        Next someControls
+        Next ctlChild
 
         'retrun the ArrayList
         Return ctlArrayList
@@ -191,7 +191,7 @@ Module modValidations
         Next intLoop
 
     End Function
-    Friend Function StripChars(ByVal s As String, ByVal ParamArray asciiValues() As Integer) As String
+    Friend Function StripChars(ByVal strIn As String, ByVal ParamArray asciiValues() As Integer) As String
         '*****************************************************************************************************
         'DESCRIPTION: Function takes a string and a list of unicode values to be removed from the string.
         'ASSUMPTIONS: A valid list of unicoe character values is sent to the function with the string
@@ -199,11 +199,11 @@ Module modValidations
         '*****************************************************************************************************
 
         Dim strTemp As String
-        strTemp = s
+        strTemp = strIn
         Try
             ' Nothing and empty both return "", so callers never get Nothing back. An exception
             ' part way through keeps the removals done so far.
-            If (s Is Nothing OrElse s.Length = 0) Then
+            If (strIn Is Nothing OrElse strIn.Length = 0) Then
                 Return ""
             Else
                 ' Each value goes through ChrW, so 44 removes commas. A value ChrW rejects ends the
