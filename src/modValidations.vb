@@ -459,10 +459,10 @@ Module modValidations
             If booValidAcctClass Then
                 strReturn = strRetAcct
             Else
-                strReturn = CStr(-1)
+                strReturn = "-1"
             End If
         Else
-            strReturn = CStr(-2)
+            strReturn = "-2"
         End If
         Return strReturn
     End Function
