@@ -273,12 +273,12 @@ Module modProcessCommand
                             irec = 1
                             For x = 0 To CInt(Val(MH.strNum_Recs)) - 1
                                 flddef = Mid$(strInfo, irec, CInt(MH.strRec_Size))
-                                Dim objDARReceived As New D_AR_RECEIVED
-                                objDARReceived = objDARReceived.FromString(flddef, EntryPoint._MySocketProxy.ServerDataType)
+                                Dim objDARRecord As New D_AR_RECEIVED
+                                objDARRecord = objDARRecord.FromString(flddef, EntryPoint._MySocketProxy.ServerDataType)
                                 ' For QDBI the key is SeqNo and the position in this chunk, each
                                 ' padded to four with '0'. SeqNo 7 at position 2 gives "00070002".
                                 ' Otherwise it is the running record count, unique across chunks.
-                                If EntryPoint._MySocketProxy.ServerDataType = "QDBI" Then dctDARReceived.Add(CoreRoutines.GetFixedLengthString(objDARReceived.SeqNo, 4, "0"c, False) & CoreRoutines.GetFixedLengthString(x, 4, "0"c, False), objDARReceived) Else dctDARReceived.Add(iNumberRecStat.ToString, objDARReceived)
+                                If EntryPoint._MySocketProxy.ServerDataType = "QDBI" Then dctDARReceived.Add(CoreRoutines.GetFixedLengthString(objDARRecord.SeqNo, 4, "0"c, False) & CoreRoutines.GetFixedLengthString(x, 4, "0"c, False), objDARRecord) Else dctDARReceived.Add(iNumberRecStat.ToString, objDARRecord)
                                 iNumberRecStat = iNumberRecStat + 1
                                 irec = CInt(irec + Val(MH.strRec_Size))
                             Next
