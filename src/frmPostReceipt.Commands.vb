@@ -187,7 +187,7 @@ Partial Public Class frmPostReceipt
 			DisplayStatus("Timeout occurred Updating Record")
 		End If
 		
-		X.ReturnPostReceipt(pStatein, aobjDARReceivedAdd)
+		pfrmPostReceipts.ReturnPostReceipt(pStatein, aobjDARReceivedAdd)
 		UpdateTotals()
 		' In Change the saved line stays backed out of the totals, as LoadParms shows it, so the
 		' over/under of a Final is what remains less this line.
@@ -229,13 +229,13 @@ Partial Public Class frmPostReceipt
 			qtxtpOUObject.Editable = False
 			qtxtpDesc.Editable = False
 			qdtepDate.Editable = False
-			X.tsbChange.Enabled = False
-			X.mnuChange.Enabled = False
-			X.tsbDelete.Enabled = False
-			X.mnuDelete.Enabled = False
-			X.tsbAdd.Enabled = False
-			X.mnuAdd.Enabled = False
-			X.tslOption.Text = "Inspect"
+			pfrmPostReceipts.tsbChange.Enabled = False
+			pfrmPostReceipts.mnuChange.Enabled = False
+			pfrmPostReceipts.tsbDelete.Enabled = False
+			pfrmPostReceipts.mnuDelete.Enabled = False
+			pfrmPostReceipts.tsbAdd.Enabled = False
+			pfrmPostReceipts.mnuAdd.Enabled = False
+			pfrmPostReceipts.tslOption.Text = "Inspect"
 			
 			Exit Sub
 		End If
@@ -439,7 +439,7 @@ Partial Public Class frmPostReceipt
 	''' </summary>
 	Private Sub MoveCursor(ByRef StrDir As String)
 		' Owner must be a frmPostReceipts or the cast throws.
-		X = CType(Me.Owner, frmPostReceipts)
+		pfrmPostReceipts = CType(Me.Owner, frmPostReceipts)
 		
 		StatusBarClearMsg(tslStatus)
 		StatusBarClearMsg(EntryPoint._frmMain.tslStatus)
@@ -465,8 +465,8 @@ Partial Public Class frmPostReceipt
 		If bCont Then
 			IsDirty = False
 			ClearDisplay()
-			lngRow = X.qgrdPostRecs.GetCurrentRow
-			lngMax = X.qgrdPostRecs.GetTotalRows - 1
+			lngRow = pfrmPostReceipts.qgrdPostRecs.GetCurrentRow
+			lngMax = pfrmPostReceipts.qgrdPostRecs.GetTotalRows - 1
 			
 			If StrDir = "Prev" Then
 				If lngRow = 0 Then
@@ -482,11 +482,11 @@ Partial Public Class frmPostReceipt
 				End If
 			End If
 			
-			X.qgrdPostRecs.GoToRow(newRow)
+			pfrmPostReceipts.qgrdPostRecs.GoToRow(newRow)
 			' The grid cell holds the dictionary key. AR passes it through CInt, so a cell of "07"
 			' looks up "7". XR uses the cell text unchanged.
-			lngRecKey = CInt(X.qgrdPostRecs.GetCellValue(C_GPRS_ARR_INDEX, newRow))
-			lngArrIndex = CStr(X.qgrdPostRecs.GetCellValue(C_GPRS_ARR_INDEX, newRow))
+			lngRecKey = CInt(pfrmPostReceipts.qgrdPostRecs.GetCellValue(C_GPRS_ARR_INDEX, newRow))
+			lngArrIndex = CStr(pfrmPostReceipts.qgrdPostRecs.GetCellValue(C_GPRS_ARR_INDEX, newRow))
 			
 			' Full totals from the receipts, which LoadParms backs the line out of in Change.
 			UpdateTotals()
@@ -497,7 +497,7 @@ Partial Public Class frmPostReceipt
 				Case "XR"
 					LoadParms(pStatein, pARTypein, newRow.ToString, pobjDARExpected, dctDARReceived(lngArrIndex), CType(qmnyRecsToDate, System.Windows.Forms.TextBox).Text, CType(qmnyRemaining, System.Windows.Forms.TextBox).Text, newRow = lngMax, Nothing, lngArrIndex)
 			End Select
-			X.qgrdPostRecs.TopDisplayRow(newRow)
+			pfrmPostReceipts.qgrdPostRecs.TopDisplayRow(newRow)
 		End If
 		
 	End Sub

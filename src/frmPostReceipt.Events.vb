@@ -325,9 +325,9 @@ Partial Public Class frmPostReceipt
             StatusBarSetMSG(tslStatus, msg)
             ' The owner may not be a frmPostReceipts. TryCast then gives Nothing and only this
             ' form and the main form get the message.
-            X = TryCast(Me.Owner, frmPostReceipts)
-            If X IsNot Nothing Then
-                StatusBarSetMSG(X.tslStatus, msg)
+            pfrmPostReceipts = TryCast(Me.Owner, frmPostReceipts)
+            If pfrmPostReceipts IsNot Nothing Then
+                StatusBarSetMSG(pfrmPostReceipts.tslStatus, msg)
             End If
             ' The message is also shown on the main form, and any failure here is swallowed.
             StatusBarSetMSG(_frmMain.tslStatus, msg)

@@ -20,7 +20,7 @@ Partial Public Class frmPostReceipt
     Friend pobjDARExpected As New Databases.GLDSYS.D_AR_EXPECTED
     Friend pobjDARReceived As New Databases.GLDSYS.D_AR_RECEIVED
     Friend pobjARReceived As New Databases.GLDSYS.AR_RECEIVED
-    Friend X As frmPostReceipts
+    Friend pfrmPostReceipts As frmPostReceipts
     Friend tmpDistrict As New Databases.GLDSYS.DISTRICT
 
 #End Region

@@ -178,7 +178,7 @@ Partial Public Class frmPostReceipts
     End Sub
 
     ''' <summary>
-    ''' Opens the receipt detail as a dialog of this window, which it works through as X. A new
+    ''' Opens the receipt detail as a dialog of this window, which it works through as pfrmPostReceipts. A new
     ''' receipt gets the line after the last one; otherwise the selected row's receipt is handed on
     ''' with its dictionary key.
     ''' </summary>
@@ -207,7 +207,7 @@ Partial Public Class frmPostReceipts
 
         tslOption.Text = modein.ToString
         Dim frmDetail As New frmPostReceipt
-        frmDetail.X = Me
+        frmDetail.pfrmPostReceipts = Me
         frmDetail.LoadParms(modein, pARTypein, CStr(intRow), pobjDARExpected, objDARReceived, txtRecsToDate.Text, txtRemaining.Text, intRow >= intLastRow, objARReceived, strKey)
         frmDetail.ShowDialog(Me)
         frmDetail.Dispose()
