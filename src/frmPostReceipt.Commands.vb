@@ -138,8 +138,7 @@ Partial Public Class frmPostReceipt
 					Dim objAudit As Object = pobjDARReceived
 					If pARTypein <> "XR" Then objAudit = pobjARReceived
 					Dim audittime As String = String.Format("{0:00000000}", objAudit.AuditTime)
-					Dim auditTimeStr As String = audittime.Substring(0, 4)
-					audittime = auditTimeStr.Substring(0, 2) & ":" & auditTimeStr.Substring(2, 2)
+					audittime = audittime.Substring(0, 2) & ":" & audittime.Substring(2, 2)
 					lblAuditData.Text = "Audit Date: " & objAudit.AuditDate & "   Audit Time: " & audittime & "   Audit ID: " & objAudit.AuditId
 					strRetMsg = reply(0)
 					strPrevMsg = Trim(strRetMsg)
@@ -256,20 +255,13 @@ Partial Public Class frmPostReceipt
 	''' </summary>
 	Friend Sub UpdateTotals()
 		Dim decTotalRecsAmount As Decimal
-		Dim intTotal As Integer
-		Dim arrStartup As AR_RECEIVED
-		Dim darrStartup As D_AR_RECEIVED
 		If pARTypein = "XR" Then
 			For Each de As KeyValuePair(Of String, D_AR_RECEIVED) In dctDARReceived
-				darrStartup = de.Value
-				decTotalRecsAmount = decTotalRecsAmount + CDec(darrStartup.Amount)
-				intTotal = intTotal + 1
+				decTotalRecsAmount = decTotalRecsAmount + CDec(de.Value.Amount)
 			Next
 		Else
 			For Each de As KeyValuePair(Of String, AR_RECEIVED) In dctARReceived
-				arrStartup = de.Value
-				decTotalRecsAmount = decTotalRecsAmount + CDec(arrStartup.Amount)
-				intTotal = intTotal + 1
+				decTotalRecsAmount = decTotalRecsAmount + CDec(de.Value.Amount)
 			Next
 		End If
 		CType(qmnyRecsToDate, System.Windows.Forms.TextBox).Text = String.Format("{0:###,###,##0.00}", decTotalRecsAmount)

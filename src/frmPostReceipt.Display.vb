@@ -32,11 +32,8 @@ Partial Public Class frmPostReceipt
     Private Sub UpdateDateTimeInfo()
         tslDate.Text = Now.ToShortDateString
         tslTime.Text = Now.ToShortTimeString
-        Dim strDummy As String
-        strDummy = "Yr: " & TELTANORSystem.TELTANORNetBase.TELTANORClass.UserYear & " Dist: " & TELTANORSystem.TELTANORNetBase.TELTANORClass.UserDiNo & " Site: " & _
+        tslInfo.Text = "Yr: " & TELTANORSystem.TELTANORNetBase.TELTANORClass.UserYear & " Dist: " & TELTANORSystem.TELTANORNetBase.TELTANORClass.UserDiNo & " Site: " & _
          TELTANORSystem.TELTANORNetBase.TELTANORClass.UserSite
-        tslInfo.Text = strDummy
-        strDummy = vbNullString
     End Sub
 
     ''' <summary>

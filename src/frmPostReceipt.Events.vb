@@ -70,7 +70,6 @@ Partial Public Class frmPostReceipt
             ' when CType, changed to Decimal, so should the SD13M file
             Dim tmpStart As Integer
             Dim tmpLen As Integer
-            Dim tmpAcct As String
 
             ' For XR items, a revenue receipt uses ARObjt. Otherwise the object comes from the
             ' object segment of the entered account.
@@ -85,8 +84,7 @@ Partial Public Class frmPostReceipt
                     ' far or Substring throws.
                     tmpStart = tmpDistrict.AcFieldStart(tmpDistrict.ObjectLoc - 1) - 1
                     tmpLen = tmpDistrict.AcFieldLen(tmpDistrict.ObjectLoc - 1)
-                    tmpAcct = qActAccount.ClipText
-                    qtxtpOUObject.Text = tmpAcct.Substring(tmpStart, tmpLen)
+                    qtxtpOUObject.Text = qActAccount.ClipText.Substring(tmpStart, tmpLen)
                 End If
             Else
                 '' need to dynamically get the object from where entered
@@ -94,8 +92,7 @@ Partial Public Class frmPostReceipt
                 If booFMAC Then
                     tmpStart = tmpDistrict.AcFieldStart(tmpDistrict.ObjectLoc - 1) - 1
                     tmpLen = tmpDistrict.AcFieldLen(tmpDistrict.ObjectLoc - 1)
-                    tmpAcct = qActAccount.ClipText
-                    qtxtpOUObject.Text = tmpAcct.Substring(tmpStart, tmpLen)
+                    qtxtpOUObject.Text = qActAccount.ClipText.Substring(tmpStart, tmpLen)
                 Else
                     qtxtpOUObject.Text = ARObjt
                 End If
@@ -350,7 +347,6 @@ Partial Public Class frmPostReceipt
         If tmpTextbox.Text <> strStrip Then
             tmpTextbox.Text = strStrip  'localse activated
         End If
-        tmpTextbox = Nothing
     End Sub
 
 

@@ -89,13 +89,11 @@ Partial Public Class frmPostReceipt
         qtxtRcvObject.Text = String.Format(strObjFormat, CInt(objDARExpected.GlOb))
 
         Dim tmp As String = ""
-        Dim tmp1 As String = ""
         If pARTypein = "XR" Then
             ' AuditTime is padded to eight digits and only the first four are shown as hours and
             ' minutes, e.g. 9301500 becomes "09301500" and shows "09:30".
             tmp = String.Format("{0:00000000}", objDARReceived.AuditTime)
-            tmp1 = tmp.Substring(0, 4)
-            tmp = tmp1.Substring(0, 2) & ":" & tmp1.Substring(2, 2)
+            tmp = tmp.Substring(0, 2) & ":" & tmp.Substring(2, 2)
             If pStatein <> Declarations.OptionType.Add Then
                 ' Audit details belong to a stored record, so a new receipt shows a blank label.
                 lblAuditData.Text = "Audit Date: " & objDARReceived.AuditDate & "   Audit Time: " & tmp & "   Audit ID: " & objDARReceived.AuditId
@@ -104,8 +102,7 @@ Partial Public Class frmPostReceipt
             End If
         Else
             tmp = String.Format("{0:00000000}", objARReceived.AuditTime)
-            tmp1 = tmp.Substring(0, 4)
-            tmp = tmp1.Substring(0, 2) & ":" & tmp1.Substring(2, 2)
+            tmp = tmp.Substring(0, 2) & ":" & tmp.Substring(2, 2)
             If pStatein <> Declarations.OptionType.Add Then
                 lblAuditData.Text = "Audit Date: " & objARReceived.AuditDate & "   Audit Time: " & tmp & "   Audit ID: " & objARReceived.AuditId
             Else
