@@ -439,22 +439,22 @@ Partial Public Class frmPostReceipt
 		Dim lngRow As Integer
 		Dim lngMax As Integer
 		Dim newRow As Integer
-		Dim lngArrIndex As String
-		Dim lngRecKey As Integer
+		Dim strRecKey As String
+		Dim intRecKey As Integer
 		
-		Dim bCont As Boolean
+		Dim booContinue As Boolean
 		If IsDirty Then
 			' Answering No discards the edits and moves on. Yes stays on the current record.
 			If MsgBox("The data on this form has been changed." & vbCrLf & "Do you want to return and save your changes?", MsgBoxStyle.YesNo) = MsgBoxResult.No Then
-				bCont = True
+				booContinue = True
 			Else
-				bCont = False
+				booContinue = False
 			End If
 		Else
-			bCont = True
+			booContinue = True
 		End If
 		
-		If bCont Then
+		If booContinue Then
 			IsDirty = False
 			ClearDisplay()
 			lngRow = pfrmPostReceipts.qgrdPostRecs.GetCurrentRow
@@ -477,17 +477,17 @@ Partial Public Class frmPostReceipt
 			pfrmPostReceipts.qgrdPostRecs.GoToRow(newRow)
 			' The grid cell holds the dictionary key. AR passes it through CInt, so a cell of "07"
 			' looks up "7". XR uses the cell text unchanged.
-			lngRecKey = CInt(pfrmPostReceipts.qgrdPostRecs.GetCellValue(C_GPRS_ARR_INDEX, newRow))
-			lngArrIndex = CStr(pfrmPostReceipts.qgrdPostRecs.GetCellValue(C_GPRS_ARR_INDEX, newRow))
+			intRecKey = CInt(pfrmPostReceipts.qgrdPostRecs.GetCellValue(C_GPRS_ARR_INDEX, newRow))
+			strRecKey = CStr(pfrmPostReceipts.qgrdPostRecs.GetCellValue(C_GPRS_ARR_INDEX, newRow))
 			
 			' Full totals from the receipts, which LoadParms backs the line out of in Change.
 			UpdateTotals()
 			Select Case pARTypein
 				Case "AR"
 					' The last argument flags whether the new row is the last one in the grid.
-					LoadParms(pStatein, pARTypein, newRow.ToString, pobjDARExpected, Nothing, CType(qmnyRecsToDate, System.Windows.Forms.TextBox).Text, CType(qmnyRemaining, System.Windows.Forms.TextBox).Text, newRow = lngMax, dctARReceived(lngRecKey.ToString), lngArrIndex)
+					LoadParms(pStatein, pARTypein, newRow.ToString, pobjDARExpected, Nothing, CType(qmnyRecsToDate, System.Windows.Forms.TextBox).Text, CType(qmnyRemaining, System.Windows.Forms.TextBox).Text, newRow = lngMax, dctARReceived(intRecKey.ToString), strRecKey)
 				Case "XR"
-					LoadParms(pStatein, pARTypein, newRow.ToString, pobjDARExpected, dctDARReceived(lngArrIndex), CType(qmnyRecsToDate, System.Windows.Forms.TextBox).Text, CType(qmnyRemaining, System.Windows.Forms.TextBox).Text, newRow = lngMax, Nothing, lngArrIndex)
+					LoadParms(pStatein, pARTypein, newRow.ToString, pobjDARExpected, dctDARReceived(strRecKey), CType(qmnyRecsToDate, System.Windows.Forms.TextBox).Text, CType(qmnyRemaining, System.Windows.Forms.TextBox).Text, newRow = lngMax, Nothing, strRecKey)
 			End Select
 			pfrmPostReceipts.qgrdPostRecs.TopDisplayRow(newRow)
 		End If

@@ -88,23 +88,23 @@ Partial Public Class frmPostReceipt
         End If
         qtxtRcvObject.Text = String.Format(strObjFormat, CInt(objDARExpected.GlOb))
 
-        Dim tmp As String = ""
+        Dim strAuditTime As String = ""
         If pARTypein = "XR" Then
             ' AuditTime is padded to eight digits and only the first four are shown as hours and
             ' minutes, e.g. 9301500 becomes "09301500" and shows "09:30".
-            tmp = String.Format("{0:00000000}", objDARReceived.AuditTime)
-            tmp = tmp.Substring(0, 2) & ":" & tmp.Substring(2, 2)
+            strAuditTime = String.Format("{0:00000000}", objDARReceived.AuditTime)
+            strAuditTime = strAuditTime.Substring(0, 2) & ":" & strAuditTime.Substring(2, 2)
             If pStatein <> Declarations.OptionType.Add Then
                 ' Audit details belong to a stored record, so a new receipt shows a blank label.
-                lblAuditData.Text = "Audit Date: " & objDARReceived.AuditDate & "   Audit Time: " & tmp & "   Audit ID: " & objDARReceived.AuditId
+                lblAuditData.Text = "Audit Date: " & objDARReceived.AuditDate & "   Audit Time: " & strAuditTime & "   Audit ID: " & objDARReceived.AuditId
             Else
                 lblAuditData.Text = " "
             End If
         Else
-            tmp = String.Format("{0:00000000}", objARReceived.AuditTime)
-            tmp = tmp.Substring(0, 2) & ":" & tmp.Substring(2, 2)
+            strAuditTime = String.Format("{0:00000000}", objARReceived.AuditTime)
+            strAuditTime = strAuditTime.Substring(0, 2) & ":" & strAuditTime.Substring(2, 2)
             If pStatein <> Declarations.OptionType.Add Then
-                lblAuditData.Text = "Audit Date: " & objARReceived.AuditDate & "   Audit Time: " & tmp & "   Audit ID: " & objARReceived.AuditId
+                lblAuditData.Text = "Audit Date: " & objARReceived.AuditDate & "   Audit Time: " & strAuditTime & "   Audit ID: " & objARReceived.AuditId
             Else
                 lblAuditData.Text = " "
             End If
@@ -246,9 +246,9 @@ Partial Public Class frmPostReceipt
                         ' When the kind is neither "F" nor "P", a nonzero over/under object marks
                         ' it final. A blank or unparsable object leaves the value 0, so neither
                         ' radio button is set here.
-                        Dim tmp102 As Integer
-                        Integer.TryParse(objDARReceived.ReconOb, tmp102)
-                        If tmp102 <> 0 Then
+                        Dim intOUObject As Integer
+                        Integer.TryParse(objDARReceived.ReconOb, intOUObject)
+                        If intOUObject <> 0 Then
                             rdoPartial.Checked = False
                             rdoFinal.Checked = True
                         End If
@@ -270,9 +270,9 @@ Partial Public Class frmPostReceipt
                         rdoFinal.Checked = False
                         rdoPartial.Checked = True
                     Else
-                        Dim tmp103 As Integer
-                        Integer.TryParse(objARReceived.ReconOb, tmp103)
-                        If tmp103 <> 0 Then
+                        Dim intOUObject As Integer
+                        Integer.TryParse(objARReceived.ReconOb, intOUObject)
+                        If intOUObject <> 0 Then
                             rdoPartial.Checked = False
                             rdoFinal.Checked = True
                         End If
@@ -306,14 +306,14 @@ Partial Public Class frmPostReceipt
                     End If
                 End With
                 If tmpmlngFadLen > 0 Then
-                    Dim sTmp As String
+                    Dim strDebitObj As String
                     ' The debit object sits in the option from position 5, as long as the
                     ' district's object field.
-                    sTmp = Mid(__ProgOptARSCTL, 5, tmpmlngFadLen)
+                    strDebitObj = Mid(__ProgOptARSCTL, 5, tmpmlngFadLen)
 
                     ' A blank object falls back to the FNDDEP control objects. When no record is
                     ' found, both keys are Nothing.
-                    If Trim(sTmp).Length = 0 Then
+                    If Trim(strDebitObj).Length = 0 Then
                         'Then check to see if there are entries in FNDDEP
                         Dim tmpctrlObjc As New M_CONTROL_OBJS("")
                         tmpctrlObjc = __GLMT04.GetRecByKey(__ARSCTLDiNo, UserYear, "", "FNDDEP")
@@ -326,13 +326,13 @@ Partial Public Class frmPostReceipt
                     Else
                         ' A wrong length, or letters in a numeric object field, clears the flag
                         ' and falls back to cash instead of using the bad object.
-                        If Trim(sTmp).Length <> tmpmlngFadLen OrElse _
-                           (tmpmblnFadNum AndAlso Not IsNumeric(Trim(sTmp))) Then
+                        If Trim(strDebitObj).Length <> tmpmlngFadLen OrElse _
+                           (tmpmblnFadNum AndAlso Not IsNumeric(Trim(strDebitObj))) Then
                             booDebitFad = False
                             qtbPostToFundsAwaitingDepositInsteadOfCash.Text = "Cash"
-                            DisplayStatus("malformed Debit Object (" & sTmp & ") in the ARSCTL Program Option")
+                            DisplayStatus("malformed Debit Object (" & strDebitObj & ") in the ARSCTL Program Option")
                         Else
-                            qtbPostToFundsAwaitingDepositInsteadOfCash.Text = sTmp
+                            qtbPostToFundsAwaitingDepositInsteadOfCash.Text = strDebitObj
                         End If
                     End If
                 End If
