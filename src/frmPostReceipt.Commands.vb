@@ -23,7 +23,7 @@ Partial Public Class frmPostReceipt
 			With aobjDARReceivedAdd
 				' The receipt number must be numeric. It is zero-padded to six digits, e.g. "42"
 				' becomes "000042".
-				.No = String.Format("{0:000000}", CInt(CType(qtxtRecNum, System.Windows.Forms.TextBox).Text))
+				.No = String.Format("{0:000000}", CInt(qtxtRecNum.Text))
 				.DiNo = TELTANORClass.UserDiNo
 				.YrNo = TELTANORClass.UserYear
 				.RefDist = TELTANORClass.UserDiNo
@@ -34,26 +34,26 @@ Partial Public Class frmPostReceipt
 					.SeqNo = pobjDARReceived.SeqNo
 				End If
 				If rdoPartial.Checked Then .Kind = "P" Else .Kind = "F"
-				If CType(chkRevenue, System.Windows.Forms.CheckBox).Checked Then .PostType = "1" Else .PostType = "0"
-				.Acctclass = CType(qActAccount, TELTANORSystem.GUI.Controls.TELTANORAccountClass).ClipText
-				acct = CType(qActAccount, TELTANORSystem.GUI.Controls.TELTANORAccountClass).FormattedText
+				If chkRevenue.Checked Then .PostType = "1" Else .PostType = "0"
+				.Acctclass = qActAccount.ClipText
+				acct = qActAccount.FormattedText
 				' Tabs and line breaks are removed so the description stays on one line.
-				.Desc = Trim(Replace(Replace(Replace(CType(qtxtpDesc, System.Windows.Forms.TextBox).Text & " ", vbTab, ""), vbCr, ""), vbLf, ""))
+				.Desc = Trim(Replace(Replace(Replace(qtxtpDesc.Text & " ", vbTab, ""), vbCr, ""), vbLf, ""))
 				
-				.DateStamp = CType(qdtepDate, TELTANORSystem.GUI.Controls.TELTANORDate).DateOnScreen
+				.DateStamp = qdtepDate.DateOnScreen
 				.DateEnt = AppDateCurFY.App_date
 				
 				.UseXrGlObFlag = ""
-				.GlOb = String.Format("{0:00000000}", CInt(CType(qtxtRcvObject, System.Windows.Forms.TextBox).Text))
+				.GlOb = String.Format("{0:00000000}", CInt(qtxtRcvObject.Text))
 				.DebitObjtFlag = ""
 				.DebitObjt = COCASH
-				.Amount = CDec(CType(qmnypAmount, System.Windows.Forms.TextBox).Text)
+				.Amount = CDec(qmnypAmount.Text)
 				' A blank over/under amount leaves ReconAmount at its default.
-				If CType(qmnypOUAmount, System.Windows.Forms.TextBox).Text.Trim <> "" Then
-					.ReconAmount = CDbl(CType(qmnypOUAmount, System.Windows.Forms.TextBox).Text)
+				If qmnypOUAmount.Text.Trim <> "" Then
+					.ReconAmount = CDbl(qmnypOUAmount.Text)
 				End If
-				.ReconOb = String.Format("{0:00000000}", CInt(CType(qtxtpOUObject, System.Windows.Forms.TextBox).Text))
-				.Deposit = CType(qnbrpDepositNo, System.Windows.Forms.TextBox).Text
+				.ReconOb = String.Format("{0:00000000}", CInt(qtxtpOUObject.Text))
+				.Deposit = qnbrpDepositNo.Text
 				.AuditId = ""
 				.Filler = ""
 				.Tag = Me.pobjDARReceived.Tag
@@ -74,7 +74,7 @@ Partial Public Class frmPostReceipt
 					.DebitObjtFlag = ""
 					.DebitObjt = CoreRoutines.GetFixedLengthString(COCASH, 8, " "c, True)
 				End If
-				.No = String.Format("{0:000000}", CInt(CType(qtxtRecNum, System.Windows.Forms.TextBox).Text))
+				.No = String.Format("{0:000000}", CInt(qtxtRecNum.Text))
 				.DiNo = TELTANORClass.UserDiNo
 				.YrNo = TELTANORClass.UserYear
 				.RefDist = TELTANORClass.UserDiNo
@@ -85,17 +85,17 @@ Partial Public Class frmPostReceipt
 					.SeqNo = pobjARReceived.SeqNo
 				End If
 				If rdoPartial.Checked Then .Kind = "P" Else .Kind = "F"
-				.Acctclass = CType(qActAccount, TELTANORSystem.GUI.Controls.TELTANORAccountClass).ClipText
-				acct = CType(qActAccount, TELTANORSystem.GUI.Controls.TELTANORAccountClass).FormattedText
-				.Desc = Trim(StripChars(CType(qtxtpDesc, System.Windows.Forms.TextBox).Text, 9, 10, 13))
-				.DateStamp = CType(qdtepDate, TELTANORSystem.GUI.Controls.TELTANORDate).DateOnScreen
+				.Acctclass = qActAccount.ClipText
+				acct = qActAccount.FormattedText
+				.Desc = Trim(StripChars(qtxtpDesc.Text, 9, 10, 13))
+				.DateStamp = qdtepDate.DateOnScreen
 				.DateEnt = AppDateCurFY.App_date
-				.Amount = CDec(CType(qmnypAmount, System.Windows.Forms.TextBox).Text)
-				If CType(qmnypOUAmount, System.Windows.Forms.TextBox).Text.Trim <> "" Then
-					.ReconAmount = CDbl(CType(qmnypOUAmount, System.Windows.Forms.TextBox).Text)
+				.Amount = CDec(qmnypAmount.Text)
+				If qmnypOUAmount.Text.Trim <> "" Then
+					.ReconAmount = CDbl(qmnypOUAmount.Text)
 				End If
-				.ReconOb = String.Format("{0:00000000}", CInt(CType(qtxtpOUObject, System.Windows.Forms.TextBox).Text))
-				.Deposit = CType(qnbrpDepositNo, System.Windows.Forms.TextBox).Text
+				.ReconOb = String.Format("{0:00000000}", CInt(qtxtpOUObject.Text))
+				.Deposit = qnbrpDepositNo.Text
 				.AuditId = ""
 				.Filler = ""
 				.Tag = Me.pobjARReceived.Tag
@@ -192,8 +192,8 @@ Partial Public Class frmPostReceipt
 		' over/under of a Final is what remains less this line.
 		If pStatein = OptionType.Change Then
 			Dim decLine As Decimal = If(pARTypein = "XR", pobjDARReceived.Amount, pobjARReceived.Amount)
-			CType(qmnyRecsToDate, System.Windows.Forms.TextBox).Text = String.Format("{0:###,###,##0.00}", CDec(CType(qmnyRecsToDate, System.Windows.Forms.TextBox).Text) - decLine)
-			CType(qmnyRemaining, System.Windows.Forms.TextBox).Text = String.Format("{0:###,###,##0.00}", CDec(CType(qmnyRemaining, System.Windows.Forms.TextBox).Text) + decLine)
+			qmnyRecsToDate.Text = String.Format("{0:###,###,##0.00}", CDec(qmnyRecsToDate.Text) - decLine)
+			qmnyRemaining.Text = String.Format("{0:###,###,##0.00}", CDec(qmnyRemaining.Text) + decLine)
 		End If
 		' A final posting locks the entry into Inspect. Only Prev/Next stay usable, and the
 		' owner's Add/Change/Delete are disabled.
@@ -207,7 +207,7 @@ Partial Public Class frmPostReceipt
 			End If
 			pStatein = OptionType.Inspect
 			tslOption.Text = "Inspect"
-			CType(qmnyRemaining, System.Windows.Forms.TextBox).Text = ""
+			qmnyRemaining.Text = ""
 			tsbNext.Enabled = True
 			mnuNext.Enabled = True
 			tsbPrev.Enabled = True
@@ -218,11 +218,11 @@ Partial Public Class frmPostReceipt
 			mnuSaveandStay.Enabled = False
 			rdoFinal.Enabled = False
 			rdoPartial.Enabled = False
-			CType(qtxtpDesc, System.Windows.Forms.Control).Enabled = False
-			CType(qdtepDate, System.Windows.Forms.Control).Enabled = False
-			CType(qmnypAmount, System.Windows.Forms.Control).Enabled = False
-			CType(qnbrpDepositNo, System.Windows.Forms.Control).Enabled = False
-			CType(qtxtpOUObject, System.Windows.Forms.Control).Enabled = False
+			qtxtpDesc.Enabled = False
+			qdtepDate.Enabled = False
+			qmnypAmount.Enabled = False
+			qnbrpDepositNo.Enabled = False
+			qtxtpOUObject.Enabled = False
 			qmnypAmount.Editable = False
 			qnbrpDepositNo.Editable = False
 			qtxtpOUObject.Editable = False
@@ -242,7 +242,7 @@ Partial Public Class frmPostReceipt
 		' an integer or CInt throws.
 		If pStatein = OptionType.Add Then
 			ClearDisplay()
-			CType(qtxtpLineNo, System.Windows.Forms.TextBox).Text = CStr(CInt(CType(qtxtpLineNo, System.Windows.Forms.TextBox).Text) + 1)
+			qtxtpLineNo.Text = CStr(CInt(qtxtpLineNo.Text) + 1)
 		End If
 		If booServerResponse AndAlso booValidRecord Then DisplayStatus(strRetMsg)
 		
@@ -257,17 +257,17 @@ Partial Public Class frmPostReceipt
 		Dim decTotalRecsAmount As Decimal
 		If pARTypein = "XR" Then
 			For Each de As KeyValuePair(Of String, D_AR_RECEIVED) In dctDARReceived
-				decTotalRecsAmount = decTotalRecsAmount + CDec(de.Value.Amount)
+				decTotalRecsAmount = decTotalRecsAmount + de.Value.Amount
 			Next
 		Else
 			For Each de As KeyValuePair(Of String, AR_RECEIVED) In dctARReceived
-				decTotalRecsAmount = decTotalRecsAmount + CDec(de.Value.Amount)
+				decTotalRecsAmount = decTotalRecsAmount + de.Value.Amount
 			Next
 		End If
-		CType(qmnyRecsToDate, System.Windows.Forms.TextBox).Text = String.Format("{0:###,###,##0.00}", decTotalRecsAmount)
+		qmnyRecsToDate.Text = String.Format("{0:###,###,##0.00}", decTotalRecsAmount)
 		' The expected amount field must hold a number, or CDec throws.
-		decTotalRecsAmount = CDec(CType(qmnyAmount, System.Windows.Forms.TextBox).Text) - decTotalRecsAmount
-		CType(qmnyRemaining, System.Windows.Forms.TextBox).Text = String.Format("{0:###,###,##0.00}", decTotalRecsAmount)
+		decTotalRecsAmount = CDec(qmnyAmount.Text) - decTotalRecsAmount
+		qmnyRemaining.Text = String.Format("{0:###,###,##0.00}", decTotalRecsAmount)
 		
 	End Sub
 	Private Sub ValidateAllfields()
@@ -282,30 +282,30 @@ Partial Public Class frmPostReceipt
 		End If
 		If Not booError Then
 			' CheckNumeric returns True on failure. The accepted range is ±999,999,999.99.
-			booError = CheckNumeric(tslStatus, CType(qmnypAmount, System.Windows.Forms.TextBox).Text, -999999999.99D, 999999999.99D, False, "Amount")
+			booError = CheckNumeric(tslStatus, qmnypAmount.Text, -999999999.99D, 999999999.99D, False, "Amount")
 			If booError Then
 				qmnypAmount.Focus()
 			Else
 				If rdoFinal.Checked Then
-					If CType(qmnypAmount, System.Windows.Forms.TextBox).Text.Trim <> "" Then
+					If qmnypAmount.Text.Trim <> "" Then
 						' A blank remaining amount is treated as zero so CDec below does not fail.
-						If CType(qmnyRemaining, System.Windows.Forms.TextBox).Text.Trim = "" Then CType(qmnyRemaining, System.Windows.Forms.TextBox).Text = "0.00"
-						CType(qmnypAmount, System.Windows.Forms.TextBox).Text = String.Format("{0:##,###,##0.00}", CDec(CType(qmnypAmount, System.Windows.Forms.TextBox).Text))
-						If CType(qmnypAmount, System.Windows.Forms.TextBox).Text.Trim <> "" Then
+						If qmnyRemaining.Text.Trim = "" Then qmnyRemaining.Text = "0.00"
+						qmnypAmount.Text = String.Format("{0:##,###,##0.00}", CDec(qmnypAmount.Text))
+						If qmnypAmount.Text.Trim <> "" Then
 							If pStatein = OptionType.Add Then
 								' Over/under is remaining minus this receipt. For example, 450.00
 								' remaining and 500.00 received gives -50.00.
-								Dim decOverUnder As Decimal = CDec(CType(qmnyRemaining, System.Windows.Forms.TextBox).Text) - CDec(CType(qmnypAmount, System.Windows.Forms.TextBox).Text)
-								CType(qmnypOUAmount, System.Windows.Forms.TextBox).Text = String.Format("{0:##,###,##0.00}", decOverUnder)
+								Dim decOverUnder As Decimal = CDec(qmnyRemaining.Text) - CDec(qmnypAmount.Text)
+								qmnypOUAmount.Text = String.Format("{0:##,###,##0.00}", decOverUnder)
 							ElseIf pStatein = OptionType.Change Then
 								Dim decRemaining As Decimal
 								' An unparseable remaining value becomes 0 here rather than
 								' throwing.
-								Call Decimal.TryParse(CType(qmnyRemaining, System.Windows.Forms.TextBox).Text, decRemaining)
-								Dim decOrigAmount As Decimal = CDec(pobjARReceived.Amount)
-								Dim decNewAmount As Decimal = CDec(CType(qmnypAmount, System.Windows.Forms.TextBox).Text)
+								Call Decimal.TryParse(qmnyRemaining.Text, decRemaining)
+								Dim decOrigAmount As Decimal = pobjARReceived.Amount
+								Dim decNewAmount As Decimal = CDec(qmnypAmount.Text)
 								Dim decOverUnder As Decimal = decRemaining - decNewAmount
-								CType(qmnypOUAmount, System.Windows.Forms.TextBox).Text = String.Format("{0:##,###,##0.00}", decOverUnder)
+								qmnypOUAmount.Text = String.Format("{0:##,###,##0.00}", decOverUnder)
 							End If
 						End If
 					End If
@@ -315,9 +315,9 @@ Partial Public Class frmPostReceipt
 		End If
 		If Not booError Then
 			If rdoFinal.Checked Then
-				booError = CheckMandatory(tslStatus, CType(qtxtpOUObject, System.Windows.Forms.TextBox).Text, "")
+				booError = CheckMandatory(tslStatus, qtxtpOUObject.Text, "")
 				
-				If Not CheckObject(CType(qtxtpOUObject, System.Windows.Forms.TextBox).Text, objDistrict, strPrevMsg) Then
+				If Not CheckObject(qtxtpOUObject.Text, objDistrict, strPrevMsg) Then
 					booError = True
 					DisplayStatus("Invalid Over/Und. Object: " & strPrevMsg)
 					lblOUObject.Text = ""
@@ -328,27 +328,27 @@ Partial Public Class frmPostReceipt
 					DisplayStatus("Over/Und. Object cannot be a Cash or Control Object")
 					qtxtpOUObject.Focus()
 					Exit Sub
-				ElseIf CType(qtxtpOUObject, System.Windows.Forms.TextBox).Text = COREVCTL Then 
+				ElseIf qtxtpOUObject.Text = COREVCTL Then 
 					booError = True
 					DisplayStatus("Over/Und. Object (" & COREVCTL & " - G/L Est.Inc.) may not be Cash, G/L Approp., G/L Est.Inc., G/L Inc.Ctrl., G/L Exp.Ctrl.!")
 					qtxtpOUObject.Focus()
 					Exit Sub
-				ElseIf CType(qtxtpOUObject, System.Windows.Forms.TextBox).Text = COEXPCTL Then 
+				ElseIf qtxtpOUObject.Text = COEXPCTL Then 
 					booError = True
 					DisplayStatus("Over/Und. Object (" & COEXPCTL & " - G/L Exp.Ctrl.) may not be Cash, G/L Approp., G/L Est.Inc., G/L Inc.Ctrl., G/L Exp.Ctrl.!")
 					qtxtpOUObject.Focus()
 					Exit Sub
-				ElseIf CType(qtxtpOUObject, System.Windows.Forms.TextBox).Text = COINCCTL Then 
+				ElseIf qtxtpOUObject.Text = COINCCTL Then 
 					booError = True
 					DisplayStatus("Over/Und. Object (" & COINCCTL & " - G/L Inc.Ctrl.) may not be Cash, G/L Approp., G/L Est.Inc., G/L Inc.Ctrl., G/L Exp.Ctrl.!")
 					qtxtpOUObject.Focus()
 					Exit Sub
-				ElseIf CType(qtxtpOUObject, System.Windows.Forms.TextBox).Text = COAPPCTL Then 
+				ElseIf qtxtpOUObject.Text = COAPPCTL Then 
 					booError = True
 					DisplayStatus("Over/Und. Object (" & COAPPCTL & " - G/L Approp.) may not be Cash, G/L Approp., G/L Est.Inc., G/L Inc.Ctrl., G/L Exp.Ctrl.!")
 					qtxtpOUObject.Focus()
 					Exit Sub
-				ElseIf CType(qtxtpOUObject, System.Windows.Forms.TextBox).Text = COCASH Then 
+				ElseIf qtxtpOUObject.Text = COCASH Then 
 					booError = True
 					DisplayStatus("Over/Und. Object (" & COCASH & " - Cash) may not be Cash, G/L Approp., G/L Est.Inc., G/L Inc.Ctrl., G/L Exp.Ctrl.!")
 					qtxtpOUObject.Focus()
@@ -360,7 +360,7 @@ Partial Public Class frmPostReceipt
 			Else
 				' A partial receipt never carries an over/under object, so it is reset to zero in
 				' the object format.
-				CType(qtxtpOUObject, System.Windows.Forms.TextBox).Text = String.Format(strObjFormat, CInt("00000000"))
+				qtxtpOUObject.Text = String.Format(strObjFormat, CInt("00000000"))
 				lblOUObject.Text = ""
 				
 			End If
@@ -485,9 +485,9 @@ Partial Public Class frmPostReceipt
 			Select Case pARTypein
 				Case "AR"
 					' The last argument flags whether the new row is the last one in the grid.
-					LoadParms(pStatein, pARTypein, newRow.ToString, pobjDARExpected, Nothing, CType(qmnyRecsToDate, System.Windows.Forms.TextBox).Text, CType(qmnyRemaining, System.Windows.Forms.TextBox).Text, newRow = lngMax, dctARReceived(intRecKey.ToString), strRecKey)
+					LoadParms(pStatein, pARTypein, newRow.ToString, pobjDARExpected, Nothing, qmnyRecsToDate.Text, qmnyRemaining.Text, newRow = lngMax, dctARReceived(intRecKey.ToString), strRecKey)
 				Case "XR"
-					LoadParms(pStatein, pARTypein, newRow.ToString, pobjDARExpected, dctDARReceived(strRecKey), CType(qmnyRecsToDate, System.Windows.Forms.TextBox).Text, CType(qmnyRemaining, System.Windows.Forms.TextBox).Text, newRow = lngMax, Nothing, strRecKey)
+					LoadParms(pStatein, pARTypein, newRow.ToString, pobjDARExpected, dctDARReceived(strRecKey), qmnyRecsToDate.Text, qmnyRemaining.Text, newRow = lngMax, Nothing, strRecKey)
 			End Select
 			pfrmPostReceipts.qgrdPostRecs.TopDisplayRow(newRow)
 		End If
