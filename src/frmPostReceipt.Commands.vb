@@ -302,7 +302,6 @@ Partial Public Class frmPostReceipt
 								' An unparseable remaining value becomes 0 here rather than
 								' throwing.
 								Call Decimal.TryParse(qmnyRemaining.Text, decRemaining)
-								Dim decOrigAmount As Decimal = pobjARReceived.Amount
 								Dim decNewAmount As Decimal = CDec(qmnypAmount.Text)
 								Dim decOverUnder As Decimal = decRemaining - decNewAmount
 								qmnypOUAmount.Text = String.Format("{0:##,###,##0.00}", decOverUnder)

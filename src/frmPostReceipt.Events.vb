@@ -123,11 +123,9 @@ Partial Public Class frmPostReceipt
                 ' need to subtract the previous value from it first, nothing with qmnypAmount
                 '' add back in amount then subtract it - may have changed from 1 one receipt to another receipt
                 Dim tmpRem As Decimal
-                Dim tmpCur As Decimal
                 Dim tmpNew As Decimal
                 ' If parsing fails, tmpRem stays 0, so the over/under becomes the negated amount.
                 Decimal.TryParse(qmnyRemaining.Text, tmpRem)
-                tmpCur = pobjARReceived.Amount
                 tmpNew = CDec(qmnypAmount.Text)
                 tmpOUO = tmpRem - tmpNew
                 qmnypOUAmount.Text = String.Format("{0:##,###,##0.00}", tmpOUO)
@@ -185,10 +183,8 @@ Partial Public Class frmPostReceipt
                     ' need to subtract the previous value from it first, nothing with qmnypAmount
                     '' add back in amount then subtract it - may have changed from 1 one receipt to another receipt
                     Dim tmpRem As Decimal
-                    Dim tmpCur As Decimal
                     Dim tmpNew As Decimal
                     Decimal.TryParse(qmnyRemaining.Text, tmpRem)
-                    tmpCur = pobjARReceived.Amount
                     tmpNew = CDec(qmnypAmount.Text)
                     tmpOUO = tmpRem - tmpNew
                     qmnypOUAmount.Text = String.Format("{0:##,###,##0.00}", tmpOUO)
