@@ -72,8 +72,8 @@ Partial Public Class frmPostReceipt
             End If
         End If
         ' In Change mode these totals are recalculated further down.
-        qmnyRemaining.Text = strRemaining.ToString
-        qmnyRecsToDate.Text = strRecstoDate.ToString
+        qmnyRemaining.Text = strRemaining
+        qmnyRecsToDate.Text = strRecstoDate
         qActAccount.ClipText = objDARExpected.Acctclass
         qtxtPO.Text = objDARExpected.Po
         qtxtReference.Text = objDARExpected.Reference
@@ -150,8 +150,8 @@ Partial Public Class frmPostReceipt
                     ' Backs this receipt out of the totals so the line being changed is not
                     ' counted twice. Example: expected 1,000.00, received to date 600.00 including
                     ' this 250.00 gives remaining 650.00 and received to date 350.00.
-                    qmnyRemaining.Text = (objDARExpected.Amount - CDbl(Convert.ToDecimal(strRecstoDate)) + CDbl(Convert.ToDecimal(objDARReceived.Amount))).ToString
-                    qmnyRecsToDate.Text = Decimal.Subtract(Convert.ToDecimal(strRecstoDate), Convert.ToDecimal(objDARReceived.Amount)).ToString
+                    qmnyRemaining.Text = (objDARExpected.Amount - CDbl(Convert.ToDecimal(strRecstoDate)) + CDbl(objDARReceived.Amount)).ToString
+                    qmnyRecsToDate.Text = Decimal.Subtract(Convert.ToDecimal(strRecstoDate), objDARReceived.Amount).ToString
                     qnbrpDepositNo.Text = objDARReceived.Deposit
                     If CInt(Val(objDARReceived.ReconOb)) > 0 Then
                         qtxtpOUObject.Text = String.Format(strObjFormat, CInt(objDARReceived.ReconOb))
@@ -170,8 +170,8 @@ Partial Public Class frmPostReceipt
                         rdoPartial.Checked = True
                     End If
                     qmnypAmount.Text = Format(objARReceived.Amount, "#,##0.00")
-                    qmnyRemaining.Text = (objDARExpected.Amount - CDbl(Convert.ToDecimal(strRecstoDate)) + CDbl(Convert.ToDecimal(objARReceived.Amount))).ToString
-                    qmnyRecsToDate.Text = Decimal.Subtract(Convert.ToDecimal(strRecstoDate), Convert.ToDecimal(objARReceived.Amount)).ToString
+                    qmnyRemaining.Text = (objDARExpected.Amount - CDbl(Convert.ToDecimal(strRecstoDate)) + CDbl(objARReceived.Amount)).ToString
+                    qmnyRecsToDate.Text = Decimal.Subtract(Convert.ToDecimal(strRecstoDate), objARReceived.Amount).ToString
                     qnbrpDepositNo.Text = objARReceived.Deposit
                     If CInt(Val(objARReceived.ReconOb)) > 0 Then
                         qtxtpOUObject.Text = String.Format(strObjFormat, CInt(objARReceived.ReconOb))
