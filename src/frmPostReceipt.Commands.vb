@@ -369,8 +369,8 @@ Partial Public Class frmPostReceipt
 	Private Sub cmdCentral(ByVal strCommand As String)
 		
 		' Ignores a second toolbar or menu command while one is still running.
-		If m_Flag Then Exit Sub
-		m_Flag = True
+		If blnIsCommandRunning Then Exit Sub
+		blnIsCommandRunning = True
 		Select Case strCommand
 			Case "SaveandExit"
 				cmdSaveandExit()
@@ -385,7 +385,7 @@ Partial Public Class frmPostReceipt
 			Case "Next"
 				MoveCursor("Next")
 		End Select
-		m_Flag = False
+		blnIsCommandRunning = False
 		
 	End Sub
 	Private Sub cmdPrintScreen()

@@ -7,7 +7,7 @@ Partial Public Class frmPostReceipt
     ''' <summary>
     ''' True while cmdCentral runs a command, so a second toolbar or menu command is ignored.
     ''' </summary>
-    Private m_Flag As Boolean
+    Private blnIsCommandRunning As Boolean
 
     Private pintmodein As Integer
     Private pARTypein As String

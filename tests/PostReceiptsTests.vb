@@ -64,7 +64,7 @@ Public Class PostReceiptsTests
 
     ''' <summary>Clicks a command of the receipt window and waits until it has run; returns the status text.</summary>
     Private Shared Function Run(ByVal d As frmPostReceipt, ByVal button As ToolStripItem) As String
-        Dim busy As FieldInfo = GetType(frmPostReceipt).GetField("m_Flag", BindingFlags.Instance Or BindingFlags.NonPublic)
+        Dim busy As FieldInfo = GetType(frmPostReceipt).GetField("blnIsCommandRunning", BindingFlags.Instance Or BindingFlags.NonPublic)
         OnUi(Sub() d.tslStatus.Text = "")
         ClickTool(button)
         WaitUntil(Function() d.tslStatus.Text <> "" AndAlso Not CBool(busy.GetValue(d)))
