@@ -233,12 +233,12 @@ Public Class frmSettings1
         modValidations.StatusBarSetMSG(Me.tslStatus, "Screen print has been routed to local printer")
     End Sub
 
-    Dim pintCentralOn As Boolean
+    Dim blnIsCommandRunning As Boolean
     Private Sub cmdCentral(ByVal strCommand As String)
         ' Toolbar, menu and shortcut keys all funnel through here. The flag stops a second command
         ' from starting while one is still running, for example a repeated F2 during a save.
-        If pintCentralOn = True Then Exit Sub       'Prevent multiple activation
-        pintCentralOn = True
+        If blnIsCommandRunning = True Then Exit Sub       'Prevent multiple activation
+        blnIsCommandRunning = True
         ' The toolbar passes the clicked button's Text, so tsbSaveandExit, tsbCancel and
         ' tsbPrintScreen must keep the Text values "SaveandExit", "Cancel" and "PrintScreen". A
         ' button whose Text matches no Case does nothing.
@@ -250,7 +250,7 @@ Public Class frmSettings1
             End Select
         Finally
             ' Cleared even when the command throws, so later commands are not dropped.
-            pintCentralOn = False
+            blnIsCommandRunning = False
         End Try
     End Sub
 
