@@ -22,7 +22,7 @@ Public Class frmSettings1
 
     Private Sub frmSettings1_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
 
-        Dim Settingx As String
+        Dim strSetting As String
 
         ' Any progress display left open by whoever launched this form is closed before the form
         ' shows.
@@ -45,10 +45,10 @@ Public Class frmSettings1
         Call RegisterEventDelegates()
 
         'Default Start Tab
-        Settingx = TELTANORSystem.TELTANORNetBase.QSSXDSProxy.SettingValue("GENERAL", "DEFAULTTAB", 0)
+        strSetting = TELTANORSystem.TELTANORNetBase.QSSXDSProxy.SettingValue("GENERAL", "DEFAULTTAB", 0)
         ' Only "0" selects the setup tab; any other stored value opens on Post Receipts. The save
         ' step writes "0" or "1" for this key.
-        If Settingx = "0" Then
+        If strSetting = "0" Then
             Me.rdoDefaultSetup.Checked = True
         Else
             Me.rdoDefaultPost.Checked = True
@@ -57,29 +57,29 @@ Public Class frmSettings1
         ' Each filter and type key below is read the same way: only "1" counts as on. Save writes
         ' "2" for off, so a stored "2" comes back unchecked. The fallback passed here is 1, so a
         ' key that was never saved should load as checked.
-        Settingx = TELTANORSystem.TELTANORNetBase.QSSXDSProxy.SettingValue("GENERAL", "ARS010SEARCHAR", 1)
-        If Settingx = "1" Then
+        strSetting = TELTANORSystem.TELTANORNetBase.QSSXDSProxy.SettingValue("GENERAL", "ARS010SEARCHAR", 1)
+        If strSetting = "1" Then
             Me.chkARS010SearchAR.Checked = True
         Else
             Me.chkARS010SearchAR.Checked = False
         End If
 
-        Settingx = TELTANORSystem.TELTANORNetBase.QSSXDSProxy.SettingValue("GENERAL", "ARS010SEARCHXR", 1)
-        If Settingx = "1" Then
+        strSetting = TELTANORSystem.TELTANORNetBase.QSSXDSProxy.SettingValue("GENERAL", "ARS010SEARCHXR", 1)
+        If strSetting = "1" Then
             Me.chkARS010SearchXR.Checked = True
         Else
             Me.chkARS010SearchXR.Checked = False
         End If
 
-        Settingx = TELTANORSystem.TELTANORNetBase.QSSXDSProxy.SettingValue("GENERAL", "ARS010SEARCHRESERVE", 1)
-        If Settingx = "1" Then
+        strSetting = TELTANORSystem.TELTANORNetBase.QSSXDSProxy.SettingValue("GENERAL", "ARS010SEARCHRESERVE", 1)
+        If strSetting = "1" Then
             Me.chkARS010SearchReserve.Checked = True
         Else
             Me.chkARS010SearchReserve.Checked = False
         End If
 
-        Settingx = TELTANORSystem.TELTANORNetBase.QSSXDSProxy.SettingValue("GENERAL", "ARS010SEARCHREVENUE", 1)
-        If Settingx = "1" Then
+        strSetting = TELTANORSystem.TELTANORNetBase.QSSXDSProxy.SettingValue("GENERAL", "ARS010SEARCHREVENUE", 1)
+        If strSetting = "1" Then
             Me.chkARS010SearchRevenue.Checked = True
         Else
             Me.chkARS010SearchRevenue.Checked = False
@@ -87,43 +87,43 @@ Public Class frmSettings1
 
         ' "1" selects Accrual (AR) and anything else selects Current Year (XR). Save writes "1"
         ' for AR and "2" for XR, so the two sides must stay in step.
-        Settingx = TELTANORSystem.TELTANORNetBase.QSSXDSProxy.SettingValue("GENERAL", "ARS010TYPE", 1)
-        If Settingx = "1" Then
+        strSetting = TELTANORSystem.TELTANORNetBase.QSSXDSProxy.SettingValue("GENERAL", "ARS010TYPE", 1)
+        If strSetting = "1" Then
             Me.rdoARS010AR.Checked = True
         Else
             Me.rdoARS010XR.Checked = True
         End If
 
-        Settingx = TELTANORSystem.TELTANORNetBase.QSSXDSProxy.SettingValue("GENERAL", "ARS010VIARESERVE", 1)
-        If Settingx = "1" Then
+        strSetting = TELTANORSystem.TELTANORNetBase.QSSXDSProxy.SettingValue("GENERAL", "ARS010VIARESERVE", 1)
+        If strSetting = "1" Then
             Me.chkARS010ViaReserve.Checked = True
         Else
             Me.chkARS010ViaReserve.Checked = False
         End If
 
-        Settingx = TELTANORSystem.TELTANORNetBase.QSSXDSProxy.SettingValue("GENERAL", "ARS020SEARCHAR", 1)
-        If Settingx = "1" Then
+        strSetting = TELTANORSystem.TELTANORNetBase.QSSXDSProxy.SettingValue("GENERAL", "ARS020SEARCHAR", 1)
+        If strSetting = "1" Then
             Me.chkARS020SearchAR.Checked = True
         Else
             Me.chkARS020SearchAR.Checked = False
         End If
 
-        Settingx = TELTANORSystem.TELTANORNetBase.QSSXDSProxy.SettingValue("GENERAL", "ARS020SEARCHXR", 1)
-        If Settingx = "1" Then
+        strSetting = TELTANORSystem.TELTANORNetBase.QSSXDSProxy.SettingValue("GENERAL", "ARS020SEARCHXR", 1)
+        If strSetting = "1" Then
             Me.chkARS020SearchXR.Checked = True
         Else
             Me.chkARS020SearchXR.Checked = False
         End If
 
-        Settingx = TELTANORSystem.TELTANORNetBase.QSSXDSProxy.SettingValue("GENERAL", "ARS020SEARCHRESERVE", 1)
-        If Settingx = "1" Then
+        strSetting = TELTANORSystem.TELTANORNetBase.QSSXDSProxy.SettingValue("GENERAL", "ARS020SEARCHRESERVE", 1)
+        If strSetting = "1" Then
             Me.chkARS020SearchReserve.Checked = True
         Else
             Me.chkARS020SearchReserve.Checked = False
         End If
 
-        Settingx = TELTANORSystem.TELTANORNetBase.QSSXDSProxy.SettingValue("GENERAL", "ARS020SEARCHREVENUE", 1)
-        If Settingx = "1" Then
+        strSetting = TELTANORSystem.TELTANORNetBase.QSSXDSProxy.SettingValue("GENERAL", "ARS020SEARCHREVENUE", 1)
+        If strSetting = "1" Then
             Me.chkARS020SearchRevenue.Checked = True
         Else
             Me.chkARS020SearchRevenue.Checked = False
@@ -260,88 +260,88 @@ Public Class frmSettings1
         Try
 
 
-            Dim Settingx As String
+            Dim strSetting As String
 
             ' DEFAULTTAB is stored as "0"/"1", unlike every other key here, which uses "1"/"2".
             ' Load compares against "0", so changing either side alone flips the start tab.
             If Me.rdoDefaultSetup.Checked = True Then
-                Settingx = "0"
+                strSetting = "0"
             Else
-                Settingx = "1"
+                strSetting = "1"
             End If
-            TELTANORSystem.TELTANORNetBase.QSSXDSProxy.AddSettingsUpdate("GENERAL", "DEFAULTTAB", Settingx, "main form - Default Tab", True)
+            TELTANORSystem.TELTANORNetBase.QSSXDSProxy.AddSettingsUpdate("GENERAL", "DEFAULTTAB", strSetting, "main form - Default Tab", True)
 
             ' Off is saved as "2", not "0". Load only tests for "1", so any value other than "1"
             ' reads back as off.
             If Me.chkARS010SearchAR.Checked = True Then
-                Settingx = "1"
+                strSetting = "1"
             Else
-                Settingx = "2"
+                strSetting = "2"
             End If
-            TELTANORSystem.TELTANORNetBase.QSSXDSProxy.AddSettingsUpdate("GENERAL", "ARS010SEARCHAR", Settingx, "main form - Filter AR", False)
+            TELTANORSystem.TELTANORNetBase.QSSXDSProxy.AddSettingsUpdate("GENERAL", "ARS010SEARCHAR", strSetting, "main form - Filter AR", False)
 
             If Me.chkARS010SearchXR.Checked = True Then
-                Settingx = "1"
+                strSetting = "1"
             Else
-                Settingx = "2"
+                strSetting = "2"
             End If
-            TELTANORSystem.TELTANORNetBase.QSSXDSProxy.AddSettingsUpdate("GENERAL", "ARS010SEARCHXR", Settingx, "main form - Filter XR", False)
+            TELTANORSystem.TELTANORNetBase.QSSXDSProxy.AddSettingsUpdate("GENERAL", "ARS010SEARCHXR", strSetting, "main form - Filter XR", False)
 
             If Me.chkARS010SearchReserve.Checked = True Then
-                Settingx = "1"
+                strSetting = "1"
             Else
-                Settingx = "2"
+                strSetting = "2"
             End If
-            TELTANORSystem.TELTANORNetBase.QSSXDSProxy.AddSettingsUpdate("GENERAL", "ARS010SEARCHRESERVE", Settingx, "main form - Filter Reserve", False)
+            TELTANORSystem.TELTANORNetBase.QSSXDSProxy.AddSettingsUpdate("GENERAL", "ARS010SEARCHRESERVE", strSetting, "main form - Filter Reserve", False)
 
             If Me.chkARS010SearchRevenue.Checked = True Then
-                Settingx = "1"
+                strSetting = "1"
             Else
-                Settingx = "2"
+                strSetting = "2"
             End If
-            TELTANORSystem.TELTANORNetBase.QSSXDSProxy.AddSettingsUpdate("GENERAL", "ARS010SEARCHREVENUE", Settingx, "main form - Filter Revenue", False)
+            TELTANORSystem.TELTANORNetBase.QSSXDSProxy.AddSettingsUpdate("GENERAL", "ARS010SEARCHREVENUE", strSetting, "main form - Filter Revenue", False)
 
             If Me.rdoARS010AR.Checked = True Then
-                Settingx = "1"
+                strSetting = "1"
             Else
-                Settingx = "2"
+                strSetting = "2"
             End If
-            TELTANORSystem.TELTANORNetBase.QSSXDSProxy.AddSettingsUpdate("GENERAL", "ARS010TYPE", Settingx, "main form - Default Type", False)
+            TELTANORSystem.TELTANORNetBase.QSSXDSProxy.AddSettingsUpdate("GENERAL", "ARS010TYPE", strSetting, "main form - Default Type", False)
 
             If Me.chkARS010ViaReserve.Checked = True Then
-                Settingx = "1"
+                strSetting = "1"
             Else
-                Settingx = "2"
+                strSetting = "2"
             End If
-            TELTANORSystem.TELTANORNetBase.QSSXDSProxy.AddSettingsUpdate("GENERAL", "ARS010VIARESERVE", Settingx, "main form - Default Via", False)
+            TELTANORSystem.TELTANORNetBase.QSSXDSProxy.AddSettingsUpdate("GENERAL", "ARS010VIARESERVE", strSetting, "main form - Default Via", False)
 
             If Me.chkARS020SearchAR.Checked = True Then
-                Settingx = "1"
+                strSetting = "1"
             Else
-                Settingx = "2"
+                strSetting = "2"
             End If
-            TELTANORSystem.TELTANORNetBase.QSSXDSProxy.AddSettingsUpdate("GENERAL", "ARS020SEARCHAR", Settingx, "main form - Default Type", False)
+            TELTANORSystem.TELTANORNetBase.QSSXDSProxy.AddSettingsUpdate("GENERAL", "ARS020SEARCHAR", strSetting, "main form - Default Type", False)
 
             If Me.chkARS020SearchXR.Checked = True Then
-                Settingx = "1"
+                strSetting = "1"
             Else
-                Settingx = "2"
+                strSetting = "2"
             End If
-            TELTANORSystem.TELTANORNetBase.QSSXDSProxy.AddSettingsUpdate("GENERAL", "ARS020SEARCHXR", Settingx, "main form - Default Type", False)
+            TELTANORSystem.TELTANORNetBase.QSSXDSProxy.AddSettingsUpdate("GENERAL", "ARS020SEARCHXR", strSetting, "main form - Default Type", False)
 
             If Me.chkARS020SearchReserve.Checked = True Then
-                Settingx = "1"
+                strSetting = "1"
             Else
-                Settingx = "2"
+                strSetting = "2"
             End If
-            TELTANORSystem.TELTANORNetBase.QSSXDSProxy.AddSettingsUpdate("GENERAL", "ARS020SEARCHRESERVE", Settingx, "main form - Default Via", False)
+            TELTANORSystem.TELTANORNetBase.QSSXDSProxy.AddSettingsUpdate("GENERAL", "ARS020SEARCHRESERVE", strSetting, "main form - Default Via", False)
 
             If Me.chkARS020SearchRevenue.Checked = True Then
-                Settingx = "1"
+                strSetting = "1"
             Else
-                Settingx = "2"
+                strSetting = "2"
             End If
-            TELTANORSystem.TELTANORNetBase.QSSXDSProxy.AddSettingsUpdate("GENERAL", "ARS020SEARCHREVENUE", Settingx, "main form - Default Via", False)
+            TELTANORSystem.TELTANORNetBase.QSSXDSProxy.AddSettingsUpdate("GENERAL", "ARS020SEARCHREVENUE", strSetting, "main form - Default Via", False)
 
             ' The AddSettingsUpdate calls above only queue values. Nothing reaches the shared
             ' settings until this call.
