@@ -6,12 +6,9 @@ Imports TELTANORSystem.ConstantsAndStructures
 
 Public Class frmArSetup
     Private booDirtyDetail As Boolean
-    Private pintmodein As Integer
     Private pARTypein As String
     Private pStatein As Declarations.OptionType
     Private strObjFormat As String
-
-    Private _GLLookUpfrmArSetup As Object
 
     Private _canAddARS010 As Boolean
     Private _canAddARS011 As Boolean

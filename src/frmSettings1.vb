@@ -1,13 +1,6 @@
 Imports TELTANORSystem
 
 Public Class frmSettings1
-    Private booDirtyDetail As Boolean       'Set when Grid or other info detail on forms changes; reset when actually updated but requires an update button or app end before updating
-
-    Dim pintmodein As Integer
-    Dim pARTypein As String
-    Dim pStatein As Declarations.OptionType
-
-    Dim strObjFormat As String
 
 #Region "Form Level Events"
 
