@@ -234,13 +234,11 @@ Public Class frmArSetup
         qtxtRcvObject.Text = String.Format(strObjFormat, CInt(objDARExpected.GlOb))
 
         Dim strAuditTime As String
-        Dim strHold As String
 
         ' AuditTime is padded to eight digits and its first four digits are shown as two pairs.
-        ' For example, 9301500 becomes "09301500", then "0930", then "09:30".
+        ' For example, 9301500 becomes "09301500", then "09:30".
         strAuditTime = String.Format("{0:00000000}", objDARExpected.AuditTime)
-        strHold = strAuditTime.Substring(0, 4)
-        strAuditTime = strHold.Substring(0, 2) & ":" & strHold.Substring(2, 2)
+        strAuditTime = strAuditTime.Substring(0, 2) & ":" & strAuditTime.Substring(2, 2)
         lblAuditData.Text = "Audit Date: " & CStr(objDARExpected.AuditDate) & "   Audit Time: " & strAuditTime & "   Audit ID: " & objDARExpected.AuditId
 
         qtxtRecNum.Text = objDARExpected.No
