@@ -730,16 +730,16 @@ Public Class frmArSetup
         ' used up by a form that is later cancelled.
         If qtxtRecNum.Text.Trim = "*NEW*" Then
             Dim SndRcvOdometer As String
-            Dim StrCommand As String
+            Dim strPoType As String
             Dim strOdoType As String
             If pARTypein = "XR" Then
-                StrCommand = "ARS011"
+                strPoType = "ARS011"
                 strOdoType = "AS"
             Else
-                StrCommand = "ARS010"
+                strPoType = "ARS010"
                 strOdoType = "AR"
             End If
-            SndRcvOdometer = CreateOdometer(StrCommand, strOdoType)
+            SndRcvOdometer = CreateOdometer(strPoType, strOdoType)
             If SndRcvOdometer = "-1" Then
                 modValidations.StatusBarSetMSG(tslStatus, "Error occurred attemping to create Odometer")
                 booError = True
@@ -749,7 +749,7 @@ Public Class frmArSetup
                     ' New numbers are drawn until one is not already on file, so a counter that
                     ' lags behind existing records skips forward instead of colliding.
                     While ValidateRefNo(SndRcvOdometer)
-                        SndRcvOdometer = CreateOdometer(StrCommand, strOdoType)
+                        SndRcvOdometer = CreateOdometer(strPoType, strOdoType)
                     End While
                     If SndRcvOdometer <> "-1" Then
                         objDARExpected.No = String.Format("{0:000000}", CInt(SndRcvOdometer))
@@ -1223,20 +1223,20 @@ Public Class frmArSetup
                 End If
             Else
 
-                Dim StrCommand As String
-                Dim SndRcvOdometer As String
+                Dim strPoType As String
+                Dim strOdoType As String
                 If pARTypein = "XR" Then
-                    StrCommand = "ARS011"
-                    SndRcvOdometer = "AS"
+                    strPoType = "ARS011"
+                    strOdoType = "AS"
                 Else
-                    StrCommand = "ARS010"
-                    SndRcvOdometer = "AR"
+                    strPoType = "ARS010"
+                    strOdoType = "AR"
                 End If
 
                 ' ValidateOdometer asks the server only while booValidate is True.
                 booValidate = True
-                If Not ValidateOdometer(StrCommand, SndRcvOdometer) Then
-                    modValidations.StatusBarSetMSG(tslStatus, "Odometer not set up for " & SndRcvOdometer)
+                If Not ValidateOdometer(strPoType, strOdoType) Then
+                    modValidations.StatusBarSetMSG(tslStatus, "Odometer not set up for " & strOdoType)
                     qtxtRecNum.Text = ""
                     e.Cancel = True
                 End If
@@ -1258,8 +1258,8 @@ Public Class frmArSetup
     Private Sub ResetDataAfterAdd()
         Dim strCurStatus As String = tslStatus.Text
 
-        Dim strARtype As String
-        Dim strEdonoLen As String
+        Dim strPoType As String
+        Dim strOdoType As String
 
         booValidate = False
         qtxtDesc.Text = ""
@@ -1280,8 +1280,8 @@ Public Class frmArSetup
             rdoTypeXR.Checked = _canAddARS011
             rdoTypeAccrual.Checked = False
             chkRevenue.Enabled = True
-            strARtype = "ARS011"
-            strEdonoLen = "AS"
+            strPoType = "ARS011"
+            strOdoType = "AS"
             ' Here any non-numeric ar_post falls back to the option default, while LoadParms falls
             ' back only when it is blank.
             If IsNumeric(UserSecurity.ARS011.ar_post.Trim) = False Then
@@ -1294,8 +1294,8 @@ Public Class frmArSetup
             rdoTypeAccrual.Checked = _canAddARS010
             rdoTypeXR.Checked = False
             chkRevenue.Enabled = False
-            strARtype = "ARS010"
-            strEdonoLen = "AR"
+            strPoType = "ARS010"
+            strOdoType = "AR"
             qtxtRcvObject.Text = String.Format(strObjFormat, CInt(objCSSFOption.ArSetup))
         End If
 
@@ -1311,7 +1311,7 @@ Public Class frmArSetup
         qdtedate.Value = AppDateCurFY.App_date
         qActAccount.ClipText = objDistrict.AcctPreset
         booValidate = True
-        If ValidateOdometer(strARtype, strEdonoLen) Then
+        If ValidateOdometer(strPoType, strOdoType) Then
             booValidate = False
             qtxtRecNum.Text = "*NEW*"
             qdtedate.Focus()
