@@ -450,8 +450,8 @@ Public Class frmArSetup
                 qActAccount.ClipText = objDARExpected.Acctclass
         End Select
 
-        Dim strSuccess As String = ""
-        If CheckObject(qtxtRcvObject.Text, Declarations.objDistrict, strSuccess) Then
+        Dim strObjectMsg As String = ""
+        If CheckObject(qtxtRcvObject.Text, Declarations.objDistrict, strObjectMsg) Then
             lblRcvObject.Text = objCAFieldDef.Name
         Else
             lblRcvObject.Text = ""
@@ -588,8 +588,8 @@ Public Class frmArSetup
             Dim frompostion As Integer
             Dim lenofobject As Integer
             Dim stringAcct As String
-            Dim strObjectin As String
-            strObjectin = ""
+            Dim strObjectMsg As String
+            strObjectMsg = ""
             ' AcFieldStart and ObjectLoc are 1-based, while Substring is 0-based. For a field
             ' starting at 9 with length 4, this reads Substring(8, 4), which is characters 9 to 12
             ' of the clip text. ClipText must be at least start plus length characters long, or
@@ -597,9 +597,9 @@ Public Class frmArSetup
             frompostion = objDistrict.AcFieldStart(objDistrict.ObjectLoc - 1) - 1
             lenofobject = objDistrict.AcFieldLen(objDistrict.ObjectLoc - 1)
             stringAcct = qActAccount.ClipText.Substring(frompostion, lenofobject)
-            If Not CheckObject(stringAcct, objDistrict, strObjectin) Then
+            If Not CheckObject(stringAcct, objDistrict, strObjectMsg) Then
                 booError = True
-                modValidations.StatusBarSetMSG(tslStatus, "Invalid Object: " & strObjectin)
+                modValidations.StatusBarSetMSG(tslStatus, "Invalid Object: " & strObjectMsg)
                 qActAccount.Focus()
             Else
                 ' Objects of GL type CT or CA are rejected as cash or control objects.
@@ -643,10 +643,10 @@ Public Class frmArSetup
         End If
 
         If Not booError Then
-            Dim strSuccess As String = ""
-            If Not CheckObject(qtxtRcvObject.Text, objDistrict, strSuccess) Then
+            Dim strObjectMsg As String = ""
+            If Not CheckObject(qtxtRcvObject.Text, objDistrict, strObjectMsg) Then
                 booError = True
-                modValidations.StatusBarSetMSG(tslStatus, "Invalid Object: " & strSuccess)
+                modValidations.StatusBarSetMSG(tslStatus, "Invalid Object: " & strObjectMsg)
                 lblRcvObject.Text = ""
                 qtxtRcvObject.Focus()
             ElseIf objCAFieldDef.GlType = "CT" Or objCAFieldDef.GlType = "CA" Then
@@ -1299,8 +1299,8 @@ Public Class frmArSetup
             qtxtRcvObject.Text = String.Format(strObjFormat, CInt(objCSSFOption.ArSetup))
         End If
 
-        Dim strSuccess As String = ""
-        If CheckObject(qtxtRcvObject.Text, objDistrict, strSuccess) Then
+        Dim strObjectMsg As String = ""
+        If CheckObject(qtxtRcvObject.Text, objDistrict, strObjectMsg) Then
             lblRcvObject.Text = objCAFieldDef.Name
         Else
             lblRcvObject.Text = ""
@@ -1343,10 +1343,10 @@ Public Class frmArSetup
 
     Private Sub qtxtRcvObject_Validating(sender As Object, e As CancelEventArgs) Handles qtxtRcvObject.Validating
 
-        Dim strSuccess As String = ""
-        If Not CheckObject(qtxtRcvObject.Text, objDistrict, strSuccess) Then
+        Dim strObjectMsg As String = ""
+        If Not CheckObject(qtxtRcvObject.Text, objDistrict, strObjectMsg) Then
             e.Cancel = True
-            modValidations.StatusBarSetMSG(tslStatus, "Invalid Object: " & strSuccess)
+            modValidations.StatusBarSetMSG(tslStatus, "Invalid Object: " & strObjectMsg)
             lblRcvObject.Text = ""
             Exit Sub
         Else
