@@ -587,7 +587,7 @@ Public Class frmArSetup
         If Not booError Then
             Dim frompostion As Integer
             Dim lenofobject As Integer
-            Dim stringAcct As String
+            Dim strAcctObject As String
             Dim strObjectMsg As String
             strObjectMsg = ""
             ' AcFieldStart and ObjectLoc are 1-based, while Substring is 0-based. For a field
@@ -596,8 +596,8 @@ Public Class frmArSetup
             ' Substring throws.
             frompostion = objDistrict.AcFieldStart(objDistrict.ObjectLoc - 1) - 1
             lenofobject = objDistrict.AcFieldLen(objDistrict.ObjectLoc - 1)
-            stringAcct = qActAccount.ClipText.Substring(frompostion, lenofobject)
-            If Not CheckObject(stringAcct, objDistrict, strObjectMsg) Then
+            strAcctObject = qActAccount.ClipText.Substring(frompostion, lenofobject)
+            If Not CheckObject(strAcctObject, objDistrict, strObjectMsg) Then
                 booError = True
                 modValidations.StatusBarSetMSG(tslStatus, "Invalid Object: " & strObjectMsg)
                 qActAccount.Focus()
@@ -608,11 +608,11 @@ Public Class frmArSetup
                     modValidations.StatusBarSetMSG(tslStatus, "Cannot be a Cash or Control Object")
                     qActAccount.Focus()
                 Else
-                    If stringAcct = COREVCTL Or _
-                    stringAcct = COEXPCTL Or _
-                    stringAcct = COINCCTL Or _
-                    stringAcct = COAPPCTL Or _
-                    stringAcct = COCASH Then
+                    If strAcctObject = COREVCTL Or _
+                    strAcctObject = COEXPCTL Or _
+                    strAcctObject = COINCCTL Or _
+                    strAcctObject = COAPPCTL Or _
+                    strAcctObject = COCASH Then
                         booError = True
                         modValidations.StatusBarSetMSG(tslStatus, " Object may not be Cash, G/L Approp., G/L Est.Inc., G/L Inc.Ctrl., G/L Exp.Ctrl.!")
                         qActAccount.Focus()
@@ -913,8 +913,8 @@ Public Class frmArSetup
     End Sub
 
     Private Function GetMappedAccount(ByVal strAccountin As String) As String
-        Dim strHoldin As String
-        strHoldin = ""
+        Dim strMappedAccount As String
+        strMappedAccount = ""
         booServerResponse = False
         EntryPoint._MySocketProxy.SendCommand( _
         New TELTANORDataStructures. _
@@ -925,14 +925,14 @@ Public Class frmArSetup
                 modValidations.StatusBarSetMSG(tslStatus, strRetMsg)
                 modValidations.StatusBarSetMSG(EntryPoint._frmMain.tslStatus, strRetMsg)
             Else
-                strHoldin = strRetMsg
+                strMappedAccount = strRetMsg
             End If
         Else
             modValidations.StatusBarSetMSG(tslStatus, _
                        "Timeout occurred mapping account")
         End If
 
-        Return strHoldin
+        Return strMappedAccount
 
     End Function
 
@@ -1030,12 +1030,12 @@ Public Class frmArSetup
         If booValidate Then
             Dim strOdoKey As String
 
-            Dim strHolding As String = GetProgramOption(TELTANORClass.UserDiNo, strPoType)
-            If strHolding <> "-1" Then
+            Dim strProgramOption As String = GetProgramOption(TELTANORClass.UserDiNo, strPoType)
+            If strProgramOption <> "-1" Then
                 ' The second character of the program option, index 1, must be "Y" for
                 ' auto-numbering. "-1" means no option was found. The option text must be at least
                 ' two characters long, or Substring throws.
-                If strHolding.Substring(1, 1) = "Y" Then
+                If strProgramOption.Substring(1, 1) = "Y" Then
                     booServerResponse = False
                     strOdoKey = String.Format("{0:00}", TELTANORClass.UserDiNo) & String.Format("{0:00}", TELTANORClass.UserYear) & _
                     strOdoType
@@ -1069,9 +1069,9 @@ Public Class frmArSetup
     Private Function CreateOdometer(ByVal strPoType As String, ByVal strOdoType As String) As String
         Dim strOdoKey As String
 
-        Dim strHolding As String = GetProgramOption(TELTANORClass.UserDiNo, strPoType)
-        If strHolding <> "-1" Then
-            If strHolding.Substring(1, 1) = "Y" Then
+        Dim strProgramOption As String = GetProgramOption(TELTANORClass.UserDiNo, strPoType)
+        If strProgramOption <> "-1" Then
+            If strProgramOption.Substring(1, 1) = "Y" Then
                 booServerResponse = False
                 strOdoKey = String.Format("{0:00}", TELTANORClass.UserDiNo) & String.Format("{0:00}", TELTANORClass.UserYear) & _
                 strOdoType
