@@ -859,21 +859,21 @@ Public Class frmArSetup
     End Sub
 
     Private Sub PostBalance(strType As String, _
-        ByVal tmpDARExpected As GLDSYS.D_AR_EXPECTED)
+        ByVal objDARExpected As GLDSYS.D_AR_EXPECTED)
         Dim strKey As String
         Dim objBalancePost As GLDSYS.BALANCE_POST
         objBalancePost = New GLDSYS.BALANCE_POST(Nothing)
 
         strKey = TELTANORClass.UserDiNo & TELTANORClass.UserYear
 
-        objBalancePost.Acctclass = tmpDARExpected.Acctclass
-        objBalancePost.DiNo = tmpDARExpected.DiNo
+        objBalancePost.Acctclass = objDARExpected.Acctclass
+        objBalancePost.DiNo = objDARExpected.DiNo
         ' The balance is posted with the opposite sign of the receivable, so an amount of 1,250.00
         ' posts -1,250.00.
-        objBalancePost.ExpAmount = tmpDARExpected.Amount * -1
+        objBalancePost.ExpAmount = objDARExpected.Amount * -1
         ' The reference is the type followed by the six-digit number, for example "AR" and
         ' "000123" give "AR000123".
-        objBalancePost.RefNo = strType & tmpDARExpected.No
+        objBalancePost.RefNo = strType & objDARExpected.No
         objBalancePost.RefType = strType
         objBalancePost.TransType = "GL"
 
@@ -1398,8 +1398,8 @@ Public Class frmArSetup
 
     Friend Sub ClearDatesOnForm(ByVal theForm As Form)
 
-        Dim ar As ArrayList = getAllControlsOnForm(theForm)
-        For Each ctl As Control In ar
+        Dim arrControls As ArrayList = getAllControlsOnForm(theForm)
+        For Each ctl As Control In arrControls
             ' The type must match exactly, so controls derived from this picker are not cleared.
             If ctl.GetType Is GetType(TELTANORSystem.GUI.Controls.TELTANORDateTimePicker2) Then
                 CType(ctl, TELTANORSystem.GUI.Controls.TELTANORDateTimePicker2).ClearDate()
